@@ -1,0 +1,5 @@
+''' <summary>
+''' Friend limits this empty class to the declaring assembly.
+''' </summary>
+Friend Class ILLicenseModule
+End Class 'Class

@@ -1,0 +1,9 @@
+Public Class frmCancelDecommission
+
+    ''' <summary>
+    ''' The form has no border or title bar, so this button gives it a visible close.
+    ''' </summary>
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Me.Close()
+    End Sub
+End Class

@@ -1,0 +1,8 @@
+Imports DevExpress.XtraReports.UI
+''' <summary>
+''' Landscape report with one detail row per tbl_Zones record, laid out in the designer file.
+''' </summary>
+Public Class rptItemsLeftInZone
+
+
+End Class
