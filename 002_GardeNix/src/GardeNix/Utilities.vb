@@ -304,7 +304,12 @@ Namespace GardeNix
             Return exFound
         End Function
         Public Shared Function getInnerException(exToSearch As Exception, exToGet As Exception) As Exception
-
+            Dim currEx As Exception = exToSearch
+            Do Until currEx Is Nothing
+                If currEx.GetType().Equals(exToGet.GetType()) Then Return currEx
+                currEx = currEx.InnerException
+            Loop
+            Return Nothing
         End Function
 #End Region
         Public Class FreeThreadMsgbox
@@ -458,7 +463,7 @@ Constants._INSIDE_THIS_METHOD, ex)
                     key = key & Microsoft.VisualBasic.Trim$(Hex$(Int(16 * Rnd())))
                     algocode = algocode & _
                         Microsoft.VisualBasic.Trim$( _
-                        Microsoft.VisualBasic.CStr(CInt(2 * Rnd())))
+                        CStr(CInt(2 * Rnd())))
                 Next i
 
                 'Encode data ===============================================
