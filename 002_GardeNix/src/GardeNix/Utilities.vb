@@ -398,7 +398,7 @@ Namespace GardeNix
 
                     'decrypt data
                     curcipher = 0
-                    cipherprogram = True
+                    cipherprogram = False
                     Do Until Microsoft.VisualBasic.Len(strdata) = 0
                         cipherprogram = Not (cipherprogram)
                         curcipher = curcipher + 1
