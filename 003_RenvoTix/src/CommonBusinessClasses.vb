@@ -86,6 +86,23 @@ Public Class EmployeeRecord
     Me.EmployeeSecurity = SecLevel
   End Sub
 
+  ''' <summary>
+  ''' The employee with this ID as tblEmployees holds it; an ID not found there keeps only the ID.
+  ''' </summary>
+  Public Sub New(EmployeeId As String)
+    Dim Found As EmployeeRecord = Nothing
+    Me.EmployeeId = EmployeeId
+    If DBMgr.LookupEmployeeById(EmployeeId, Found, False) Then
+      Me.LastName = Found.LastName
+      Me.FirstName = Found.FirstName
+      Me.EmployeeSecurity = Found.EmployeeSecurity
+    End If
+  End Sub
+
+  Public Sub New(ByVal oDR As DataRow)
+    Me.New(oDR.Item("Employee_ID").ToString, oDR.Item("LastName").ToString, oDR.Item("FirstName").ToString, oDR.Item("TagID").ToString, CInt(oDR.Item("EmployeeSecurity")))
+  End Sub
+
 #End Region
 #Region "Calculated_Properties"
 
@@ -419,3 +436,98 @@ Public Class ToolRecord
     Return Txt(1616) & String.Join(Txt(530), Me.Items) & Txt(1624)
   End Function
 End Class
+
+''' <summary>
+''' One row of tblToolsUsage: a tool checked in, out or changed, or a disposition of part of its
+''' quantity waiting to be written.
+''' </summary>
+Public Class ActivityRecord
+
+  ''' <summary>
+  ''' Values of tblToolsUsage.Disposition: InsertActivityRecord stores the tool status there, so
+  ''' Checked_Out is 0 and Checked_In is 1 as in ToolRecord.ToolStatusEnum.
+  ''' </summary>
+  Public Enum ToolDispositions
+    Checked_Out
+    Checked_In
+    Handtruck
+    Cradle
+    In_Hand
+    Pick_to_cart
+    Repair_Department
+    Tool_Cage
+    Kitting
+    LTA
+  End Enum
+
+  Public EntryID As Int32
+  Public ActionCode As String
+  Public CartId As String     'StationID
+  Public Zone, WorkGroup As String
+  Public EmployeeId, FirstName, LastName As String
+  Public Timestamp As Date
+  Public ToolId, TagID, Remarks As String
+  Public Disposition As Int32
+  Public Inspected, Lanyard, Contaminated As Boolean
+  Public Quantity As Int32
+  Public DateIN, DateOut As Date
+  Public MonitorID, MonitorNameFirst, MonitorNameLast As String
+  Public ToolRec As ToolRecord
+
+  Public Sub New()
+
+  End Sub
+
+  Public Sub New(ByVal oDR As DataRow)
+    Me.EntryID = CInt(oDR.Item("ID"))
+    Me.ActionCode = oDR.Item("ActionCode").ToString
+    Me.CartId = oDR.Item("StationID").ToString
+    Me.Zone = oDR.Item("Zone").ToString
+    Me.WorkGroup = oDR.Item("WorkGroup").ToString
+    Me.EmployeeId = oDR.Item("EmployeeID").ToString
+    Me.FirstName = oDR.Item("FirstName").ToString
+    Me.LastName = oDR.Item("LastName").ToString
+    Me.Timestamp = CDate(oDR.Item("Timestamp"))
+    Me.ToolId = oDR.Item("ToolID").ToString
+    Me.TagID = oDR.Item("TagID").ToString
+    Me.Remarks = oDR.Item("Remarks").ToString
+    Me.Disposition = CInt(Val(oDR.Item("Disposition").ToString))
+    Me.Inspected = Utilities.anythingToBoolean(oDR.Item("inspected"))
+    Me.Lanyard = Utilities.anythingToBoolean(oDR.Item("Lanyard"))
+    Me.Contaminated = Utilities.anythingToBoolean(oDR.Item("Contaminated"))
+    Me.Quantity = CInt(Val(oDR.Item("Quantity").ToString))
+    If IsDate(oDR.Item("TimeIn")) Then Me.DateIN = CDate(oDR.Item("TimeIn"))
+    If IsDate(oDR.Item("TimeOut")) Then Me.DateOut = CDate(oDR.Item("TimeOut"))
+    Me.MonitorID = oDR.Item("FENROZAEmployeeID").ToString
+    Me.MonitorNameFirst = oDR.Item("FENROZAFirstName").ToString
+    Me.MonitorNameLast = oDR.Item("FENROZALastName").ToString
+    Me.ToolRec = DBMgr.LookupToolByToolID(Me.ToolId)
+  End Sub
+End Class
+
+''' <summary>
+''' One row of tblUserActivity (an employee's IN, OUT, LOGIN or LOGOUT).
+''' </summary>
+Public Class UserActivityRecord
+  Public ActionCode As String
+
+  Public Sub New(ByVal oDR As DataRow)
+    Me.ActionCode = oDR.Item("ActionCode").ToString
+  End Sub
+End Class
+
+''' <summary>
+''' One tool of the Mark Item As list, as the text tblTools holds.
+''' </summary>
+Public Class MarkItemList
+  Public Description, TagId, ToolId, Status As String
+End Class
+
+''' <summary>
+''' Hidden text (see README): its table is not in the source, so every entry yields nothing.
+''' </summary>
+Friend Module HiddenText
+  Friend Function Txt(ByVal n As Int32) As String
+    Return ""
+  End Function
+End Module

@@ -7,6 +7,17 @@ Public Class DBControl
     Private m_ds As DataSet
     Private m_IsConnected As Boolean
     Private m_ConnectionString As String
+    Private Const UNSERVICEABLE As Integer = 2  ' the disposition "Recommended for Unserviceability" (frmEditToolRecord)
+    Private Const c_NO_MAS As String = "NO_MAS" ' no zone or work group yet
+
+    Public Sub New()
+        Me.New(App.Configuration.SQLConnectionString)
+    End Sub
+
+    Public Sub New(ByVal ConnectionString As String)
+        m_ConnectionString = ConnectionString
+        m_da = New DataAccess(DataAccess.enumDBType.SqlServer, ConnectionString)
+    End Sub
 
     Public Function CreateConnectionString(ByVal ServerName As String, ByVal DB As String, ByVal UID As String, ByVal PW As String) As String
         Dim RetVal As String
@@ -87,6 +98,27 @@ Public Class DBControl
         ta.Connection.ConnectionString = App.Configuration.SQLConnectionString
         ta.FillByZone(retval, pStartDate, pEndDate, pZone)
         Return retval
+    End Function
+
+    ''' <summary>
+    ''' Fills table ControlLogData of pDataSet with the activity of one zone and work group (work
+    ''' order) between two times, for rptControlLog; Zones is the zone the report groups by.
+    ''' </summary>
+    Public Function GetControlLogData(ByVal pZone As String, ByVal pWorkGroup As String, ByVal pBeginDate As DateTime, ByVal pEndDate As DateTime, ByVal pDataSet As ToolTracDataSet, ByRef pMessage As String) As Boolean
+        Try
+            Using con As New SqlClient.SqlConnection(m_ConnectionString), cmd As New SqlClient.SqlCommand("Select Zone As Zones, * from tblToolsUsage where Zone = @Zone and WorkGroup = @WorkGroup and Timestamp >= @BeginDate and Timestamp <= @EndDate order by Timestamp", con), da As New SqlClient.SqlDataAdapter(cmd)
+                cmd.Parameters.AddWithValue("@Zone", pZone)
+                cmd.Parameters.AddWithValue("@WorkGroup", pWorkGroup)
+                cmd.Parameters.AddWithValue("@BeginDate", pBeginDate)
+                cmd.Parameters.AddWithValue("@EndDate", pEndDate)
+                If da.Fill(pDataSet, "ControlLogData") = 0 Then pMessage = "No activity for this zone and work order in that time."
+            End Using
+            Return True
+        Catch ex As Exception
+            pMessage = ex.Message
+            AppLogger.LogMsgUncond(Logger.LogLevel.Off, "Exception in GetControlLogData()", GardeNix.Utilities.getFullErrorMessage(ex))
+            Return False
+        End Try
     End Function
 
     Public Function LookUpToolByTagID(ByVal TagID As String) As ToolRecord
@@ -770,7 +802,7 @@ Public Class DBControl
             Dim SQL As String = String.Empty
             Dim FinalSQL As String = String.Empty
 
-            SQL = "SELECT Top 1 Description FROM tblTools WHERE ToolID = '{0}' Order By LastSeenDateTime ASC"
+            SQL = "SELECT Top 1 Description FROM tblTools WHERE ToolID = {0} Order By LastSeenDateTime ASC"
             FinalSQL = String.Format(SQL, StringToInsertValue(pToolID, 50, False))
 
             m_ds = m_da.ExecuteQuery(FinalSQL)
@@ -1729,4 +1761,13 @@ Public Class DBControl
         End Try
     End Function
 
+End Class
+
+''' <summary>
+''' The database connection of the settings (server, database, user and password).
+''' </summary>
+Public Class clsDBUtils
+    Public Shared Function GetConnectionString() As String
+        Return New DBControl().CreateConnectionString(App.Configuration.DBServerName, App.Configuration.DBName, App.Configuration.DBUserID, App.Configuration.DBPassWord)
+    End Function
 End Class

@@ -49,6 +49,28 @@ Public Module Globals
     End Enum
     Public StationType As StationTypeEnum
 
+    ''' <summary>
+    ''' Station types as App.Configuration.StationType holds them, compared upper-cased.
+    ''' </summary>
+    Public Class StationTypeValues
+        Public Const FabricationAndTestStation As String = "FABRICATIONANDTESTSTATION"
+    End Class
+
+    ''' <summary>
+    ''' tblToolsUsage.ActionCode of a tool checked in, checked out or changed: one character, as
+    ''' InsertActivityRecord writes it.
+    ''' </summary>
+    Public Const CHAR_ACTION_CODE_IN As Char = "I"c
+    Public Const CHAR_ACTION_CODE_OUT As Char = "O"c
+    Public Const CHAR_ACTION_CODE_UPDATE As Char = "U"c
+
+    Public Const NO_DB_CONN_MSG As String = "Unable to connect to the database. Open Settings to check the connection?"
+    Public Const NO_DB_CONN_MSG_TITLE As String = "No Database Connection"
+    ''' <summary>
+    ''' Held in frmReadBadge's badge box when an entry failed; the form submits it as it loads.
+    ''' </summary>
+    Public Const ENTRY_FAILED_APPIDVAL As String = "ENTRY_FAILED"
+
     Public WithEvents ReadBadge As frmReadBadge
 
     Public ToolTypes As AutoCompleteStringCollection

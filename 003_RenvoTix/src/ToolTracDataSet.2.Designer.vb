@@ -99,6 +99,24 @@ Partial Public Class ToolTracDataSet
             Me.columnActivitySelectionList = MyBase.Columns(("ActivitySelectionList"))
             Me.columnLastActivity = MyBase.Columns(("LastActivity"))
             Me.columnConfirmActivity = MyBase.Columns(("ConfirmActivity"))
+            Me.columnEntryID = MyBase.Columns("EntryID")
+            Me.columnStationID = MyBase.Columns("StationID")
+            Me.columnZone = MyBase.Columns("Zone")
+            Me.columnTimeStamp = MyBase.Columns("TimeStamp")
+            Me.columnActionCode = MyBase.Columns("ActionCode")
+            Me.columnEmployeeID = MyBase.Columns("EmployeeID")
+            Me.columnFirstName = MyBase.Columns("FirstName")
+            Me.columnLastName = MyBase.Columns("LastName")
+            Me.columnWorkGroup = MyBase.Columns("WorkGroup")
+            Me.columnDisposition = MyBase.Columns("Disposition")
+            Me.columnToolID = MyBase.Columns("ToolID")
+            Me.columnTagID = MyBase.Columns("TagID")
+            Me.columnContaminated = MyBase.Columns("Contaminated")
+            Me.columnMonitorNameFirst = MyBase.Columns("MonitorNameFirst")
+            Me.columnMonitorNameLast = MyBase.Columns("MonitorNameLast")
+            Me.columnlblContam = MyBase.Columns("lblContam")
+            Me.columnlblDisposition = MyBase.Columns("lblDisposition")
+            Me.columnlblDescription = MyBase.Columns("lblDescription")
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
@@ -154,6 +172,42 @@ Partial Public Class ToolTracDataSet
             MyBase.Columns.Add(Me.columnLastActivity)
             Me.columnConfirmActivity = New Global.System.Data.DataColumn(("ConfirmActivity"), GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnConfirmActivity)
+            Me.columnEntryID = New Global.System.Data.DataColumn("EntryID", GetType(Global.System.Int32), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnEntryID)
+            Me.columnStationID = New Global.System.Data.DataColumn("StationID", GetType(Global.System.String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnStationID)
+            Me.columnZone = New Global.System.Data.DataColumn("Zone", GetType(Global.System.String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnZone)
+            Me.columnTimeStamp = New Global.System.Data.DataColumn("TimeStamp", GetType(Global.System.DateTime), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTimeStamp)
+            Me.columnActionCode = New Global.System.Data.DataColumn("ActionCode", GetType(Global.System.String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnActionCode)
+            Me.columnEmployeeID = New Global.System.Data.DataColumn("EmployeeID", GetType(Global.System.String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnEmployeeID)
+            Me.columnFirstName = New Global.System.Data.DataColumn("FirstName", GetType(Global.System.String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnFirstName)
+            Me.columnLastName = New Global.System.Data.DataColumn("LastName", GetType(Global.System.String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnLastName)
+            Me.columnWorkGroup = New Global.System.Data.DataColumn("WorkGroup", GetType(Global.System.String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnWorkGroup)
+            Me.columnDisposition = New Global.System.Data.DataColumn("Disposition", GetType(Global.System.Int32), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDisposition)
+            Me.columnToolID = New Global.System.Data.DataColumn("ToolID", GetType(Global.System.String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnToolID)
+            Me.columnTagID = New Global.System.Data.DataColumn("TagID", GetType(Global.System.String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTagID)
+            Me.columnContaminated = New Global.System.Data.DataColumn("Contaminated", GetType(Global.System.Byte), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnContaminated)
+            Me.columnMonitorNameFirst = New Global.System.Data.DataColumn("MonitorNameFirst", GetType(Global.System.String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnMonitorNameFirst)
+            Me.columnMonitorNameLast = New Global.System.Data.DataColumn("MonitorNameLast", GetType(Global.System.String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnMonitorNameLast)
+            Me.columnlblContam = New Global.System.Data.DataColumn("lblContam", GetType(Global.System.String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnlblContam)
+            Me.columnlblDisposition = New Global.System.Data.DataColumn("lblDisposition", GetType(Global.System.String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnlblDisposition)
+            Me.columnlblDescription = New Global.System.Data.DataColumn("lblDescription", GetType(Global.System.String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnlblDescription)
             Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnAutoKey}, true))
             Me.columnAutoKey.AutoIncrement = true
             Me.columnAutoKey.AutoIncrementSeed = -1
@@ -161,20 +215,14 @@ Partial Public Class ToolTracDataSet
             Me.columnAutoKey.AllowDBNull = false
             Me.columnAutoKey.ReadOnly = true
             Me.columnAutoKey.Unique = true
-            Me.columnDate.AllowDBNull = false
             Me.columnDate.MaxLength = 50
-            Me.columnTime.AllowDBNull = false
             Me.columnTime.MaxLength = 50
-            Me.columnLogTime.AllowDBNull = false
-            Me.columnComments.AllowDBNull = false
             Me.columnComments.MaxLength = 3
             Me.columnSerial.MaxLength = 50
             Me.columnModel.MaxLength = 50
             Me.columnProject.MaxLength = 50
             Me.columnActivity.MaxLength = 50
-            Me.columnActivityCode.AllowDBNull = false
             Me.columnActivityCode.MaxLength = 50
-            Me.columnUser.AllowDBNull = false
             Me.columnUser.MaxLength = 50
             Me.columnActivityDescription.MaxLength = 250
             Me.columnGroup.MaxLength = 50

@@ -47,7 +47,7 @@ Public Class clsReports
                 For Each oRow In oTable
                     ' Rows recorded with the left-in-zone action show the time they came in. Every
                     ' other action shows the time they went out.
-                    If oRow.ActionCode = CheckActionLeftInZone.Code Then
+                    If oRow.ActionCode = CHAR_ACTION_CODE_IN Then
                         oDate = oRow.DateIn
                     Else
                         oDate = oRow.DateOut
@@ -248,10 +248,10 @@ Public Class clsReports
                 Try
                     ' An action code is written only for the left-in-zone and left actions, as IN
                     ' and OUT.
-                    If Item.ActionCode = CheckActionLeftInZone.Code Then
+                    If Item.ActionCode = CHAR_ACTION_CODE_IN Then
                         sActionCode = "IN"
                     End If
-                    If Item.ActionCode = CheckActionLeft.Code Then
+                    If Item.ActionCode = CHAR_ACTION_CODE_OUT Then
                         sActionCode = "OUT"
                     End If
 

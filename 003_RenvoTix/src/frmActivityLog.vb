@@ -86,9 +86,9 @@ Public Class frmActivityLog
             If Not pAction Is Nothing Then
                 If Not pAction.Trim = "" Then
                     '- lookup the action
-                    If pAction = ActionCodeRemove Then
+                    If pAction = CHAR_ACTION_CODE_OUT Then
                         strAC = "Removed"
-                    ElseIf pAction = ActionCodeCheckinFail Then
+                    ElseIf pAction = CHAR_ACTION_CODE_IN Then
                         strAC = "Returned"
                     End If
                 End If
@@ -133,9 +133,9 @@ Public Class frmActivityLog
                 arUpdate = arSelected
 
                 If Not arUpdate Is Nothing Then
-                    If arUpdate.ActionCode = ActionCodeRemove Then
+                    If arUpdate.ActionCode = CHAR_ACTION_CODE_OUT Then
                         strAction = "Removed "
-                    ElseIf arUpdate.ActionCode = ActionCodeCheckinFail Then
+                    ElseIf arUpdate.ActionCode = CHAR_ACTION_CODE_IN Then
                         strAction = "Returned "
                     Else
                         strAction = "Changed "

@@ -32,7 +32,7 @@ Public Class frmItemDisposition
             'save to main
             If nudConsumed.Value > 0 Then
                 ' Consumed and installed quantities need no remark.
-                UpdateDispositionData(Globals.ItemDisposition.Consumed, CInt(nudConsumed.Value), txtConsumed.Text.Trim)
+                UpdateDispositionData(ToolRecord.ToolStatusEnum.Consumed, CInt(nudConsumed.Value), txtConsumed.Text.Trim)
             End If
             ' Each disposition is written as soon as it passes its check. If a later remark check
             ' exits, the earlier ones are already in Globals.DispositionActivityRecs. A quantity
@@ -42,24 +42,24 @@ Public Class frmItemDisposition
                     MsgBox("Please specify the current location (remarks) for 'removed item'.", vbExclamation, "Removed Item")
                     Exit Sub
                 End If
-                UpdateDispositionData(Globals.ItemDisposition.Removed, CInt(nudRemoved.Value), txtRemoved.Text.Trim)
+                UpdateDispositionData(ToolRecord.ToolStatusEnum.Removed, CInt(nudRemoved.Value), txtRemoved.Text.Trim)
             End If
             If nudInstalled.Value > 0 Then
-                UpdateDispositionData(Globals.ItemDisposition.Installed, CInt(nudInstalled.Value), txtInstalled.Text.Trim)
+                UpdateDispositionData(ToolRecord.ToolStatusEnum.Installed, CInt(nudInstalled.Value), txtInstalled.Text.Trim)
             End If
             If nudLost.Value > 0 Then
                 If txtLost.Text.Trim = "" Then
                     MsgBox("Please provide the case number or reason (remarks) for the 'lost item'.", vbExclamation, "Removed Item")
                     Exit Sub
                 End If
-                UpdateDispositionData(Globals.ItemDisposition.Lost, CInt(nudLost.Value), txtLost.Text.Trim)
+                UpdateDispositionData(ToolRecord.ToolStatusEnum.Lost, CInt(nudLost.Value), txtLost.Text.Trim)
             End If
             If nudUnknown.Value > 0 Then
                 If txtUnknown.Text.Trim = "" Then
                     MsgBox("Please provide the case number or reason (remarks) for the 'unknown disposition'.", vbExclamation, "Removed Item")
                     Exit Sub
                 End If
-                UpdateDispositionData(Globals.ItemDisposition.Unknown, CInt(nudUnknown.Value), txtUnknown.Text.Trim)
+                UpdateDispositionData(ToolRecord.ToolStatusEnum.Unknown, CInt(nudUnknown.Value), txtUnknown.Text.Trim)
             End If
             frmMain.HasChanges = HasChanges
             ' Cleared before Close so FormClosing neither asks about unsaved data nor resets
@@ -141,21 +141,21 @@ Public Class frmItemDisposition
             If Globals.DispositionActivityRecs.Count > 0 Then
                 For Each activityrec In Globals.DispositionActivityRecs
                     Select Case activityrec.Disposition
-                        Case Globals.ItemDisposition.Consumed
+                        Case ToolRecord.ToolStatusEnum.Consumed
                             ' Assigning a quantity outside the NumericUpDown's Minimum to Maximum
                             ' range throws, and the catch then skips the remaining records.
                             nudConsumed.Value = activityrec.Quantity
                             txtConsumed.Text = activityrec.Remarks
-                        Case Globals.ItemDisposition.Removed
+                        Case ToolRecord.ToolStatusEnum.Removed
                             nudRemoved.Value = activityrec.Quantity
                             txtRemoved.Text = activityrec.Remarks
-                        Case Globals.ItemDisposition.Installed
+                        Case ToolRecord.ToolStatusEnum.Installed
                             nudInstalled.Value = activityrec.Quantity
                             txtInstalled.Text = activityrec.Remarks
-                        Case Globals.ItemDisposition.Lost
+                        Case ToolRecord.ToolStatusEnum.Lost
                             nudLost.Value = activityrec.Quantity
                             txtLost.Text = activityrec.Remarks
-                        Case Globals.ItemDisposition.Unknown
+                        Case ToolRecord.ToolStatusEnum.Unknown
                             nudUnknown.Value = activityrec.Quantity
                             txtUnknown.Text = activityrec.Remarks
                     End Select

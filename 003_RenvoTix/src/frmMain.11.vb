@@ -477,7 +477,7 @@ Partial Public Class frmMain
 
                     For Each d As ActivityRecord In Globals.DispositionActivityRecs
 
-                        If d.Disposition = DispositionType.LostStolen Then di1Found = True
+                        If d.Disposition = ToolRecord.ToolStatusEnum.Lost Then di1Found = True
 
                     Next
                 End If
@@ -485,7 +485,7 @@ Partial Public Class frmMain
                 If di1Found = False Then
                     Dim dr As ActivityRecord = New ActivityRecord
 
-                    dr.Disposition = DispositionType.LostStolen
+                    dr.Disposition = ToolRecord.ToolStatusEnum.Lost
 
                     dr.Quantity = iQty
 
@@ -556,7 +556,7 @@ Partial Public Class frmMain
                     rbDispo2.Checked = False
                 ElseIf Globals.DispositionActivityRecs.Count = 1 Then
 
-                    If Globals.DispositionActivityRecs(0).Disposition = DispositionType.LostStolen Then
+                    If Globals.DispositionActivityRecs(0).Disposition = ToolRecord.ToolStatusEnum.Lost Then
                         rbDispo2.Checked = True
                     Else
                         rbDispo2.Checked = False

@@ -127,7 +127,7 @@ Partial Public Class frmMain
                         If rbDispo2.Checked Then
                             Dim dispoActivityExists As Boolean = False
                             For Each ar As ActivityRecord In DispositionActivityRecs
-                                If ar.Disposition = ToolRecord.DisposeEnum.Consumed Then
+                                If ar.Disposition = ToolRecord.ToolStatusEnum.Consumed Then
                                     dispoActivityExists = True
                                     ar.Quantity = Tool.Quantity
                                 End If
@@ -136,7 +136,7 @@ Partial Public Class frmMain
                             If Not dispoActivityExists Then
                                 Dim dar As New ActivityRecord
                                 PopulateActivityRecord(dar, Tool)
-                                dar.Disposition = ToolRecord.DisposeEnum.Consumed
+                                dar.Disposition = ToolRecord.ToolStatusEnum.Consumed
                                 dar.Quantity = Tool.Quantity
                                 DispositionActivityRecs.Add(dar)
                             End If
