@@ -90,6 +90,7 @@ Module Engine
         st = Regex.Replace(st, "(?<![\w@$#])N(?=" & ChrW(1) & ")", "")
         st = Regex.Replace(st, "(\[dbo\]|\bdbo)\s*\.\s*", "", RX)
         st = Regex.Replace(st, "@@IDENTITY|\bSCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", RX)
+        st = Regex.Replace(st, "@\w+", Function(m) m.Value.ToLowerInvariant()) ' parameter names are case-insensitive
         st = Regex.Replace(st, "\bDATEDIFF\s*\(\s*(\w+)\s*,", "DATEDIFF('$1',", RX)
         Dim top = Regex.Match(st, "^SELECT\s+TOP\s*\(?\s*(\d+)\s*\)?", RX)
         If top.Success Then st = "SELECT " & st.Substring(top.Length) & " LIMIT " & top.Groups(1).Value
@@ -135,7 +136,7 @@ Module Engine
                     cmd.CommandText = st
                     If pars IsNot Nothing Then
                         For Each p In pars
-                            cmd.Parameters.AddWithValue(p.Key, p.Value)
+                            cmd.Parameters.AddWithValue(p.Key.ToLowerInvariant(), p.Value)
                         Next
                     End If
                     Using r = cmd.ExecuteReader()
