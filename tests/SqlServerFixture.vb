@@ -21,7 +21,7 @@ Public Class SqlServerFixture
         DataDir = IO.Path.Combine(IO.Path.GetTempPath(), "sqlserver-standin-" & Guid.NewGuid().ToString("N"))
         Server = Process.Start(New ProcessStartInfo("mono", String.Format(
             """{0}"" --port {1} --user {2} --password {3} --data ""{4}"" --schema ""{5}""", exe, Port, User, Password, DataDir,
-            IO.Path.Combine(root, "003_RenvoTix", "src", "Schema.sql"))) With {.UseShellExecute = False})
+            IO.Path.Combine(root, "003_RenvoTix", "src", "Schema.sql"))) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim deadline = Now.AddSeconds(30)
         Do
             Try
