@@ -101,14 +101,14 @@ Public Class DBControl
     End Function
 
     ''' <summary>
-    ''' Fills table ControlLogData of pDataSet with the activity of one zone and work group (work
-    ''' order) between two times, for rptControlLog; Zones is the zone the report groups by.
+    ''' Fills table ControlLogData of pDataSet with the activity (view ControlLogList) of one zone
+    ''' and work order (work group) between two times, for rptControlLog.
     ''' </summary>
     Public Function GetControlLogData(ByVal pZone As String, ByVal pWorkGroup As String, ByVal pBeginDate As DateTime, ByVal pEndDate As DateTime, ByVal pDataSet As ToolTracDataSet, ByRef pMessage As String) As Boolean
         Try
-            Using con As New SqlClient.SqlConnection(m_ConnectionString), cmd As New SqlClient.SqlCommand("Select Zone As Zones, * from tblToolsUsage where Zone = @Zone and WorkGroup = @WorkGroup and Timestamp >= @BeginDate and Timestamp <= @EndDate order by Timestamp", con), da As New SqlClient.SqlDataAdapter(cmd)
+            Using con As New SqlClient.SqlConnection(m_ConnectionString), cmd As New SqlClient.SqlCommand("Select * from ControlLogList where Zones = @Zone and WorkOrder = @WorkOrder and TimeStamp >= @BeginDate and TimeStamp <= @EndDate order by TimeStamp", con), da As New SqlClient.SqlDataAdapter(cmd)
                 cmd.Parameters.AddWithValue("@Zone", pZone)
-                cmd.Parameters.AddWithValue("@WorkGroup", pWorkGroup)
+                cmd.Parameters.AddWithValue("@WorkOrder", pWorkGroup)
                 cmd.Parameters.AddWithValue("@BeginDate", pBeginDate)
                 cmd.Parameters.AddWithValue("@EndDate", pEndDate)
                 If da.Fill(pDataSet, "ControlLogData") = 0 Then pMessage = "No activity for this zone and work order in that time."

@@ -149,7 +149,8 @@ GO
 CREATE VIEW [dbo].[ActivityLog] AS
 SELECT u.[ID] AS [EntryID], u.[StationID], u.[Zone], u.[Timestamp] AS [TimeStamp], u.[ActionCode], u.[EmployeeID],
        u.[FirstName], u.[LastName], u.[WorkGroup], u.[Disposition], u.[ToolID], u.[TagID], u.[Remarks],
-       u.[inspected] AS [Inspected], u.[Lanyard], u.[Quantity], u.[TimeIn] AS [DateIn], u.[TimeOut] AS [DateOut], u.[Contaminated]
+       u.[inspected] AS [Inspected], u.[Lanyard], u.[Quantity], u.[TimeIn] AS [DateIn], u.[TimeOut] AS [DateOut], u.[Contaminated],
+       u.[FENROZAFirstName] AS [MonitorNameFirst], u.[FENROZALastName] AS [MonitorNameLast]
 FROM [dbo].[tblToolsUsage] u
 GO
 -- One row per tool that has activity: when it was last used.

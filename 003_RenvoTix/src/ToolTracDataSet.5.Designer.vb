@@ -420,20 +420,16 @@ Partial Public Class ToolTracDataSet
             MyBase.Columns.Add(Me.columnSerialNumber)
             Me.columnDescription = New Global.System.Data.DataColumn("Description", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnDescription)
-            Me.columnToolID.AllowDBNull = false
             Me.columnToolID.MaxLength = 50
             Me.columnEmployeeID.MaxLength = 50
             Me.columnFirstName.MaxLength = 50
             Me.columnLastName.MaxLength = 50
-            Me.columnActionCode.AllowDBNull = false
             Me.columnActionCode.MaxLength = 1
             Me.columnWorkGroup.MaxLength = 50
             Me.columnExpr1.MaxLength = 50
-            Me.columnStationID.AllowDBNull = false
             Me.columnStationID.MaxLength = 50
             Me.columnZone.AllowDBNull = false
             Me.columnZone.MaxLength = 50
-            Me.columnTagID.AllowDBNull = false
             Me.columnTagID.MaxLength = 50
             Me.columnRemarks.MaxLength = 250
             Me.columnSerialNumber.MaxLength = 50
