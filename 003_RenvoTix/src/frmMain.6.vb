@@ -13,34 +13,6 @@ Partial Public Class frmMain
 
     Dim flashCycle As Integer
     Dim arrayColor As Color()
-    Public HasChanges As Boolean
-    Public HasChangesIdx As Integer
-
-    Friend WithEvents tsslReaderStatus As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents lblTagID As System.Windows.Forms.Label
-    Friend WithEvents tmrScanFlasher As System.Windows.Forms.Timer
-    Friend WithEvents btnCheckInTools As System.Windows.Forms.Button
-    Friend WithEvents btnCheckOutTools As System.Windows.Forms.Button
-    Friend WithEvents pnlCheckInOut As System.Windows.Forms.Panel
-    Friend WithEvents lblPictureTotal As System.Windows.Forms.Label
-    Friend WithEvents txtRemarks As System.Windows.Forms.TextBox
-    Friend WithEvents lvCheckInOut As System.Windows.Forms.ListView
-    Friend WithEvents picTool As System.Windows.Forms.PictureBox
-    Friend WithEvents txtQuantityCheckedIn As System.Windows.Forms.TextBox
-    Friend WithEvents chkLanyard As System.Windows.Forms.CheckBox
-    Friend WithEvents chkInspected As System.Windows.Forms.CheckBox
-    Friend WithEvents rbDispo2 As System.Windows.Forms.RadioButton
-    Friend WithEvents rbDispo1 As System.Windows.Forms.RadioButton
-    Friend WithEvents tsslMessage As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents txtToolID As System.Windows.Forms.TextBox
-    Friend WithEvents txtDescription As System.Windows.Forms.TextBox
-    Friend WithEvents txtSerialNumber As System.Windows.Forms.TextBox
-    Friend WithEvents picUserPhoto As System.Windows.Forms.PictureBox
-    Friend WithEvents dtpLastCalDate As System.Windows.Forms.DateTimePicker
-    Friend WithEvents dtpCalDueDate As System.Windows.Forms.DateTimePicker
-    Friend WithEvents lblItemCount As System.Windows.Forms.Label
-    Friend WithEvents lvPCMediaFiles As System.Windows.Forms.ListView
-    Friend WithEvents chkContaminated As System.Windows.Forms.CheckBox
 
     Sub UpdateItemCount()
 #If ATSGLIVE = 1 Then

@@ -19,49 +19,6 @@ Partial Public Class frmSetup
     Private vJVQ2c4ZNa As String
     Private TGuQCQIOBw As String
 
-    Friend WithEvents fbd As System.Windows.Forms.FolderBrowserDialog
-    Friend WithEvents txtToolFileLocation As System.Windows.Forms.TextBox
-    Friend WithEvents txtPassword As System.Windows.Forms.TextBox
-    Friend WithEvents txtUserID As System.Windows.Forms.TextBox
-    Friend WithEvents txtDatabaseName As System.Windows.Forms.TextBox
-    Friend WithEvents txtServerName As System.Windows.Forms.TextBox
-    Friend WithEvents btnSQLTest As System.Windows.Forms.Button
-    Friend WithEvents txtPCMediaStoragePath As System.Windows.Forms.TextBox
-    Friend WithEvents ofd As System.Windows.Forms.OpenFileDialog
-    Friend WithEvents nudPower As System.Windows.Forms.NumericUpDown
-    Friend WithEvents txtRG900SN As System.Windows.Forms.TextBox
-    Friend WithEvents chkAntenna4 As CheckBox
-    Friend WithEvents cmbAnt4Sens As ComboBox
-    Friend WithEvents cmbTx4Power As ComboBox
-    Friend WithEvents chkAntenna3 As CheckBox
-    Friend WithEvents cmbAnt3SEns As ComboBox
-    Friend WithEvents cmbTx3Power As ComboBox
-    Friend WithEvents cmbAnt2Sens As ComboBox
-    Friend WithEvents cmbTx2Power As ComboBox
-    Friend WithEvents chkAntenna2 As CheckBox
-    Friend WithEvents cmbAnt1Sens As ComboBox
-    Friend WithEvents cmbTx1Power As ComboBox
-    Friend WithEvents chkAntenna1 As CheckBox
-    Friend WithEvents txtSetupIPAddress As TextBox
-    Friend WithEvents optImpinj As RadioButton
-    Friend WithEvents optRG900 As RadioButton
-    Friend WithEvents txtlogoFile As TextBox
-    Friend WithEvents chkEnableEmailNotifications As CheckBox
-    Friend WithEvents txtSubject As TextBox
-    Friend WithEvents lblSubject As Label
-    Friend WithEvents txtToAddress As TextBox
-    Friend WithEvents lblToAddress As Label
-    Friend WithEvents txtFromAddress As TextBox
-    Friend WithEvents lblFromAdrs As Label
-    Friend WithEvents txtSMTPServerName As TextBox
-    Friend WithEvents lblSMTPServerName As Label
-    Friend WithEvents lblEmailPW As Label
-    Friend WithEvents txtServerUser As TextBox
-    Friend WithEvents lblEmailUser As Label
-    Friend WithEvents txtServerPW As TextBox
-    Friend WithEvents lblValidLicense As Label
-    Friend WithEvents txtLicenseKey As TextBox
-
 #Region "Form Helper Subs"
 
     ''' <summary>
