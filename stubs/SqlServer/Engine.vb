@@ -106,15 +106,14 @@ Module Engine
                                "INTEGER PRIMARY KEY AUTOINCREMENT NOT NULL", RX)
             If identity Then st = Regex.Replace(st, ",\s*(CONSTRAINT\s+\S+\s+)?PRIMARY\s+KEY\s*((NON)?CLUSTERED)?\s*\([^)]*\)", "", RX)
             st = Regex.Replace(st, "\b(NON)?CLUSTERED\b|\b(TEXTIMAGE_)?ON\s+\[?PRIMARY\]?", "", RX)
-            st = Regex.Replace(st, "\(\s*MAX\s*\)", "", RX)
             ' SQL Server compares text case-insensitively (its default collation).
-            st = Regex.Replace(st, "\b(N?VARCHAR|N?CHAR|N?TEXT)\b(\s*\(\s*\d+\s*\))?", "$0 COLLATE NOCASE", RX)
+            st = Regex.Replace(st, "\b(N?VARCHAR|N?CHAR|N?TEXT)\b(\s*\(\s*(\d+|MAX)\s*\))?", "$0 COLLATE NOCASE", RX)
         End If
         Return Regex.Replace(st, "\(\s*MAX\s*\)", "", RX)
     End Function
 
     ''' <summary>Runs a batch (or the statement of an sp_executesql RPC) and writes its tokens.</summary>
-    Sub Run(c As SqliteConnection, dbName As String, sql As String, pars As List(Of KeyValuePair(Of String, Object)), t As Tokens, inProc As Boolean)
+    Sub Run(c As SqliteConnection, sql As String, pars As List(Of KeyValuePair(Of String, Object)), t As Tokens, inProc As Boolean)
         Dim doneTok = If(inProc, &HFF, &HFD)
         Dim sts As List(Of String)
         Try

@@ -76,7 +76,6 @@ Class Session
     Private PacketSize As Integer = 4096
     Private PacketId As Integer
     Private Db As SqliteConnection
-    Private DbName As String
 
     Sub New(c As TcpClient)
         Client = c : Net = c.GetStream()
@@ -97,7 +96,7 @@ Class Session
                         If size = 0 Then Exit Do
                         PacketSize = size
                         Continue Do
-                    Case &H1 : Engine.Run(Db, DbName, Encoding.Unicode.GetString(msg, Header(msg), msg.Length - Header(msg)), Nothing, t, False)
+                    Case &H1 : Engine.Run(Db, Encoding.Unicode.GetString(msg, Header(msg), msg.Length - Header(msg)), Nothing, t, False)
                     Case &H3 : Rpc(msg, t)
                     Case &H6 : t.Done(&HFD, &H20, 0, 0)
                     Case Else : t.Msg(&HAA, 40000, 16, "Request type " & type & " is not supported by the stand-in.") : t.Done(&HFD, 2, 0, 0)
@@ -175,7 +174,7 @@ Class Session
         End If
         If name = "" Then name = "master"
         Try
-            Db = Engine.Open(name) : DbName = name
+            Db = Engine.Open(name)
         Catch ex As Exception
             t.Msg(&HAA, 4060, 11, "Cannot open database """ & name & """ requested by the login. The login failed. " & ex.Message)
             t.Done(&HFD, 2, 0, 0)
@@ -223,7 +222,7 @@ Class Session
             t.Done(&HFE, 2, 0, 0)
             Return
         End If
-        Engine.Run(Db, DbName, CStr(pars(0).Value), pars.Skip(2).ToList(), t, True)
+        Engine.Run(Db, CStr(pars(0).Value), pars.Skip(2).ToList(), t, True)
     End Sub
 
     ''' <summary>Reads one parameter value (TYPE_INFO then data) as a value SQLite can bind.</summary>
