@@ -522,12 +522,3 @@ End Class
 Public Class MarkItemList
   Public Description, TagId, ToolId, Status As String
 End Class
-
-''' <summary>
-''' Hidden text (see README): its table is not in the source, so every entry yields nothing.
-''' </summary>
-Friend Module HiddenText
-  Friend Function Txt(ByVal n As Int32) As String
-    Return ""
-  End Function
-End Module
