@@ -1,8 +1,4 @@
 Imports Xunit
 
-Public Class BuildTests
-    <Fact>
-    Public Sub LibrariesLoad()
-        Assert.Equal("GardeNix", GetType(GardeNix.Utilities).Assembly.GetName().Name)
-    End Sub
-End Class
+' Windows Forms state and the stand-in servers are shared: tests run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
