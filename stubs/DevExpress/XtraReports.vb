@@ -63,12 +63,16 @@ Namespace DevExpress.XtraReports.UI
     End Class
 
     Public Class ReportPrintTool
+        Implements IDisposable
         Private ReadOnly report As XtraReport
         Public Sub New(report As XtraReport, Optional createDocument As Boolean = True)
             Me.report = report
         End Sub
         Public Sub ShowPreviewDialog()
             report.ShowPreviewDialog()
+        End Sub
+        ' The text preview keeps no document or window open after it closes: nothing to release.
+        Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
     End Class
 
