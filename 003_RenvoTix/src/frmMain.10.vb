@@ -209,8 +209,9 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub CalDueToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles CalDueToolStripMenuItem.Click
-        ' Unlike most handlers here, this one builds the report only when the check returns True.
         If LcYeWPiZ2baoVtBOCs.KrjHbdQwTlOsCM1MlR.sR3lLffFly(432) Then
+            Exit Sub
+        End If
             Try
                 Dim rpt As New RenvoTix.rptCalDue
                 Dim bd As DateTime
@@ -232,7 +233,6 @@ Partial Public Class frmMain
             Catch ex As Exception
                 AppLogger.LogMsg(LogLevel.Error, LcYeWPiZ2baoVtBOCs.KrjHbdQwTlOsCM1MlR.NTylDkLC3M(64844), Me.Name, LcYeWPiZ2baoVtBOCs.KrjHbdQwTlOsCM1MlR.NTylDkLC3M(65796), ex.ToString)
             End Try
-        End If
     End Sub
 
     Private Sub LongTermStorageItemsToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles LongTermStorageItemsToolStripMenuItem.Click
@@ -284,6 +284,8 @@ Partial Public Class frmMain
 
     Private Sub TimeInZoneByEmployeeToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles TimeInZoneByEmployeeToolStripMenuItem.Click
         If LcYeWPiZ2baoVtBOCs.KrjHbdQwTlOsCM1MlR.sR3lLffFly(440) Then
+            Exit Sub
+        End If
             Try
                 'Validate the current zone has been selected
                 If CurrentZone = "" Then
@@ -331,7 +333,6 @@ Partial Public Class frmMain
             Catch ex As Exception
                 AppLogger.LogMsg(LogLevel.Error, LcYeWPiZ2baoVtBOCs.KrjHbdQwTlOsCM1MlR.NTylDkLC3M(64844), Me.Name, LcYeWPiZ2baoVtBOCs.KrjHbdQwTlOsCM1MlR.NTylDkLC3M(66218), ex.ToString)
             End Try
-        End If
     End Sub
 
     Private Sub TimeInZoneByWorkGroupToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles TimeInZoneByWorkGroupToolStripMenuItem.Click
