@@ -61,7 +61,7 @@ Partial Class rptItemsLeftInZone
         '
         'XrLabel21
         '
-        Me.XrLabel21.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "tbl_Zones.Zone")})
+        Me.XrLabel21.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "tblToolsLeftInZone.Zone")})
         Me.XrLabel21.LocationFloat = New DevExpress.Utils.PointFloat(812.5!, 0.0!)
         Me.XrLabel21.Name = "XrLabel21"
         Me.XrLabel21.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -86,7 +86,7 @@ Partial Class rptItemsLeftInZone
         '
         'XrLabel18
         '
-        Me.XrLabel18.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "tbl_Zones.Item")})
+        Me.XrLabel18.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "tblToolsLeftInZone.Description")})
         Me.XrLabel18.LocationFloat = New DevExpress.Utils.PointFloat(460.4167!, 0.0!)
         Me.XrLabel18.Name = "XrLabel18"
         Me.XrLabel18.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -95,7 +95,7 @@ Partial Class rptItemsLeftInZone
         '
         'XrLabel17
         '
-        Me.XrLabel17.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "tbl_Zones.Phase")})
+        Me.XrLabel17.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "tblToolsLeftInZone.ActionCode")})
         Me.XrLabel17.LocationFloat = New DevExpress.Utils.PointFloat(308.3334!, 0.0!)
         Me.XrLabel17.Name = "XrLabel17"
         Me.XrLabel17.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -104,7 +104,7 @@ Partial Class rptItemsLeftInZone
         '
         'XrLabel16
         '
-        Me.XrLabel16.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "tbl_Zones.OrderNumber")})
+        Me.XrLabel16.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "tblToolsLeftInZone.WorkGroup")})
         Me.XrLabel16.LocationFloat = New DevExpress.Utils.PointFloat(177.0833!, 0.0!)
         Me.XrLabel16.Name = "XrLabel16"
         Me.XrLabel16.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -113,7 +113,7 @@ Partial Class rptItemsLeftInZone
         '
         'XrLabel15
         '
-        Me.XrLabel15.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "tbl_Zones.Location")})
+        Me.XrLabel15.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "tblToolsLeftInZone.StationID")})
         Me.XrLabel15.LocationFloat = New DevExpress.Utils.PointFloat(0.4583359!, 0.0!)
         Me.XrLabel15.Name = "XrLabel15"
         Me.XrLabel15.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -263,7 +263,7 @@ Partial Class rptItemsLeftInZone
         '
         'XrLabel3
         '
-        Me.XrLabel3.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "tbl_Zones.Zone")})
+        Me.XrLabel3.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "tblToolsLeftInZone.Zone")})
         Me.XrLabel3.LocationFloat = New DevExpress.Utils.PointFloat(54.625!, 40.70835!)
         Me.XrLabel3.Name = "XrLabel3"
         Me.XrLabel3.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -321,7 +321,7 @@ Partial Class rptItemsLeftInZone
         '
         Me.Bands.AddRange(New DevExpress.XtraReports.UI.Band() {Me.Detail, Me.TopMargin, Me.BottomMargin, Me.PageHeader})
         Me.CalculatedFields.AddRange(New DevExpress.XtraReports.UI.CalculatedField() {Me.CurrentDate})
-        Me.DataMember = "tbl_Zones"
+        Me.DataMember = "tblToolsLeftInZone"
         Me.DataSource = Me.ToolTracPriteMexDataSet1
         Me.Landscape = True
         Me.Margins = New System.Drawing.Printing.Margins(60, 60, 60, 60)

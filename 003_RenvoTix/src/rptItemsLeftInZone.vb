@@ -1,6 +1,6 @@
 Imports DevExpress.XtraReports.UI
 ''' <summary>
-''' Landscape report with one detail row per tbl_Zones record, laid out in the designer file.
+''' Landscape report with one detail row per tblToolsLeftInZone record, laid out in the designer file.
 ''' </summary>
 Public Class rptItemsLeftInZone
 

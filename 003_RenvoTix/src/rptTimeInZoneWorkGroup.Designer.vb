@@ -53,7 +53,7 @@ Partial Class rptTimeInZoneWorkGroup
         '
         'XrLabel11
         '
-        Me.XrLabel11.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "HHMM")})
+        Me.XrLabel11.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "TotalMinutes")})
         Me.XrLabel11.LocationFloat = New DevExpress.Utils.PointFloat(531.25!, 0.0!)
         Me.XrLabel11.Name = "XrLabel11"
         Me.XrLabel11.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -64,7 +64,7 @@ Partial Class rptTimeInZoneWorkGroup
         '
         'XrLabel5
         '
-        Me.XrLabel5.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "Badge_Number")})
+        Me.XrLabel5.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "Zone")})
         Me.XrLabel5.LocationFloat = New DevExpress.Utils.PointFloat(323.9583!, 0.0!)
         Me.XrLabel5.Name = "XrLabel5"
         Me.XrLabel5.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -73,7 +73,7 @@ Partial Class rptTimeInZoneWorkGroup
         '
         'XrLabel4
         '
-        Me.XrLabel4.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "Person_Name")})
+        Me.XrLabel4.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "WorkGroup")})
         Me.XrLabel4.LocationFloat = New DevExpress.Utils.PointFloat(151.0417!, 0.0!)
         Me.XrLabel4.Name = "XrLabel4"
         Me.XrLabel4.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -108,7 +108,7 @@ Partial Class rptTimeInZoneWorkGroup
         Me.XrLabel14.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
         Me.XrLabel14.SizeF = New System.Drawing.SizeF(85.41666!, 23.0!)
         Me.XrLabel14.StylePriority.UseForeColor = False
-        Me.XrLabel14.Text = "Name"
+        Me.XrLabel14.Text = "Work Group"
         '
         'XrLabel2
         '
@@ -118,7 +118,7 @@ Partial Class rptTimeInZoneWorkGroup
         Me.XrLabel2.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
         Me.XrLabel2.SizeF = New System.Drawing.SizeF(85.41666!, 23.0!)
         Me.XrLabel2.StylePriority.UseForeColor = False
-        Me.XrLabel2.Text = "Badge #"
+        Me.XrLabel2.Text = "Zone"
         '
         'XrLabel3
         '
@@ -245,7 +245,7 @@ Partial Class rptTimeInZoneWorkGroup
         '
         Me.Bands.AddRange(New DevExpress.XtraReports.UI.Band() {Me.Detail, Me.TopMargin, Me.BottomMargin, Me.PageHeader})
         Me.CalculatedFields.AddRange(New DevExpress.XtraReports.UI.CalculatedField() {Me.cfHours, Me.cfMinutes, Me.cfHHMM})
-        Me.DataMember = "ToolTracQry_TimeInZone"
+        Me.DataMember = "UserTimeInZone"
         Me.DataSource = Me.ToolTracPriteMexDataSet1
         Me.Landscape = True
         Me.Margins = New System.Drawing.Printing.Margins(60, 60, 60, 60)
