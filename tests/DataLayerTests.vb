@@ -174,7 +174,7 @@ Public Class DataLayerTests
         Assert.Contains(ds.Tools, Function(r) r.Item("ToolID").ToString = "T-600")
 
         Dim left = Db.ToolsLeftInZone("Bay 6", Today, Today.AddDays(1))
-        Assert.Contains(left, Function(r) r.Item("ToolNumber").ToString = "T-600")
+        Assert.Contains(left, Function(r) r.ToolID = "T-600")
 
         Dim msg As String = ""
         Assert.True(Db.GetControlLogData("Bay 6", "WG-1", Today, Now.AddMinutes(1), ds, msg))

@@ -173,20 +173,19 @@ FROM [dbo].[tblTools] t
 LEFT JOIN [dbo].[tblToolStatus] s ON s.[StatusName] = t.[ToolStatus] OR CAST(s.[StatusCode] AS NVARCHAR(10)) = t.[ToolStatus]
 LEFT JOIN [dbo].[tblCatID] c ON c.[ID] = (SELECT MAX(c2.[ID]) FROM [dbo].[tblCatID] c2 WHERE c2.[UTCNumber] = t.[ToolID])
 GO
--- Tools still checked in to a zone, in the columns taToolsLeftInZone selects.
+-- Tools still checked in to a zone, each with its last activity, under the names taToolsLeftInZone
+-- selects; its column mappings take them, in order, into the DataSet's ToolID, LastName, Description,
+-- StationID, Zone, SerialNumber, WorkGroup, ActionCode, Disposition, FirstName, Remarks, EmployeeID,
+-- DateIn, TagID, DateOut and Expr1.
 CREATE VIEW [dbo].[tblToolsLeftInZone] AS
-SELECT t.[ToolID] AS [ToolNumber], t.[Description] AS [Name], t.[Description], t.[CurrentZone] AS [Location], t.[CurrentZone] AS [Zone],
-       t.[SerialNumber] AS [Serial_Number], t.[CurrentWorkGroup] AS [Project], CAST(NULL AS NVARCHAR(50)) AS [Position],
-       CAST(NULL AS FLOAT) AS [Cost], CAST(NULL AS FLOAT) AS [x_Coordinate], CAST(NULL AS FLOAT) AS [y_Coordinate],
-       t.[inspected] AS [Inventory_Taken], t.[LastSeenDateTime] AS [Date_Of_Inventory], t.[TagID] AS [Machine_Serial_Number],
-       CAST(NULL AS FLOAT) AS [Unit_Price], 0 AS [Deprecated], t.[LastSeenDateTime] AS [article_gps_logged_date]
+SELECT t.[ToolID] AS [ToolNumber], u.[LastName] AS [Name], t.[Description], u.[StationID] AS [Location], t.[CurrentZone] AS [Zone],
+       t.[SerialNumber] AS [Serial_Number], t.[CurrentWorkGroup] AS [Project], u.[ActionCode] AS [Position],
+       u.[Disposition] AS [Cost], u.[FirstName] AS [x_Coordinate], u.[Remarks] AS [y_Coordinate], u.[EmployeeID] AS [Inventory_Taken],
+       u.[TimeIn] AS [Date_Of_Inventory], t.[TagID] AS [Machine_Serial_Number], u.[TimeOut] AS [Unit_Price], u.[ToolID] AS [Deprecated],
+       u.[Timestamp] AS [article_gps_logged_date]
 FROM [dbo].[tblTools] t JOIN [dbo].[tblToolStatus] s ON s.[StatusName] = t.[ToolStatus] OR CAST(s.[StatusCode] AS NVARCHAR(10)) = t.[ToolStatus]
+LEFT JOIN [dbo].[tblToolsUsage] u ON u.[ID] = (SELECT MAX(u2.[ID]) FROM [dbo].[tblToolsUsage] u2 WHERE u2.[ToolID] = t.[ToolID])
 WHERE s.[StatusCode] = 512
-GO
--- The same tools as the Items Left In Zone report lays them out.
-CREATE VIEW [dbo].[tbl_Zones] AS
-SELECT l.[Zone], l.[Name] AS [Item], N'CHECKED IN' AS [Phase], l.[Project] AS [OrderNumber], l.[Location], l.[ToolNumber] AS [ToolID]
-FROM [dbo].[tblToolsLeftInZone] l
 GO
 CREATE VIEW [dbo].[UserActivity] AS
 SELECT [ID], [UserName], [UserID], [ActionCode], [TimeStamp], [Zone], [WorkGroup] FROM [dbo].[tblUserActivity]
@@ -198,13 +197,6 @@ FROM (SELECT i.[UserName], i.[UserID], i.[TimeStamp] AS [TimeIn], i.[WorkGroup],
              (SELECT MIN(o.[TimeStamp]) FROM [dbo].[tblUserActivity] o
               WHERE o.[UserID] = i.[UserID] AND o.[ActionCode] = N'OUT' AND o.[TimeStamp] > i.[TimeStamp]) AS [TimeOut]
       FROM [dbo].[tblUserActivity] i WHERE i.[ActionCode] = N'IN') x
-GO
--- Time in zone per employee, zone and work group, as hours and minutes (HH:MM).
-CREATE VIEW [dbo].[ToolTracQry_TimeInZone] AS
-SELECT z.[UserID] AS [Badge_Number], z.[UserName] AS [Person_Name], z.[Zone], z.[WorkGroup], SUM(z.[TotalMinutes]) AS [TotalMinutes],
-       CONCAT(RIGHT(CONCAT(N'00', SUM(z.[TotalMinutes]) / 60), 2), N':', RIGHT(CONCAT(N'00', SUM(z.[TotalMinutes]) % 60), 2)) AS [HHMM]
-FROM [dbo].[UserTimeInZone] z WHERE z.[TimeOut] IS NOT NULL
-GROUP BY z.[UserID], z.[UserName], z.[Zone], z.[WorkGroup]
 GO
 -- Tool activity per zone (Zones) and work order (work group), for the Control Log report.
 CREATE VIEW [dbo].[ControlLogList] AS

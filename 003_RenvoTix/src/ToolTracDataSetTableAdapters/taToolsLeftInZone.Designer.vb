@@ -127,22 +127,25 @@ Namespace ToolTracDataSetTableAdapters
             Dim tableMapping As Global.System.Data.Common.DataTableMapping = New Global.System.Data.Common.DataTableMapping
             tableMapping.SourceTable = "Table"
             tableMapping.DataSetTable = "tblToolsLeftInZone"
-            tableMapping.ColumnMappings.Add("ToolNumber", "ToolNumber")
-            tableMapping.ColumnMappings.Add("Name", "Name")
+            ' The select (another version's, kept as written) names none of the DataSet table's columns but
+            ' Description and Zone: each selected column goes to one column of the table, of like meaning
+            ' where there is one; view tblToolsLeftInZone (Schema.sql) serves them so.
+            tableMapping.ColumnMappings.Add("ToolNumber", "ToolID")
+            tableMapping.ColumnMappings.Add("Name", "LastName")
             tableMapping.ColumnMappings.Add("Description", "Description")
-            tableMapping.ColumnMappings.Add("Location", "Location")
-            tableMapping.ColumnMappings.Add("Cost", "Cost")
-            tableMapping.ColumnMappings.Add("Serial_Number", "Serial_Number")
-            tableMapping.ColumnMappings.Add("Project", "Project")
-            tableMapping.ColumnMappings.Add("Position", "Position")
+            tableMapping.ColumnMappings.Add("Location", "StationID")
+            tableMapping.ColumnMappings.Add("Cost", "Disposition")
+            tableMapping.ColumnMappings.Add("Serial_Number", "SerialNumber")
+            tableMapping.ColumnMappings.Add("Project", "WorkGroup")
+            tableMapping.ColumnMappings.Add("Position", "ActionCode")
             tableMapping.ColumnMappings.Add("Zone", "Zone")
-            tableMapping.ColumnMappings.Add("x_Coordinate", "x_Coordinate")
-            tableMapping.ColumnMappings.Add("y_Coordinate", "y_Coordinate")
-            tableMapping.ColumnMappings.Add("Inventory_Taken", "Inventory_Taken")
-            tableMapping.ColumnMappings.Add("Date_Of_Inventory", "Date_Of_Inventory")
-            tableMapping.ColumnMappings.Add("Machine_Serial_Number", "Machine_Serial_Number")
-            tableMapping.ColumnMappings.Add("Unit_Price", "Unit_Price")
-            tableMapping.ColumnMappings.Add("Deprecated", "Deprecated")
+            tableMapping.ColumnMappings.Add("x_Coordinate", "FirstName")
+            tableMapping.ColumnMappings.Add("y_Coordinate", "Remarks")
+            tableMapping.ColumnMappings.Add("Inventory_Taken", "EmployeeID")
+            tableMapping.ColumnMappings.Add("Date_Of_Inventory", "DateIn")
+            tableMapping.ColumnMappings.Add("Machine_Serial_Number", "TagID")
+            tableMapping.ColumnMappings.Add("Unit_Price", "DateOut")
+            tableMapping.ColumnMappings.Add("Deprecated", "Expr1")
             Me._adapter.TableMappings.Add(tableMapping)
         End Sub
         
