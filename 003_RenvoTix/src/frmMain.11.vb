@@ -23,7 +23,6 @@ Partial Public Class frmMain
 
     Private startText As String
 
-    Private crismsg As clsElectronicMail
 
     Private ToolToUpdate As ToolRecord
 
@@ -438,8 +437,8 @@ Partial Public Class frmMain
     Private Sub bwEmail_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwEmail.DoWork
         Try
             ' This runs on the BackgroundWorker thread. When e-mail is disabled in the
-            ' configuration, nothing is sent. crismsg.Msg is read at send time.
-            If App.Configuration.Email_Enabled Then crismsg.SendEmail(crismsg.Msg)
+            ' configuration, nothing is sent. ElectronicMail.Msg is read at send time.
+            If App.Configuration.Email_Enabled Then ElectronicMail.SendEmail(ElectronicMail.Msg)
         Catch ex As Exception
             RenleTro.Logger.AppLogger.LogMsg(RenleTro.Logger.LogLevel.ERROR, "Problems sending email ", ex.ToString)
         End Try

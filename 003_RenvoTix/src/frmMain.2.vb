@@ -146,9 +146,9 @@ Partial Public Class frmMain
                 ' Authentication, on port 587, is used only when both the user and the password
                 ' are non-blank; otherwise the mail object is built with the server name alone.
                 If App.Configuration.Email_ServerUser.Trim <> "" And App.Configuration.Email_ServerPW.Trim <> "" Then
-                    myElectronicMail = New clsElectronicMail(App.Configuration.Email_SMTPServerName, App.Configuration.Email_ServerUser, App.Configuration.Email_ServerPW, 587)
+                    ElectronicMail = New clsElectronicMail(App.Configuration.Email_SMTPServerName, App.Configuration.Email_ServerUser, App.Configuration.Email_ServerPW, 587)
                 Else
-                    myElectronicMail = New clsElectronicMail(App.Configuration.Email_SMTPServerName)
+                    ElectronicMail = New clsElectronicMail(App.Configuration.Email_SMTPServerName)
                 End If
             End If
 
@@ -352,7 +352,7 @@ Partial Public Class frmMain
                         ' If the database is not connected, the due time is left unchanged, so the
                         ' check is retried on every half-second tick until a connection exists.
                         If DBMgr.IsConnected Then
-                            CalibrationReport()
+                            EmailTestDailyTimer()
                             App.Configuration.LastCalibrationExpireChk = Now().AddHours(24)
                             ' Writing the config keeps the next due time across restarts, so
                             ' reopening the app does not send the report again early.

@@ -11,7 +11,6 @@ Partial Public Class frmMain
 
     Private g_AddToolWithRFID As Boolean 'Used to signal immediate Add Tool
     Private g_AddRFIDItemIDStr As String 'Used to store RFID so that we can pass it to AddTool screen
-    Private g_EmailSender As clsElectronicMail
 
     ''' <summary>
     ''' On an FENROZA zone station, a tag already listed is ignored and a tag checked in to another zone
@@ -78,12 +77,12 @@ Partial Public Class frmMain
                         ' Display on screen that this activity is a violation
 
                         If App.Configuration.Email_Enabled Then
-                            g_EmailSender.ToAddr = App.Configuration.Email_ToAddress
-                            g_EmailSender.FromAddr = App.Configuration.Email_FromAddress
-                            g_EmailSender.Subject = App.Configuration.Email_Subject
+                            ElectronicMail.ToAddr = App.Configuration.Email_ToAddress
+                            ElectronicMail.FromAddr = App.Configuration.Email_FromAddress
+                            ElectronicMail.Subject = App.Configuration.Email_Subject
                             ' Fields are joined with no separator in this order: zone, tool ID,
                             ' description, due date, user.
-                            g_EmailSender.Msg = "" & Globals.CurrentZone & "" & MyToolRecord.ToolId & "" & MyToolRecord.Description & "" & MyToolRecord.CalDueDate.ToShortDateString & "" & Globals.CurrentUserCheckingInOut.Name & ""
+                            ElectronicMail.Msg = "" & Globals.CurrentZone & "" & MyToolRecord.ToolId & "" & MyToolRecord.Description & "" & MyToolRecord.CalDueDate.ToShortDateString & "" & Globals.CurrentUserCheckingInOut.Name & ""
                             ' RunWorkerAsync raises InvalidOperationException while bwEmail is
                             ' still busy. The Catch then logs it, and the violation record and
                             ' message below are not reached.
