@@ -14,7 +14,8 @@ Public Class Devices
 
     Private PD_Folder As String = String.Empty
     Private DT_Folder As String = String.Empty
-    Private FileName As String = String.Empty
+    ' Set by the caller before the file calls below, which all name this file.
+    Public FileName As String = String.Empty
     Private DeviceName As String = String.Empty
 
 
@@ -133,7 +134,23 @@ Public Class Devices
         Return True
     End Function
 
+    ''' <summary>
+    ''' Reads PD_Folder\FileName from the device into Img (the file's bytes), finding and
+    ''' connecting the device as DeviceFileExists does.
+    ''' </summary>
     Public Function GetFile(ByRef Img As Object, ByRef msg As String) As Boolean
+        Try
+            If DeviceFileExists(msg) = False Then Return False
+            Using ms As New MemoryStream()
+                dev.DownloadFile(Path.Combine(PD_Folder, Me.FileName), ms)
+                Img = ms.ToArray()
+            End Using
+            msg = "File read from device."
+            Return True
+        Catch ex As Exception
+            msg = "Error reading file from device."
+            Return False
+        End Try
     End Function
 
     Public Function DeviceFileExists(ByRef msg As String) As Boolean

@@ -132,7 +132,9 @@ Public Class clsElectronicMail
     End Sub
 
     Public Sub New(pServer As String)
-        SMTP_Client = New SmtpClient(pServer)
+        ' A server name given as "host:port" also sets the port; a bare host uses port 25.
+        SMTP_Client = New SmtpClient(pServer.Split(":"c)(0))
+        If pServer.Contains(":") Then SMTP_Client.Port = CInt(pServer.Split(":"c)(1))
     End Sub
 
     ''' <summary>
