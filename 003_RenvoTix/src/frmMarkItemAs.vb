@@ -105,15 +105,15 @@ Public Class frmMarkItemAs
     Private Sub lvAssets_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles lvAssets.ColumnClick
         If (e.Column = lvwColumnSorter.SortColumn) Then
             ' Reverse the current sort direction for this column.
-            If (lvwColumnSorter.Order = Windows.Forms.SortOrder.Ascending) Then
-                lvwColumnSorter.Order = Windows.Forms.SortOrder.Descending
+            If (lvwColumnSorter.Order = System.Windows.Forms.SortOrder.Ascending) Then
+                lvwColumnSorter.Order = System.Windows.Forms.SortOrder.Descending
             Else
-                lvwColumnSorter.Order = Windows.Forms.SortOrder.Ascending
+                lvwColumnSorter.Order = System.Windows.Forms.SortOrder.Ascending
             End If
         Else
             ' Set the column number that is to be sorted; default to ascending.
             lvwColumnSorter.SortColumn = e.Column
-            lvwColumnSorter.Order = Windows.Forms.SortOrder.Ascending
+            lvwColumnSorter.Order = System.Windows.Forms.SortOrder.Ascending
         End If
 
         ' Perform the sort with these new sort options.

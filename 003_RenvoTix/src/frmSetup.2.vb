@@ -2,12 +2,12 @@ Imports RenleTro.Windows.Forms
 Partial Public Class frmSetup
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmSetup_Load(sender As Object, e As EventArgs)
-        ' oDb must be created before LoadSettings runs, because LoadSettings builds the connection
+    Private Sub frmSetup_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' DRwQSXsPS2 must be created before LoadSettings runs, because LoadSettings builds the connection
         ' string with it.
         Try
             'initalize db object
-            oDb = New DBControl
+            DRwQSXsPS2 = New DBControl
 
             tpReadersUHF.Text = MultiLanguage.Translate(LanguageSection.SetupFormUHFReaderTabCaption)
 
@@ -71,7 +71,7 @@ Partial Public Class frmSetup
                 txtToolFileName.Text = App.Configuration.ToolFileName
 
                 'sql connection
-                strConnectionString = oDb.CreateConnectionString(txtServerName.Text, txtDatabaseName.Text, txtUserID.Text, txtPassword.Text)
+                GFmQdcnPSb = DRwQSXsPS2.CreateConnectionString(txtServerName.Text, txtDatabaseName.Text, txtUserID.Text, txtPassword.Text)
 
                 chkUseWorkPackages.Checked = App.Configuration.UseWorkPackage
 
@@ -131,7 +131,7 @@ Partial Public Class frmSetup
                 txtServerPW.Text = App.Configuration.Email_ServerPW.Trim
 
                 'enable -- disable email notification controls
-                EnableDisableEmail()
+                UpdateEmailSettingsStatus()
 
 
             Catch ex As Exception
@@ -153,7 +153,7 @@ Partial Public Class frmSetup
         If (EnableTranslations = True) Then
             Try
                 'determine which reader the user has
-                strReaderType = App.Configuration.ReaderType.ToUpper
+                TGuQCQIOBw = App.Configuration.ReaderType.ToUpper
 
                 'set the gui
                 SetReaderGUI()
@@ -165,7 +165,7 @@ Partial Public Class frmSetup
                 'power
                 'load values into power cbo
                 nudPower.Value = CType(App.Configuration.Antenna1Power, Decimal)
-                ' The RG900 and Impinj fields are both filled whatever strReaderType is, so
+                ' The RG900 and Impinj fields are both filled whatever TGuQCQIOBw is, so
                 ' switching reader type on screen shows the stored values.
                 cboComPort.Text = App.Configuration.ComPort
 
@@ -256,7 +256,7 @@ Partial Public Class frmSetup
     Private Sub SetReaderGUI()
 
         'show rg900 settings
-        If strReaderType = "RG900" Then
+        If TGuQCQIOBw = "RG900" Then
             'set the rb
             optRG900.Checked = True
             gbRG900.Visible = True
@@ -395,7 +395,7 @@ Partial Public Class frmSetup
                     .DBPassWord = txtPassword.Text
                     ' The saved connection string is rebuilt from the text boxes, so it always
                     ' matches the four DB fields saved above.
-                    .SQLConnectionString = oDb.CreateConnectionString(txtServerName.Text, txtDatabaseName.Text, txtUserID.Text, txtPassword.Text)
+                    .SQLConnectionString = DRwQSXsPS2.CreateConnectionString(txtServerName.Text, txtDatabaseName.Text, txtUserID.Text, txtPassword.Text)
 
                     'work
                     .UseWorkPackage = chkUseWorkPackages.Checked
@@ -455,7 +455,7 @@ Partial Public Class frmSetup
                 End With
 
                 'enable -- disable email notification controls
-                EnableDisableEmail()
+                UpdateEmailSettingsStatus()
 
                 'license activation key
                 App.Configuration.ActivationKey = txtActivationCode.Text
@@ -486,7 +486,7 @@ Partial Public Class frmSetup
     ''' <param name="q"></param>
     ''' <remarks></remarks>
     Private Sub EmailRadioButtonChanged(e As Object, q As EventArgs) Handles chkEnableEmailNotifications.CheckedChanged
-        EnableDisableEmail()
+        UpdateEmailSettingsStatus()
     End Sub
 
     ''' <summary>
@@ -501,7 +501,7 @@ Partial Public Class frmSetup
         Cursor = Cursors.WaitCursor
         btnSendTestEmail.Enabled = False
         'send the test email
-        SendTestMail()
+        VerifyOverriddenFields()
         btnSendTestEmail.Enabled = True
         Cursor = Cursors.Default
     End Sub

@@ -202,10 +202,10 @@ Partial Public Class frmSetup
 #Region "Form Event Handlers"
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Try
-            ' Settings are stored and the dialog closes only when oAyHGwjEfI returns True;
+            ' Settings are stored and the dialog closes only when ValidateEntries returns True;
             ' otherwise the entered values stay open for editing.
-            If oAyHGwjEfI() Then
-                eg4Ha3wVpD()
+            If ValidateEntries() Then
+                SaveToIniFile()
 
                 ' Setting DialogResult before Close makes ShowDialog return OK to the caller.
                 DialogResult = System.Windows.Forms.DialogResult.OK
@@ -353,7 +353,7 @@ Partial Public Class frmSetup
 
     ''' <summary>
     ''' When the selection moves between the two buttons, both handlers can fire. Each sets
-    ''' TGuQCQIOBw to the same value, but KrQHQ2NQ4W then runs twice.
+    ''' TGuQCQIOBw to the same value, but SetReaderGUI then runs twice.
     ''' </summary>
     Private Sub optRG900_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optRG900.CheckedChanged
         If optRG900.Checked Then
@@ -362,7 +362,7 @@ Partial Public Class frmSetup
             TGuQCQIOBw = "Impinj"
         End If
 
-        KrQHQ2NQ4W()
+        SetReaderGUI()
     End Sub
 
     Private Sub optImpinj_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optImpinj.CheckedChanged
@@ -372,7 +372,7 @@ Partial Public Class frmSetup
             TGuQCQIOBw = "RG900"
         End If
 
-        KrQHQ2NQ4W()
+        SetReaderGUI()
 
     End Sub
 

@@ -58,7 +58,7 @@ Partial Public Class frmSetup
     ''' <summary>
     ''' Starts as an empty string, while configPath and sectionname start as Nothing.
     ''' </summary>
-    Dim logLevel As String = ""
+    Dim strLogLevel As String = ""
 
     ''' <summary>
     ''' A public field with no setter logic, so a caller can set it on the instance directly. It is
