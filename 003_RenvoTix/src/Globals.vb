@@ -60,6 +60,18 @@ Public Module Globals
     ''' tblToolsUsage.ActionCode of a tool checked in, checked out or changed: one character, as
     ''' InsertActivityRecord writes it.
     ''' </summary>
+    ''' <summary>
+    ''' Work groups with a fixed role: the tool crib's own group, the group a crib hands tools out
+    ''' to (the tab a crib adds) and the backshop, which checks in no tools.
+    ''' </summary>
+    Public Const CRIBNAME As String = "TOOLCRIB"
+    Public Const DEFAULT_WORKGROUP As String = "UNLIMITED"
+    Public Const BACKSHOPNAME As String = "BACKSHOP"
+    ''' <summary>
+    ''' Tag prefix of items entered without an RFID tag: their tag is the ID MakeToolID builds.
+    ''' </summary>
+    Public Const SPECIALITEM_BADGES As String = "FMENOID-"
+
     Public Const CHAR_ACTION_CODE_IN As Char = "I"c
     Public Const CHAR_ACTION_CODE_OUT As Char = "O"c
     Public Const CHAR_ACTION_CODE_UPDATE As Char = "U"c
