@@ -278,10 +278,12 @@ Partial Public Class frmMain
 
             End If
 
+            MarkLostDamagedItem = MarkAsTool
+
             'bring the form to the focus
             MarkAsTool.ShowDialog()
 
-            Me.UpdatelstTemplate(Globals.CurrentWorkGroup)
+            Me.LoadListViewForTabPage(Globals.CurrentWorkGroup)
 
             ' The pending tool is cleared so that a later open without a tool does not show this
             ' one again.
@@ -332,7 +334,7 @@ Partial Public Class frmMain
             If Globals.CurrentState = Globals.AppState.InitializeTags AndAlso Globals.DBMgr.ToolExists(txtToolID.Text.Trim) Then
 
                 tsslMessage.Text = "Cannot duplicate Tool ID"
-                CreateToolTip("Duplicate ID", "Cannot duplicate Tool ID", ToolTipIcon.Error)
+                ShowInfo("Duplicate ID", "Cannot duplicate Tool ID", ToolTipIcon.Error)
                 txtToolID.Focus()
 
                 If dblClicked Then
@@ -732,10 +734,10 @@ Partial Public Class frmMain
                 ' Check-in scans and check-out scans go to different handlers. A scan in any other
                 ' state is ignored.
                 If Globals.CurrentState = Globals.AppState.CheckIn Then
-                    ItemScannedCheckInOut(ToolRec)
+                    ProcessCheckedInTagInSharedZone(ToolRec)
 
                 ElseIf Globals.CurrentState = Globals.AppState.CheckOut Then
-                    ItemScanned(ToolRec)
+                    ProcessCheckedOutTag(ToolRec)
 
                 End If
 

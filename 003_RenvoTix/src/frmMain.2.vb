@@ -18,6 +18,8 @@ Imports System.ServiceModel
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
     Private WithEvents WaitFor As frmWaitForBadgeTag
+    Private boolClosing As Boolean
+    Private strHardWareKey As String = ""
 
     '*****************************************************************************************
     '*  Procedure: frmMain_FormClosing (ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
@@ -26,13 +28,13 @@ Partial Public Class frmMain
     '*              - e
     '*  Returns: None (Sub)
     '*****************************************************************************************
-    Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             ' The flag makes cleanup run only once even if closing is raised again. The Finally
             ' block ends the process whether or not cleanup throws.
             If boolClosing = False Then
                 boolClosing = True
-                cleanUpOnClosing()
+                CheckinCurrentUsers()
             End If
         Catch ex As Exception
             AppLogger.LogMsg(LogLevel.LEV_ERROR, "---> Exception Caught: ", ex.ToString)
@@ -48,7 +50,7 @@ Partial Public Class frmMain
     '*              - e
     '*  Returns: None (Sub)
     '*****************************************************************************************
-    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Try
             Application.EnableVisualStyles()
@@ -87,13 +89,13 @@ Partial Public Class frmMain
             End Try
 
             ' Check the license key.
-            myIntelliLockLicense = New clsIntelliLockLicense()
+            lic = New clsIntelliLockLicense()
             ' strHardWareKey is the key passed to the licence check, and it is the key shown to
             ' the user when the check fails.
-            Dim boolActive As Boolean = myIntelliLockLicense.CheckLicense(strHardWareKey)
+            Dim boolActive As Boolean = lic.CheckLicense(strHardWareKey)
             ' If the license check failed we show the HardwareKey and close.
             If Not boolActive Then
-                myIntelliLockLicense.DisplayHardwareKey()
+                lic.DisplayHardwareKey()
                 Me.Close()
             End If
 
@@ -116,7 +118,7 @@ Partial Public Class frmMain
                 App.Configuration.SQLConnectionString = clsDBUtils.GetConnectionString
                 DBMgr = New DBControl(App.Configuration.SQLConnectionString)
             End If
-            appReports = New clsReports()
+            Reports = New clsReports()
 
             '---> start up in IDLE state
             btnCheckInTools.Enabled = False
@@ -190,7 +192,7 @@ Partial Public Class frmMain
             lblZoneValue.Text = CurrentZone
 
             'show the time 
-            setLblTime()
+            TmrCheckInOut_Tick()
             tmrClockUpdate.Interval = 500   ' 1/2 second
             tmrClockUpdate.Enabled = True
 
@@ -338,7 +340,7 @@ Partial Public Class frmMain
     Private Sub tmrClockUpdate_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrClockUpdate.Tick
         Try
             'show the time 
-            setLblTime()
+            TmrCheckInOut_Tick()
 
             ' Timed calibration expiration processing
             If CurrentState = AppState.IDLE Then    '---> don't run while other stuff is running

@@ -147,7 +147,7 @@ Partial Public Class frmMain
                 tmrLastID.Enabled = False
                 tmrLastID.Enabled = True
                 tsslMessage.Text = "DB Connection is Not Available. Please double check your connection and that this Zone is Pointing to the correct DB Server."
-                ShowBalloonTip("Database Connection Not Available", "Database Connection is Not Available. Services May Not be Available", ToolTipIcon.Error)
+                ShowInfo("Database Connection Not Available", "Database Connection is Not Available. Services May Not be Available", ToolTipIcon.Error)
                 Return
             End If
 
@@ -161,6 +161,7 @@ Partial Public Class frmMain
             mListView = lvTemplate
             mListView.Items.Clear()
             mListView.ContextMenuStrip = cmsMainRightClick
+            lvClipBoard = mListView
 
             ' An empty zone label falls back to "MAIN".
             If Globals.CurrentZone = "" Then Globals.CurrentZone = "MAIN"
@@ -429,7 +430,7 @@ Partial Public Class frmMain
 #Region "Main Form Button Events に"
 #Region "Check Out Tools Button"
     Private Sub btnCheckOutTools_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCheckOutTools.Click
-        ProcessAlertCheckout()
+        EnableTagLookUp()
     End Sub
 
 #End Region
@@ -450,7 +451,7 @@ Partial Public Class frmMain
 
                             If (lvCheckInOut.SelectedItems.Count > 0) Then
                                 lvCheckInOut.SelectedItems.Clear()
-                                RemoveItemFromLists()
+                                ClearFields()
                             End If
 
                             item.Selected = True

@@ -21,7 +21,7 @@ Partial Public Class frmMain
                 tmrLastID.Enabled = False
                 tmrLastID.Enabled = True
                 tsslMessage.Text = "NO ZONE IS SELECTED!!!"
-                ShowBallonToolTip("WARNING", tsslMessage.Text, ToolTipIcon.Info)
+                ShowInfo("WARNING", tsslMessage.Text, ToolTipIcon.Info)
                 Exit Sub
             End If
             '' PREPARE THE STATION
@@ -30,7 +30,7 @@ Partial Public Class frmMain
             ' tag, because ProcessTagID skips a tag equal to LastTagID.
             LastTagID = ""
             ' A Nothing result is treated as a badge scan time out below.
-            Globals.CurrentUserCheckingInOut = GetEmployeeByBadge(False, "")
+            Globals.CurrentUserCheckingInOut = GetEmployeeRecord(False, "")
             lvCheckInOut.Items.Clear()
             If Globals.CurrentUserCheckingInOut IsNot Nothing Then
                 lblWorkerName.Text = Globals.CurrentUserCheckingInOut.ToString
@@ -40,7 +40,7 @@ Partial Public Class frmMain
                 tmrLastID.Enabled = False
                 tmrLastID.Enabled = True
                 tsslMessage.Text = "BADGE SCAN TIME OUT"
-                ShowBallonToolTip("WARNING", "NO USER DETECTED. WAS ANY BADGE DETECTED?!", ToolTipIcon.Warning)
+                ShowInfo("WARNING", "NO USER DETECTED. WAS ANY BADGE DETECTED?!", ToolTipIcon.Warning)
                 Globals.CurrentState = Globals.AppState.IDLE
                 Exit Sub
             End If
@@ -87,7 +87,7 @@ Partial Public Class frmMain
                 itmrecs = Globals.DBMgr.GetItemsCheckedInByZoneAndWorkGroup(Globals.CRIBNAME, Globals.CurrentZone, App.Configuration.BeginDate.ToShortDateString)
             End If
 
-            LoadItemListsForCurrentWorkgroup()
+            CheckInOutPrep()
             If Globals.StationType = Globals.StationTypeEnum.RENVOTIX Then
                 If (itmrecs IsNot Nothing) Then
                     '' ADD ITEMS WHICH ARE CHECKED BY USER IN YELLOW
@@ -95,11 +95,11 @@ Partial Public Class frmMain
                         ' The owner test runs first, so the current user's items are yellow even
                         ' when their tag starts with the special badge prefix.
                         If (trec.LastUser.EmployeeId = Globals.CurrentUserCheckingInOut.EmployeeId) Then
-                            MarkToolRecordListViewItemWithColor(trec, Color.Yellow, False)
+                            AddToolToCheckInOutList(trec, Color.Yellow, False)
                         ElseIf trec.TagID.StartsWith(Globals.SPECIALITEM_BADGES) Then
-                            MarkToolRecordListViewItemWithColor(trec, Color.LightSteelBlue, False)
+                            AddToolToCheckInOutList(trec, Color.LightSteelBlue, False)
                         Else
-                            MarkToolRecordListViewItemWithColor(trec, Color.White, False)
+                            AddToolToCheckInOutList(trec, Color.White, False)
                         End If
                     Next
                 End If
@@ -112,9 +112,9 @@ Partial Public Class frmMain
                 If (itmrecs IsNot Nothing) Then
                     For Each trec As ToolRecord In itmrecs
                         If trec.TagID.StartsWith(Globals.SPECIALITEM_BADGES) Then
-                            MarkToolRecordListViewItemWithColor(trec, Color.LightSteelBlue, False)
+                            AddToolToCheckInOutList(trec, Color.LightSteelBlue, False)
                         Else
-                            MarkToolRecordListViewItemWithColor(trec, Color.White, False)
+                            AddToolToCheckInOutList(trec, Color.White, False)
                         End If
                     Next
                 End If
@@ -132,7 +132,7 @@ Partial Public Class frmMain
             End Try
 
             '' THIS LINE IS RESPONSIBLE FOR DATA REFRESH/RELOAD
-            RefreshEmployeesAndTools()
+            UpdateItemCount()
 
         Catch ex As Exception
             Logger.AppLogger.LogMsg(Logger.LogLevel.ERROR, "FAILED TO LOOKUP AND LOAD TOOL ERR:{0}", ex.ToString)
@@ -173,7 +173,7 @@ Partial Public Class frmMain
                 Next
                 If (Not foundit) Then
                     Globals.DBMgr.InsertWorkGroup(Globals.CurrentWorkGroup)
-                    FillSearchTypeBox()
+                    setWorkGroupTabs()
                     For Each tp As TabPage In Me.tcMain.TabPages
                         If tp.Text.ToUpper = Globals.CurrentWorkGroup.ToUpper Then
                             Me.tcMain.SelectedTab = tp
@@ -187,7 +187,7 @@ Partial Public Class frmMain
                 tmrLastID.Enabled = False
                 tmrLastID.Enabled = True
                 tsslMessage.Text = "NO ZONE IS SELECTED!!!"
-                ShowBallonToolTip("WARNING", tsslMessage.Text, ToolTipIcon.Info)
+                ShowInfo("WARNING", tsslMessage.Text, ToolTipIcon.Info)
                 Exit Sub
             End If
 
@@ -207,13 +207,13 @@ Partial Public Class frmMain
 
             LastTagID = ""
             '' NOW INIT BADGE TAG GETS ITS OWN ENTRY METHOD: USER PROBLEMS HAVE CAUSED THE PRODUCTION PROBLEM MULTIPLE TIME THIS SHOULD FIX IT.
-            Globals.CurrentUserCheckingInOut = GetEmployeeByBadge(False, "")
+            Globals.CurrentUserCheckingInOut = GetEmployeeRecord(False, "")
             lvCheckInOut.Items.Clear()
             If Globals.CurrentUserCheckingInOut Is Nothing Then
                 tmrLastID.Enabled = False
                 tmrLastID.Enabled = True
                 tsslMessage.Text = "NO USER DETECTED. WAS ANY BADGE DETECTED?!"
-                ShowBallonToolTip("WARNING", tsslMessage.Text, ToolTipIcon.Warning)
+                ShowInfo("WARNING", tsslMessage.Text, ToolTipIcon.Warning)
                 Globals.CurrentState = Globals.AppState.IDLE
                 Exit Sub
             End If
@@ -229,9 +229,9 @@ Partial Public Class frmMain
                     '' ADD ITEMS WHICH ARE CHECKED BY USER IN YELLOW
                     For Each trec As ToolRecord In itmrecs
                         If trec.TagID.StartsWith(Globals.SPECIALITEM_BADGES) Then
-                            MarkToolRecordListViewItemWithColor(trec, Color.LightSteelBlue, False)
+                            AddToolToCheckInOutList(trec, Color.LightSteelBlue, False)
                         Else
-                            MarkToolRecordListViewItemWithColor(trec, Color.Yellow, False)
+                            AddToolToCheckInOutList(trec, Color.Yellow, False)
                         End If
                     Next
                 End If
@@ -252,10 +252,10 @@ Partial Public Class frmMain
 
             LastTagID = ""
 
-            LoadItemListsForCurrentWorkgroup()
+            CheckInOutPrep()
 
             '' THIS LINE IS RESPONSIBLE FOR DATA REFRESH/RELOAD
-            RefreshEmployeesAndTools()
+            UpdateItemCount()
 
         Catch ex As Exception
             Logger.AppLogger.LogMsg(Logger.LogLevel.ERROR, "FAILED TO LOOKUP AND LOAD TOOL ERR:{0}", ex.ToString)
@@ -327,7 +327,7 @@ Partial Public Class frmMain
                             ' offered the chance to add a new employee.
                             If Globals.DBMgr.ToolExists(TagID, "") Then
                                 Me.tsslMessage.Text = "INVALID BADGE PLEASE USE A DIFFERENT BADGE"
-                                ShowBallonToolTip("WARNING", "INVALID BADGE PLEASE USE A DIFFERENT BADGE", ToolTipIcon.Warning)
+                                ShowInfo("WARNING", "INVALID BADGE PLEASE USE A DIFFERENT BADGE", ToolTipIcon.Warning)
                                 Exit Sub
                             Else
                                 If (MsgBox("Employee with Badge ID: " & TagID.ToString & " was not found in Oracle E-Business Database." & vbCrLf &
@@ -390,17 +390,17 @@ Partial Public Class frmMain
                                 tmrLastID.Enabled = False
                                 tmrLastID.Enabled = True
                                 tsslMessage.Text = "THIS IS NOT A TOOL. PLEASE USE TOOL ITEM DATA TAG ID"
-                                ShowBallonToolTip("WRONG ID FOR TOOL EDIT", tsslMessage.Text, ToolTipIcon.Info)
+                                ShowInfo("WRONG ID FOR TOOL EDIT", tsslMessage.Text, ToolTipIcon.Info)
                             Else
                                 tsslMessage.Text = "WARNING"
-                                ShowBallonToolTip("WARNING", "ITEM WAS NOT FOUND OR THIS IS A BADGE. TO INITIALIZE ITEM USE INITIALIZE ITEM BUTTON", ToolTipIcon.Warning)
+                                ShowInfo("WARNING", "ITEM WAS NOT FOUND OR THIS IS A BADGE. TO INITIALIZE ITEM USE INITIALIZE ITEM BUTTON", ToolTipIcon.Warning)
                             End If
                         End If
                         Exit Select
                     Case Globals.AppState.CheckIn
                         trec = Globals.DBMgr.LookUpToolByTagID(TagID)
                         If trec IsNot Nothing Then
-                            CheckInTool(trec)
+                            ProcessCheckedInTagInSharedZone(trec)
                         Else
                             ' LAST CHECK: IF IT IS A BADGE ID
                             Dim trec2 As EmployeeRecord = Globals.DBMgr.LookUpEmployeeByTagID(TagID)
@@ -408,17 +408,17 @@ Partial Public Class frmMain
                             ' new tool with this tag.
                             If (trec2 Is Nothing) Then
                                 ' THIS IS A TOOL BUT NOT FOUND. ADD THE NEW TOOL.
-                                AddNewTool_OnFly()
+                                ProcessAddToolTag(Nothing, TagID, "")
                                 ' The tag is shown again after AddNewTool_OnFly, in case that call
                                 ' changes the label.
                                 Me.lblTagID.Text = TagID
 
                                 '' INCREASE EXISTENCE OF THE FORM
-                                SetTextBoxFocusoToDescription()
+                                txtDescription_GotFocus(txtDescription, EventArgs.Empty)
                                 Me.txtDescription.Focus()
                             Else
                                 tsslMessage.Text = "WARNING"
-                                ShowBallonToolTip("WARNING", "ITEM WAS NOT FOUND OR THIS IS A BADGE. TO INITIALIZE ITEM USE INITIALIZE ITEM BUTTON", ToolTipIcon.Warning)
+                                ShowInfo("WARNING", "ITEM WAS NOT FOUND OR THIS IS A BADGE. TO INITIALIZE ITEM USE INITIALIZE ITEM BUTTON", ToolTipIcon.Warning)
                                 Threading.Thread.Sleep(100)
                             End If
                         End If
@@ -428,11 +428,11 @@ Partial Public Class frmMain
                         Me.lvCheckInOut.SelectedItems.Clear()
                         trec = Globals.DBMgr.LookUpToolByTagID(TagID)
                         ' trec is passed on even when the lookup found no tool.
-                        CheckOutChackedBox(trec)
+                        ProcessCheckedOutTag(trec)
                         Exit Select
                     Case Globals.AppState.InitializeTags
                         Dim trx As ToolRecord = Globals.DBMgr.LookUpToolByTagID(TagID)
-                        DoTagStuffFor(trx, TagID, "")
+                        ProcessAddToolTag(trx, TagID, "")
                         Exit Select
 
                     Case Globals.AppState.DecommissionTags
@@ -441,15 +441,15 @@ Partial Public Class frmMain
                         ' InitTagID_Decommision runs.
                         CancelDecommission.Close()
                         Me.tsslMessage.Text = "ITEM WAS DECOMMISIONED" & TagID
-                        ShowBallonToolTip("DECOMMISIONING", "ITEM DECOMMISIONED " & TagID, ToolTipIcon.Info)
-                        InitTagID_Decommision(trx, TagID, "")
+                        ShowInfo("DECOMMISIONING", "ITEM DECOMMISIONED " & TagID, ToolTipIcon.Info)
+                        ProcessDecommissionTag(trx, TagID, "")
                 End Select
             Catch ex As Exception
                 Logger.AppLogger.LogMsgUncond(Logger.LogLevel.ERROR, "PROCESS TAG FAILED WITH:{0}", ex.ToString)
             Finally
                 ' Exit Sub inside the Try still runs this Finally, so the data is reloaded after
                 ' every tag, including a repeated tag that ends the call early.
-                RefreshEmployeesAndTools()
+                UpdateItemCount()
                 ' trec is declared outside the loop. Clearing it here keeps a record from one tag
                 ' from reaching the next tag.
                 If trec IsNot Nothing Then trec = Nothing

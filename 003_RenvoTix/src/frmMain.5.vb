@@ -11,6 +11,19 @@ Partial Public Class frmMain
 
     Private g_AddToolWithRFID As Boolean 'Used to signal immediate Add Tool
     Private g_AddRFIDItemIDStr As String 'Used to store RFID so that we can pass it to AddTool screen
+    ' Action of a policy-violation row (an update row: its status and remarks tell the violation).
+    Private Const VIOLATE_ID As String = "VIOLATE"
+    ' Caption of the quantity prompts; both station captions end with it.
+    Private Const FORM_CAPTION As String = "Check Out/In System"
+    ' Entry method of an ID typed by hand; a scanned tag comes with "".
+    Private Const ManualEntryMethod As String = "MANUAL"
+
+    ''' <summary>
+    ''' Shows the tool's quantity in the details panel.
+    ''' </summary>
+    Private Sub AdjustQuantityCheckedInText(ByVal MyToolRecord As ToolRecord)
+        txtQuantityCheckedIn.Text = MyToolRecord.Quantity.ToString
+    End Sub
 
     ''' <summary>
     ''' On an FENROZA zone station, a tag already listed is ignored and a tag checked in to another zone
@@ -61,9 +74,9 @@ Partial Public Class frmMain
                         ' The violation is logged and shown, and the calibration check below is
                         ' skipped for this scan.
                         Globals.DBMgr.InsertActivityRecord(MyToolRecord, VIOLATE_ID, False)
-                        ShowCheckedInToNonOwningZoneText(MyToolRecord, Drawing.Color.White, False)
+                        AddToolToCheckInOutList(MyToolRecord, Drawing.Color.White, False)
                         AdjustQuantityCheckedInText(MyToolRecord)
-                        AdjustViolationsBeingReported()
+                        UpdateItemCount()
                         Exit Sub
 
                     End If
@@ -104,7 +117,7 @@ Partial Public Class frmMain
                     Else
 
                         ' Tool not in UI or DB - passes checking to be checked-in 
-                        ShowCheckedInToNonOwningZoneText(MyToolRecord, Drawing.Color.White, False)
+                        AddToolToCheckInOutList(MyToolRecord, Drawing.Color.White, False)
                         AdjustQuantityCheckedInText(MyToolRecord)
                     End If
 
@@ -139,7 +152,7 @@ Partial Public Class frmMain
                         LViewItem.SubItems.Item(2).Text = MyToolRecord.Quantity.ToString
                         LViewItem.BackColor = Drawing.Color.LightGreen
                         AdjustQuantityCheckedInText(MyToolRecord)
-                        UpdateZoneItemCounts()
+                        UpdateItemCount()
                         Thread.Sleep(100)
                         Exit Sub
 
@@ -160,15 +173,15 @@ Partial Public Class frmMain
                             .Remarks = "Checked-In to another Zone : " & strReason
                         End With
                         Globals.DBMgr.InsertActivityRecord(MyToolRecord, VIOLATE_ID, False)
-                        ShowCheckedInToNonOwningZoneText(MyToolRecord, Drawing.Color.White, False)
+                        AddToolToCheckInOutList(MyToolRecord, Drawing.Color.White, False)
                         AdjustQuantityCheckedInText(MyToolRecord)
-                        AdjustViolationsBeingReported()
+                        UpdateItemCount()
                         Exit Sub
 
                     End If
 
                     ' tool isn't in the UI or db - just add it
-                    ShowCheckedInToNonOwningZoneText(MyToolRecord, Drawing.Color.White, True)
+                    AddToolToCheckInOutList(MyToolRecord, Drawing.Color.White, True)
                     AdjustQuantityCheckedInText(MyToolRecord)
 
                 End If
@@ -219,7 +232,7 @@ Partial Public Class frmMain
                         ' A tool in the database but not yet listed is shown first. If the loop
                         ' below still finds no match, only the counts after it are updated.
                         If Not blFound Then
-                            ShowCheckedInToNonOwningZoneText(MyToolRecord, Drawing.Color.LightGreen, False) 'if not in UI , but in db , add
+                            AddToolToCheckInOutList(MyToolRecord, Drawing.Color.LightGreen, False) 'if not in UI , but in db , add
                         End If
 
                         For Each LViewItem As ListViewItem In lvCheckInOut.Items
@@ -229,7 +242,7 @@ Partial Public Class frmMain
                                 Dim tr As ToolRecord = CType(LViewItem.Tag, ToolRecord)
 
                                 If tr.Quantity > 1 Then
-                                    intQtyCheckedInOut = GetQuantityCheckedIn(tr.Quantity)
+                                    intQtyCheckedInOut = getInputBoxNumericValue(tr.Quantity)
                                     ' A result of -99 from GetQuantityCheckedIn ends the check-out
                                     ' with no list or database change. Setting MyToolRecord to
                                     ' Nothing only clears this local parameter, not the caller's
@@ -254,7 +267,7 @@ Partial Public Class frmMain
                                 LViewItem.SubItems.Item(2).Text = MyToolRecord.Quantity.ToString
                                 LViewItem.BackColor = Drawing.Color.LightGreen
                                 AdjustQuantityCheckedInText(MyToolRecord)
-                                UpdateZoneItemCounts()
+                                UpdateItemCount()
 
                                 Threading.Thread.Sleep(100)
                                 Exit Sub
@@ -265,7 +278,7 @@ Partial Public Class frmMain
 
                         ' Reached only when no list item matched the tool ID.
                         AdjustQuantityCheckedInText(MyToolRecord)
-                        UpdateZoneItemCounts()
+                        UpdateItemCount()
                         Thread.Sleep(100)
                         Exit Sub
                     Else
@@ -283,7 +296,7 @@ Partial Public Class frmMain
                         ' The tool is not added to the list; only the violation and the alerts are
                         ' produced.
                         tsslMessage.Text = "Non-Local Zone Asset Detected. Hand Carried Asset. "
-                        ShowTrayAlert("Non-Local Zone Asset Detected.", "Non-Local Zone Asset Detected. Hand Carried Asset. ", ToolTipIcon.Warning)
+                        ShowInfo("Non-Local Zone Asset Detected.", "Non-Local Zone Asset Detected. Hand Carried Asset. ", ToolTipIcon.Warning)
 
                         Exit Sub
 
@@ -336,7 +349,7 @@ Partial Public Class frmMain
                                 LViewItem.SubItems.Item(2).Text = MyToolRecord.Quantity.ToString
                                 LViewItem.BackColor = Drawing.Color.LightGreen
                                 AdjustQuantityCheckedInText(MyToolRecord)
-                                UpdateZoneItemCounts()
+                                UpdateItemCount()
                                 Threading.Thread.Sleep(100)
                                 Exit For
                             End If
@@ -346,14 +359,14 @@ Partial Public Class frmMain
                         ' inside the loop.
                         AdjustQuantityCheckedInText(MyToolRecord)
                         If Not blnToolFound Then
-                            Dim nNewIndex As Integer = ShowCheckedInToNonOwningZoneText(MyToolRecord, Drawing.Color.LightGreen, False)
+                            Dim nNewIndex As Integer = AddToolToCheckInOutList(MyToolRecord, Drawing.Color.LightGreen, False)
                             MoveItemToTopOfListView(lvCheckInOut, nNewIndex)
                         Else
                             ' item is set whenever blnToolFound is True, so Index is available
                             ' here.
                             MoveItemToTopOfListView(lvCheckInOut, item.Index)
                         End If
-                        UpdateZoneItemCounts()
+                        UpdateItemCount()
                         Thread.Sleep(100)
                     Else
 
@@ -364,7 +377,7 @@ Partial Public Class frmMain
                         If x = vbYes Then
 
                             AdjustQuantityCheckedInText(MyToolRecord)
-                            ShowCheckedInToNonOwningZoneText(MyToolRecord, Drawing.Color.LightGreen, False)
+                            AddToolToCheckInOutList(MyToolRecord, Drawing.Color.LightGreen, False)
                             'Update the remarks field to be used as an ID Code for the report
                             With MyToolRecord
                                 .Remarks = "bypassCheckedInItemCheck"
@@ -388,11 +401,11 @@ Partial Public Class frmMain
                 tmrLastID.Enabled = False
                 tmrLastID.Enabled = True
                 tsslMessage.Text = "Invalid ID"
-                ShowTrayAlert("Invalid ID", "- - Invalid ID - -", ToolTipIcon.Info)
+                ShowInfo("Invalid ID", "- - Invalid ID - -", ToolTipIcon.Info)
                 ' The unrecognised tag leaves the form ready for a new entry, with the cursor in
                 ' the description.
-                ClearForAddNewItem()
-                AdjustViolationsBeingReported()
+                btnAddNewItem_Click(Nothing, EventArgs.Empty)
+                UpdateItemCount()
                 txtDescription.Focus()
 
             End If
@@ -426,7 +439,7 @@ Partial Public Class frmMain
 
                 g_AddToolWithRFID = False
                 g_AddRFIDItemIDStr = ""
-                ClearForAddNewItem()
+                btnAddNewItem_Click(Nothing, EventArgs.Empty)
 
                 If MyToolIDEntryMethod = ManualEntryMethod Then
                     txtToolID.Enabled = True
@@ -436,7 +449,7 @@ Partial Public Class frmMain
                     lblTagID.Text = ReceivedTagID
                     txtToolID.Text = ReceivedTagID
                 End If
-                AdjustViolationsBeingReported()
+                UpdateItemCount()
                 txtDescription.Focus()
 
                 txtQuantityCheckedIn.Text = "0"
@@ -450,7 +463,7 @@ Partial Public Class frmMain
                 tmrLastID.Enabled = False
                 tmrLastID.Enabled = True
                 tsslMessage.Text = "" & MyToolRecord.Description & ""
-                ShowTrayAlert("", MyToolRecord.Description & "", ToolTipIcon.Warning)
+                ShowInfo("", MyToolRecord.Description & "", ToolTipIcon.Warning)
                 lblTagID.Text = ""
                 ' A known tool keeps its ID here so the add-tool screen can start from it.
                 g_AddToolWithRFID = True
@@ -469,10 +482,10 @@ Partial Public Class frmMain
                 ' The tool is shown only when no row already has its ID; an existing row is just
                 ' selected and scrolled into view.
                 If Not blnToolFound Then
-                    ShowCheckedInToNonOwningZoneText(MyToolRecord, Drawing.Color.White, True)
+                    AddToolToCheckInOutList(MyToolRecord, Drawing.Color.White, True)
                 End If
                 AdjustQuantityCheckedInText(MyToolRecord)
-                AdjustViolationsBeingReported()
+                UpdateItemCount()
 
             End If
 
@@ -540,7 +553,7 @@ Partial Public Class frmMain
 
                     End If
                     ' The list is reloaded and the state set to IDLE whatever the answer was.
-                    ReadyListViewForAssetsInZone(Globals.CurrentWorkGroup)
+                    LoadListViewForTabPage(Globals.CurrentWorkGroup)
                     Globals.CurrentState = Globals.AppState.IDLE
                 End If
 
@@ -569,7 +582,7 @@ Partial Public Class frmMain
 
                     End If
                 End If
-                ReadyListViewForAssetsInZone(Globals.CurrentWorkGroup)
+                LoadListViewForTabPage(Globals.CurrentWorkGroup)
                 Globals.CurrentState = Globals.AppState.IDLE
 
             End If

@@ -245,7 +245,7 @@ Partial Public Class frmMain
                         If Not DBMgr.SaveTool(tl) Then
                             MsgBox("tool record not saved", MsgBoxStyle.OkOnly)
                         Else
-                            ShowToolTip("Saved", "OK, checkin good", ToolTipIcon.Info)
+                            ShowInfo("Saved", "OK, checkin good", ToolTipIcon.Info)
                         End If
                         If Not DBMgr.InsertActivityRecord(tl, "IN", False) Then
                             MsgBox("Activity report not saved - " & tl.Description, MsgBoxStyle.OkOnly)
@@ -256,7 +256,7 @@ Partial Public Class frmMain
                         End If
                     Next
                     pnlCheckInOut.Visible = False
-                    LoadToolsList(CurrentWorkGroup)
+                    LoadListViewForTabPage(CurrentWorkGroup)
 
                 Case AppState.CheckOut
                     ' An OUT login row is added only when the last activity was IN. An employee
@@ -337,7 +337,7 @@ Partial Public Class frmMain
                         End If
                     Next
                     pnlCheckInOut.Visible = False
-                    LoadToolsList(CurrentWorkGroup)
+                    LoadListViewForTabPage(CurrentWorkGroup)
             End Select
             CurrentUserCheckingInOut = Nothing
             picUserPhoto.Image = Nothing
@@ -355,7 +355,7 @@ Partial Public Class frmMain
 
     Private Sub btnAddNewItem_Click(sender As Object, e As EventArgs) Handles btnAddNewItem.Click
         ClearFields()
-        setToolFieldEdit()
+        EnableDispositionDetails()
         txtDescription.Focus()
     End Sub
 

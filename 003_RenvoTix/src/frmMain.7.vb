@@ -135,7 +135,7 @@ Partial Public Class frmMain
 
                             If Not dispoActivityExists Then
                                 Dim dar As New ActivityRecord
-                                PopulateActivityRecord(dar, Tool)
+                                CompleteRecord(dar, Tool)
                                 dar.Disposition = ToolRecord.ToolStatusEnum.Consumed
                                 dar.Quantity = Tool.Quantity
                                 DispositionActivityRecs.Add(dar)
@@ -282,7 +282,7 @@ Partial Public Class frmMain
 
 
                     Else
-                        ShowToolTip("Tool Added", "New Tool Added to Database!", ToolTipIcon.Info)
+                        ShowInfo("Tool Added", "New Tool Added to Database!", ToolTipIcon.Info)
 
                     End If
 
@@ -290,7 +290,7 @@ Partial Public Class frmMain
                 Else
                     'This would be odd.. but put something in
                     tsslMessage.Text = "Tool Exists!"
-                    ShowToolTip("Tool Exists", "Tool Already Exists!", ToolTipIcon.Error)
+                    ShowInfo("Tool Exists", "Tool Already Exists!", ToolTipIcon.Error)
                     txtToolID.Focus()
                     txtToolID.SelectAll()
 
@@ -309,7 +309,7 @@ Partial Public Class frmMain
             End If
             If Not ToolFound Then
 
-                AddNewTool(Tool, Color.White, True)
+                AddToolToCheckInOutList(Tool, Color.White, True)
             Else
                 ' This pass sets the description, quantity and remarks columns from the text boxes
                 ' rather than from the record.
@@ -365,7 +365,7 @@ Partial Public Class frmMain
                     If Not DBMgr.UpdateTool(Tool) Then
 
                         tsslMessage.Text = "Tool Add Error!"
-                        ShowToolTip("Tool Update Error", "Error updating Tool in Database!", ToolTipIcon.Error)
+                        ShowInfo("Tool Update Error", "Error updating Tool in Database!", ToolTipIcon.Error)
                         Exit Sub
                     Else
                         ' IsInitialLoad is cleared only after a successful update. A failed update
@@ -373,7 +373,7 @@ Partial Public Class frmMain
                         IsInitialLoad = False
                         LastToolID = ""
                         tsslMessage.Text = "Tool Added!"
-                        ShowToolTip("Tool Added", "New Tool Added to Database!", ToolTipIcon.Info)
+                        ShowInfo("Tool Added", "New Tool Added to Database!", ToolTipIcon.Info)
                         txtToolID.Enabled = True
 
                     End If
@@ -383,7 +383,7 @@ Partial Public Class frmMain
 
             ' Reached only on success. Every earlier Exit Sub leaves the details filled so the
             ' entry can be corrected.
-            ClearToolDetails()
+            ClearFields()
 
             DisableDetails()
 
@@ -429,7 +429,7 @@ Partial Public Class frmMain
     Private Sub btnCancelDetails_Click(sender As System.Object, e As System.EventArgs) Handles btnCancelDetails.Click
 
         Try
-            ClearToolDetails()
+            ClearFields()
             DisableDetails()
 
             ' "NONE" is the same value tmrLastID_Tick puts in LastTagID.
@@ -487,7 +487,7 @@ Partial Public Class frmMain
                     DispositionActivityRecs = New List(Of ActivityRecord)
                 End If
 
-                PopulateToolDetails(TempTool)
+                LoadToolFields(TempTool)
 
             End If
             'Do UI work
@@ -525,7 +525,7 @@ Partial Public Class frmMain
             lblZoneValue.Text = CurrentZone
             App.Configuration.LastZone = CurrentZone
             App.Configuration.Write()
-            UpdateCurrentZoneWorkGroupUI(Globals.CurrentWorkGroup)
+            LoadListViewForTabPage(Globals.CurrentWorkGroup)
 
         Catch ex As Exception
 
@@ -562,7 +562,7 @@ Partial Public Class frmMain
             MediaMgr.ToolID_Desc = txtToolID.Text & " - " & txtDescription.Text
             MediaMgr.ShowDialog()
             ' Uses the trimmed ID, the same one handed to the media form.
-            DisplayMediaFileName(txtToolID.Text.Trim)
+            ShowToolMediaFiles(txtToolID.Text.Trim)
         Catch ex As Exception
             Logger.AppLogger.LogMsg(Logger.LogLevel.Exception, "Error determing device connection: {0}", ex.ToString)
         End Try
@@ -572,7 +572,7 @@ Partial Public Class frmMain
 
         Try
 
-            ClearToolDetails()
+            ClearFields()
             DisableDetails()
 
         Catch ex As Exception
@@ -609,13 +609,13 @@ Partial Public Class frmMain
 
             If lvCheckInOut.SelectedItems.Count = 0 Then
 
-                ShowToolTip("No Item Selected", "There are no items selected to manual  checkout!", ToolTipIcon.Warning)
+                ShowInfo("No Item Selected", "There are no items selected to manual  checkout!", ToolTipIcon.Warning)
                 Exit Sub
             End If
 
             ' Guards the SelectedItems(0) accesses below.
             If lvCheckInOut.SelectedItems(0) Is Nothing Then
-                ShowToolTip("No Item Selected", "There are no items selected to manual  checkout!", ToolTipIcon.Warning)
+                ShowInfo("No Item Selected", "There are no items selected to manual  checkout!", ToolTipIcon.Warning)
                 Exit Sub
             End If
             'If we get here... the clicked on a valid Item
@@ -628,7 +628,7 @@ Partial Public Class frmMain
             ' user above are still set.
             If Tool.Quantity > 1 Then
 
-                QtyCheckingOut = GetCheckOutQuantity(Tool.Quantity)
+                QtyCheckingOut = getInputBoxNumericValue(Tool.Quantity)
                 ' -99 from GetCheckOutQuantity means the check-out was abandoned. The status and
                 ' user set above have already been assigned to the record.
                 If QtyCheckingOut = -99 Then
@@ -649,7 +649,7 @@ Partial Public Class frmMain
                 End If
             End If
 
-            PopulateToolDetails(Tool)
+            LoadToolFields(Tool)
 
             'Just hightlight the row
             lvCheckInOut.SelectedItems(0).BackColor = Color.LightGreen
@@ -723,8 +723,16 @@ Partial Public Class frmMain
             tmrLastID.Enabled = True
             tsslMessage.Text = ex.Message
             Logger.AppLogger.LogMsg(Logger.LogLevel.Exception, "Error changing Settings: {0}", ex.ToString)
-            ShowToolTip("Error Settings", ex.Message, ToolTipIcon.Error)
+            ShowInfo("Error Settings", ex.Message, ToolTipIcon.Error)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Builds the database manager from the settings' connection, as Load does.
+    ''' </summary>
+    Private Sub InitializeDBManager()
+        App.Configuration.SQLConnectionString = clsDBUtils.GetConnectionString
+        DBMgr = New DBControl(App.Configuration.SQLConnectionString)
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ExitToolStripMenuItem.Click

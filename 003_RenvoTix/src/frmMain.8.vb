@@ -59,8 +59,8 @@ Partial Public Class frmMain
             lblTagID.Text = ""
 
             txtSerialNumber.Text = ""
-            DisableInspectList()
-            DoWorkGroupsMenu()
+            DisableDetails()
+            SelectWorkGroupEntry(CurrentWorkGroup)
             Select Case CurrentState
                 Case AppState.CheckIn
                     btnCheckInTools.Enabled = False
@@ -120,8 +120,20 @@ Partial Public Class frmMain
             tmrLastID.Enabled = True
             tsslMessage.Text = Utilities.getFullErrorMessage(ex)
             Logger.AppLogger.LogMsg(Logger.LogLevel.ERROR_OCCURRED, "Tag Initialization Error: {0}", ex.ToString)
-            MessageTip("Oh Brother", Utilities.getFullErrorMessage(ex), ToolTipIcon.Error)
+            ShowInfo("Oh Brother", Utilities.getFullErrorMessage(ex), ToolTipIcon.Error)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Selects the work-group tab of this name, if there is one.
+    ''' </summary>
+    Private Sub SelectWorkGroupEntry(ByVal workGroup As String)
+        For Each tp As TabPage In tcMain.TabPages
+            If tp.Text = workGroup Then
+                tcMain.SelectedTab = tp
+                Exit For
+            End If
+        Next
     End Sub
 
     Private Sub EditRemarksToolStripMenuItem_Click(sender As Object, ByVal e As System.EventArgs) Handles EditRemarksToolStripMenuItem.Click
@@ -176,7 +188,7 @@ Partial Public Class frmMain
 
             ' Work groups are reloaded and the current group is selected again, because the edit
             ' dialog may have changed the list.
-            LoadWorkGroupData()
+            setWorkGroupTabs()
             SelectWorkGroupEntry(CurrentWorkGroup)
         Catch ex As Exception
             Logger.AppLogger.LogMsg(Logger.LogLevel.ERROR_OCCURRED, "Edit Work Group Exception: {0}", ex.ToString)
@@ -227,7 +239,7 @@ Partial Public Class frmMain
             ' Everyone already signed in is logged out before the selection form opens, so they
             ' stay logged out even if no one is chosen.
             CheckinCurrentUsers()
-            Dim l_newUser As EmployeeRecord = ShowSelectFormRetID(True, "")
+            Dim l_newUser As EmployeeRecord = GetEmployeeRecord(True, "")
             If Not l_newUser Is Nothing Then
                 ' A LOGIN row is written only when a user was actually chosen.
                 DBMgr.InsertUserLogin(l_newUser, "LOGIN")
@@ -282,9 +294,10 @@ Partial Public Class frmMain
             tmrLastID.Enabled = False
             tmrLastID.Enabled = True
             tsslMessage.Text = "Scan the RFID of the tools to decommission"
-            MessageTip("Decommission Tag", "Scan the RFID of the tools to decommission", ToolTipIcon.Info)
+            ShowInfo("Decommission Tag", "Scan the RFID of the tools to decommission", ToolTipIcon.Info)
 
             m_frmCancelDecommission = New frmCancelDecommission
+            CancelDecommission = m_frmCancelDecommission
             m_frmCancelDecommission.StartPosition = FormStartPosition.CenterParent
             ' ShowDialog blocks here. Decommission mode stays active until the cancel form closes.
             m_frmCancelDecommission.ShowDialog()
@@ -302,9 +315,10 @@ Partial Public Class frmMain
             CurrentState = AppState.DecommissionTags
             LastTagID = "°"
             tsslMessage.Text = "Scan the barcode of the tools to decommission"
-            MessageTip("Decommission Tag", "Scan the barcode of the tools to decommission", ToolTipIcon.Info)
+            ShowInfo("Decommission Tag", "Scan the barcode of the tools to decommission", ToolTipIcon.Info)
 
             m_frmCancelDecommission = New frmCancelDecommission
+            CancelDecommission = m_frmCancelDecommission
             m_frmCancelDecommission.StartPosition = FormStartPosition.CenterParent
             m_frmCancelDecommission.ShowDialog()
 
@@ -353,7 +367,7 @@ Partial Public Class frmMain
             End If
             ' The list is rebuilt from the tool ID in txtToolID, so it shows what is left on disk.
             lvPCMediaFiles.Items.Clear()
-            PopulateReportMedia(txtToolID.Text.Trim)
+            ShowToolMediaFiles(txtToolID.Text.Trim)
 
         Catch ex As Exception
             Logger.AppLogger.LogMsg(Logger.LogLevel.ERROR_OCCURRED, "Delete Image Exception: {0}", ex.ToString)

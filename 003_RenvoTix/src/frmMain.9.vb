@@ -11,6 +11,9 @@ Partial Public Class frmMain
     Private m_CurrentEmpRecLogin As EmployeeRecord
     Dim ElectronicMail As clsElectronicMail
     Dim Reports As clsReports
+    ' False only on kiosk machines, which lack the work-group views, the daily report and these
+    ' report menus; this station is no kiosk.
+    Private Const Take2 As Boolean = True
 
 #Region "Sub Routines Executed from Name Badge App"
 
@@ -77,6 +80,8 @@ Partial Public Class frmMain
                             Globals.CurrentState = Globals.AppState.EmployeeBadge
                             If m_frmWaitForBadgeTag Is Nothing Then
                                 m_frmWaitForBadgeTag = New frmWaitForBadgeTag
+                                BadgeWaitForm = m_frmWaitForBadgeTag
+                                WaitFor = m_frmWaitForBadgeTag
                             End If
                             m_frmWaitForBadgeTag.LabelText = "Waiting for badge tag..."
                             ' Centres the dialog horizontally, e.g. form 1000 wide and dialog 300
@@ -151,7 +156,7 @@ Partial Public Class frmMain
             End If
 
             ' The menu is refreshed even when nobody signed in.
-            EnableDisableMenu()
+            SetAccessLevel()
 
             GetEmployeeRecord = empRec
 
