@@ -20,6 +20,7 @@ Partial Public Class frmMain
     Private WithEvents WaitFor As frmWaitForBadgeTag
     Private boolClosing As Boolean
     Private strHardWareKey As String = ""
+    Private Reader As clsRfidReader
 
     '*****************************************************************************************
     '*  Procedure: frmMain_FormClosing (ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
@@ -153,6 +154,10 @@ Partial Public Class frmMain
                     ElectronicMail = New clsElectronicMail(App.Configuration.Email_SMTPServerName)
                 End If
             End If
+
+            ' Connect the reader the settings name; each tag it reads goes to ProcessTagID.
+            Reader = New clsRfidReader(Me, AddressOf ProcessTagID, tsslReaderStatus)
+            Reader.Start()
 
             ' set the app state to IDLE
             Globals.CurrentState = Globals.AppState.IDLE

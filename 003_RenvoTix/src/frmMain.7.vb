@@ -574,6 +574,7 @@ Partial Public Class frmMain
 
             ClearFields()
             DisableDetails()
+            Reader.Start()
 
         Catch ex As Exception
 
