@@ -94,7 +94,7 @@ Public Class AppConfig
     Public Property ReaderAddress As String = ""
     Public Property ImpinjLicenseKey As String = ""
     Public Property BarCodeModel As String = ""
-    Public Property Antenna1Power As Double
+    Public Property Antenna1Power As Double = 19 ' the RG900 power box (9 to 31) opens at 19
     Public Property Antenna2Power As Double
     Public Property Antenna3Power As Double
     Public Property Antenna4Power As Double
