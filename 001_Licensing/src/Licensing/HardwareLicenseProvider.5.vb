@@ -46,6 +46,15 @@ Namespace Licensing
             Public Level As Integer
         End Structure
 
+        ''' <summary>
+        ''' A native rectangle: left, top, right and bottom edges.
+        ''' </summary>
+        Friend Structure WindowBounds
+            Public Left As Integer
+            Public Top As Integer
+            Public Right As Integer
+            Public Bottom As Integer
+        End Structure
 
 #End Region
 

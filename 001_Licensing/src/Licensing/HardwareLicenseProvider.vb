@@ -27,8 +27,6 @@ Namespace Licensing
         Private Const SeedMultiplierA As UInt32 = 842502087UI
         Private Const SeedMultiplierB As UInt32 = 3579807591UI
         Private Const SeedIncrement As UInt32 = 273326509UI
-        Private Const BitFlag30 As UInt32 = 1073741824UI
-        Private Const BitFlag31 As UInt32 = 2147483648UI
         Private Const StateOne As UInt32 = 1UI
         Private Const StateTwo As UInt32 = 2UI
         Private Const ModeOne As UInt32 = 1UI
@@ -223,6 +221,7 @@ Namespace Licensing
 
             HardwareLicenseProvider._isRevoked = False
             HardwareLicenseProvider._licenseFeatures = New Hashtable
+            HardwareLicenseProvider._driveHashes = New Hashtable
             HardwareLicenseProvider._cachedUuid = ""
             HardwareLicenseProvider._hasFeatures = False
             HardwareLicenseProvider._cachedMotherboardName = ""
