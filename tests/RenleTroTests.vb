@@ -26,13 +26,9 @@ Public Class RenleTroTests
 
     <Fact>
     Public Sub BigMessageBoxReturnsTheButtonPressed()
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               Dim f As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Text = "Sure?")
-                               If f IsNot Nothing Then t.Stop() : DirectCast(f.Controls.Find("No", True)(0), Button).PerformClick()
-                           End Sub
-        t.Start()
-        Assert.Equal(DialogResult.No, BigMessageBox.Show("Leave it blank?", "Sure?", MessageBoxButtons.YesNo, MessageBoxIcon.Warning))
+        Using New Dialogs(Dialogs.Click("No"))
+            Assert.Equal(DialogResult.No, BigMessageBox.Show("Leave it blank?", "Sure?", MessageBoxButtons.YesNo, MessageBoxIcon.Warning))
+        End Using
     End Sub
 
     <Fact>

@@ -45,7 +45,7 @@ Namespace RenleTro.Windows.Forms
 
                 Dim row As New FlowLayoutPanel With {.AutoSize = True, .Anchor = AnchorStyles.Right}
                 For Each r As DialogResult In results
-                    Dim b As New Button With {.Text = r.ToString(), .Name = r.ToString(), .DialogResult = r, .AutoSize = True, .MinimumSize = New Size(110, 45)}
+                    Dim b As New Button With {.Text = r.ToString(), .DialogResult = r, .AutoSize = True, .MinimumSize = New Size(110, 45)}
                     row.Controls.Add(b)
                     If r = DialogResult.Cancel OrElse results.Length = 1 Then f.CancelButton = b
                 Next
