@@ -65,7 +65,16 @@ Public Class GardeNixTests
     <Fact>
     Public Sub SplashShowsOnWorkerThread()
         Utilities.ShowSplashScreen()
-        Threading.Thread.Sleep(1000)
+        Dim splash As Form = Nothing
+        Dim deadline = Now.AddSeconds(20)
+        Do While splash Is Nothing AndAlso Now < deadline
+            Application.DoEvents()
+            splash = Application.OpenForms.OfType(Of frmSplash)().FirstOrDefault()
+        Loop
+        Assert.NotNull(splash)
         Assert.True(Utilities.bwSplashy.IsBusy)
+        ' Under Xvfb no window manager activates the worker's window, so its fade timer may not
+        ' run: a click ends the splash's wait as the fade does, and frees the worker.
+        splash.GetType().GetMethod("frmSplash_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(splash, {splash, EventArgs.Empty})
     End Sub
 End Class
