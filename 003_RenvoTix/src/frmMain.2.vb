@@ -155,10 +155,6 @@ Partial Public Class frmMain
                 End If
             End If
 
-            ' Connect the reader the settings name; each tag it reads goes to ProcessTagID.
-            Reader = New clsRfidReader(Me, AddressOf ProcessTagID, tsslReaderStatus)
-            Reader.Start()
-
             ' set the app state to IDLE
             Globals.CurrentState = Globals.AppState.IDLE
 
@@ -200,6 +196,10 @@ Partial Public Class frmMain
             TmrCheckInOut_Tick()
             tmrClockUpdate.Interval = 500   ' 1/2 second
             tmrClockUpdate.Enabled = True
+
+            ' Connect the reader the settings name; each tag it reads goes to ProcessTagID.
+            Reader = New clsRfidReader(Me, AddressOf ProcessTagID, tsslReaderStatus)
+            Reader.Start()
 
             ' Globals.StationType must be set before setWorkGroupTabs runs, because that routine
             ' decides between the UNLIMITED and Specific Tooling tabs from it. Any station type

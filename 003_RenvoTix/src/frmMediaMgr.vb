@@ -267,7 +267,7 @@ Public Class frmMediaMgr
                     ' The file is removed before its database record. When the record delete
                     ' fails, only a log entry is written.
                     File.Delete(lit.FullName)
-                    If Not Globals.DBMgr.DeletePhoto(lit.FullName) Then 'Leave the Tool in the DB if DB Connection is not good.  This is a project requirement.
+                    If Not Globals.DBMgr.DeletePhoto(lit.Name) Then 'Leave the Tool in the DB if DB Connection is not good.  This is a project requirement.
                         Logger.AppLogger.LogMsg(Logger.LogLevel.EXCEPTIONS, "llRemovePCMediaFiles_LinkClicked:Database Exceptions on delete the Database record = {0}", lit.FullName)
                     End If
                     ' Items whose file no longer exists stay checked.
