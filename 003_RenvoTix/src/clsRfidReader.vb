@@ -1,9 +1,9 @@
 ''' <summary>
-''' The station's RFID reader, as the settings name it: ReaderType "Impinj" is reached over TCP at
-''' ReaderAddress ("host" or "host:port", port 5084 when none is given); "RG900" is the ComPort
-''' path read as a stream (a serial device or pseudo-terminal). The reader sends one tag ID per
-''' line; each is handed to the form's tag handler on the UI thread, and the reader's state shows
-''' in the status label. Start connects again, closing any earlier connection.
+''' The station's RFID reader, as the settings name it: ReaderType "RG900" is the ComPort path read
+''' as a stream (a serial device or pseudo-terminal); any other (Impinj) is reached over TCP at
+''' ReaderAddress ("host" or "host:port", port 5084 when none is given). The reader sends one tag
+''' ID per line; each is handed to the form's tag handler on the UI thread, and the reader's state
+''' shows in the status label. Start connects again, ending any earlier connection.
 ''' </summary>
 Public Class clsRfidReader
     Private ReadOnly mForm As Control
@@ -25,33 +25,34 @@ Public Class clsRfidReader
         t.Start()
     End Sub
 
-    Public Sub [Stop]()
+    Private Sub [Stop]()
         Threading.Interlocked.Increment(mGeneration)
         Dim s As IO.Stream = mStream
         mStream = Nothing
-        Try
-            If s IsNot Nothing Then s.Close()
-        Catch ex As Exception
-        End Try
+        ' A socket closes under its blocked read. A device file does not, and closing it would lose
+        ' what that read takes, so its reader hands on the next line it reads and closes it then.
+        If TypeOf s Is Net.Sockets.NetworkStream Then s.Close()
     End Sub
 
     Private Sub Run(gen As Integer)
         Try
-            If App.Configuration.ReaderType.ToUpper = "IMPINJ" Then
-                Dim addr As String() = App.Configuration.ReaderAddress.Split(":"c)
-                mStream = New Net.Sockets.TcpClient(addr(0), If(addr.Length > 1, CInt(addr(1)), 5084)).GetStream()
+            Dim s As IO.Stream
+            If App.Configuration.ReaderType.ToUpper = "RG900" Then
+                s = New IO.FileStream(App.Configuration.ComPort, IO.FileMode.Open, IO.FileAccess.Read)
             Else
-                mStream = New IO.FileStream(App.Configuration.ComPort, IO.FileMode.Open, IO.FileAccess.Read)
+                Dim addr As String() = App.Configuration.ReaderAddress.Split(":"c)
+                s = New Net.Sockets.TcpClient(addr(0), If(addr.Length > 1, CInt(addr(1)), 5084)).GetStream()
             End If
-            ShowState(gen, "Connected", Color.LimeGreen)
-            Dim reader As New IO.StreamReader(mStream, Text.Encoding.ASCII)
-            Do
-                Dim line As String = reader.ReadLine()
-                If line Is Nothing Then Exit Do
-                ' A device file cannot be closed under a blocked read, so after a restart the old
-                ' reader may still take one line; it is handed on while a reader is running.
-                If line.Trim <> "" AndAlso mStream IsNot Nothing Then mForm.BeginInvoke(mOnTag, New List(Of String) From {line.Trim})
-            Loop While gen = mGeneration
+            Using reader As New IO.StreamReader(s, Text.Encoding.ASCII)
+                If gen <> mGeneration Then Exit Sub
+                mStream = s
+                ShowState(gen, "Connected", Color.LimeGreen)
+                Do
+                    Dim line As String = reader.ReadLine()
+                    If line Is Nothing Then Exit Do
+                    If line.Trim <> "" AndAlso mStream IsNot Nothing Then mForm.BeginInvoke(mOnTag, New List(Of String) From {line.Trim})
+                Loop While gen = mGeneration OrElse reader.Peek() >= 0
+            End Using
         Catch ex As Exception
             RenleTro.Logger.AppLogger.LogMsg(RenleTro.Logger.LogLevel.ERR, "RFID reader ({0}): {1}", App.Configuration.ReaderType, ex.Message)
         End Try
