@@ -138,7 +138,7 @@ Public Class FormsTests
     End Function
 
     <Fact>
-    Public Sub SettingsLoadValidateTestTheConnectionAndSave()
+    Public Sub SettingsLoadValidateTestConnectionAndMailAndSave()
         Dim previous = App.Configuration
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "settings-" & Guid.NewGuid().ToString("N") & ".config")
         Try
@@ -158,7 +158,17 @@ Public Class FormsTests
                 f.btnSQLTest.PerformClick()
                 f.txtPassword.Text = SqlServerFixture.Password
                 f.btnSQLTest.PerformClick()
-                Assert.Equal({"Warning: ", "SQL Connection Error: ", "Database Connection Test: "}, d.Seen.Select(Function(s) s.Substring(0, s.IndexOf(":"c) + 2)))
+                ' The test mail goes through the SMTP server on this machine.
+                Using smtp As New SmtpFixture()
+                    f.tcSetup.SelectedTab = f.tpEmail
+                    f.txtSMTPServerName.Text = smtp.ServerName
+                    f.txtFromAddress.Text = "station@example.com"
+                    f.txtToAddress.Text = "crib@example.com"
+                    f.txtSubject.Text = "Station test"
+                    f.btnSendTestEmail.PerformClick()
+                    Assert.Contains("Subject: Station test", Assert.Single(smtp.WaitFor(1)))
+                End Using
+                Assert.Equal({"Warning: ", "SQL Connection Error: ", "Database Connection Test: ", "Success: ", "Success: "}, d.Seen.Select(Function(s) s.Substring(0, s.IndexOf(":"c) + 2)))
 
                 f.txtCartId.Text = "ST-9"
                 f.optImpinj.Checked = True
