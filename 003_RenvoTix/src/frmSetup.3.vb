@@ -242,7 +242,7 @@ Partial Public Class frmSetup
 
 #Region "Hardware Setup Tab"
 
-    Private Sub BrowseForToolFileLocation_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BrowseForToolFileLocation_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
 
         Try
                 ' The dialog result is not checked. On Cancel, SelectedPath keeps its last value,
@@ -319,7 +319,7 @@ Partial Public Class frmSetup
 
 #End Region
 
-    Private Sub LoggingLevel_Changed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LoggingLevel_Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboLogLevel.SelectedIndexChanged
 
         Try
             SetLoggingLevel()
@@ -329,7 +329,7 @@ Partial Public Class frmSetup
 
     End Sub
 
-    Private Sub BrowseForLogo_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BrowseForLogo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnLogoSelection.Click
 
         Dim Result As String = ""
 
