@@ -173,18 +173,18 @@ FROM [dbo].[tblTools] t
 LEFT JOIN [dbo].[tblToolStatus] s ON s.[StatusName] = t.[ToolStatus] OR CAST(s.[StatusCode] AS NVARCHAR(10)) = t.[ToolStatus]
 LEFT JOIN [dbo].[tblCatID] c ON c.[ID] = (SELECT MAX(c2.[ID]) FROM [dbo].[tblCatID] c2 WHERE c2.[UTCNumber] = t.[ToolID])
 GO
--- Tools still checked in to a zone, each with its last activity, under the names taToolsLeftInZone
--- selects; its column mappings take them, in order, into the DataSet's ToolID, LastName, Description,
--- StationID, Zone, SerialNumber, WorkGroup, ActionCode, Disposition, FirstName, Remarks, EmployeeID,
--- DateIn, TagID, DateOut and Expr1.
+-- Tools still checked in to a zone, each with its last activity (no NULL names or remarks: the
+-- reports read them unguarded), under the names taToolsLeftInZone selects; its column mappings take
+-- them, in order, into the DataSet's ToolID, LastName, Description, StationID, Zone, SerialNumber,
+-- WorkGroup, ActionCode, Disposition, FirstName, Remarks, EmployeeID, DateIn, TagID, DateOut, Expr1.
 CREATE VIEW [dbo].[tblToolsLeftInZone] AS
-SELECT t.[ToolID] AS [ToolNumber], u.[LastName] AS [Name], t.[Description], u.[StationID] AS [Location], t.[CurrentZone] AS [Zone],
+SELECT t.[ToolID] AS [ToolNumber], COALESCE(u.[LastName], N'') AS [Name], t.[Description], u.[StationID] AS [Location], t.[CurrentZone] AS [Zone],
        t.[SerialNumber] AS [Serial_Number], t.[CurrentWorkGroup] AS [Project], u.[ActionCode] AS [Position],
-       u.[Disposition] AS [Cost], u.[FirstName] AS [x_Coordinate], u.[Remarks] AS [y_Coordinate], u.[EmployeeID] AS [Inventory_Taken],
+       u.[Disposition] AS [Cost], COALESCE(u.[FirstName], N'') AS [x_Coordinate], COALESCE(u.[Remarks], N'') AS [y_Coordinate], u.[EmployeeID] AS [Inventory_Taken],
        u.[TimeIn] AS [Date_Of_Inventory], t.[TagID] AS [Machine_Serial_Number], u.[TimeOut] AS [Unit_Price], u.[ToolID] AS [Deprecated],
        u.[Timestamp] AS [article_gps_logged_date]
 FROM [dbo].[tblTools] t JOIN [dbo].[tblToolStatus] s ON s.[StatusName] = t.[ToolStatus] OR CAST(s.[StatusCode] AS NVARCHAR(10)) = t.[ToolStatus]
-LEFT JOIN [dbo].[tblToolsUsage] u ON u.[ID] = (SELECT MAX(u2.[ID]) FROM [dbo].[tblToolsUsage] u2 WHERE u2.[ToolID] = t.[ToolID])
+JOIN [dbo].[tblToolsUsage] u ON u.[ID] = (SELECT MAX(u2.[ID]) FROM [dbo].[tblToolsUsage] u2 WHERE u2.[ToolID] = t.[ToolID])
 WHERE s.[StatusCode] = 512
 GO
 CREATE VIEW [dbo].[UserActivity] AS
