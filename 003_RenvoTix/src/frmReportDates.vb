@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Report > Set Starting Dates: edits the begin and end dates the reports use
-''' (App.Configuration.BeginDate and EndDate) and saves them with the other settings.
+''' (App.Configuration.BeginDate and EndDate).
 ''' </summary>
 Public Class frmReportDates
 
@@ -12,7 +12,6 @@ Public Class frmReportDates
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         App.Configuration.BeginDate = dtpBeginDate.Value.Date
         App.Configuration.EndDate = dtpEndDate.Value.Date
-        App.Configuration.Write()
         Me.Close()
     End Sub
 
