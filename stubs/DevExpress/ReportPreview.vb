@@ -1,6 +1,6 @@
 ' Stand-in for DevExpress XtraReports: the print preview. No layout engine: a plain window shows
 ' the report as text, band by band: header labels, one line per row of the DataSource's
-' DataMember with each detail control's value, then the footer labels.
+' DataMember with each detail control's value, then the footer labels. The window's Tag holds the report.
 Imports System.Globalization
 Imports System.Text.RegularExpressions
 Imports DevExpress.XtraReports.UI
@@ -11,7 +11,7 @@ Namespace DevExpress.XtraReports
             GetType(DetailBand), GetType(GroupFooterBand), GetType(PageFooterBand), GetType(BottomMarginBand)}
 
         Sub Show(report As XtraReport)
-            Using f As New Form With {.Text = report.GetType().Name, .Width = 1000, .Height = 650}
+            Using f As New Form With {.Text = report.GetType().Name, .Width = 1000, .Height = 650, .Tag = report}
                 f.Controls.Add(New TextBox With {.Multiline = True, .ReadOnly = True, .WordWrap = False, .TabStop = False,
                     .ScrollBars = ScrollBars.Both, .Dock = DockStyle.Fill, .Text = Render(report),
                     .Font = New Font(FontFamily.GenericMonospace, 9)})
