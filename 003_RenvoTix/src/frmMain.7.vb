@@ -476,6 +476,7 @@ Partial Public Class frmMain
                 Dim TempTool As ToolRecord = SelectedItem.Tag
                 'Set the current Tool
                 CurrentToolRecord = TempTool
+                ToolToUpdate = TempTool
                 'This is to see there is Disposition activity to make it easier to figure what is passed to the details update
                 If TempTool.DispoActivityRecs IsNot Nothing Then
                     DispositionActivityRecs = TempTool.DispoActivityRecs
