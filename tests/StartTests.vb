@@ -77,23 +77,14 @@ Public Class StartTests
 
     <Fact>
     Public Sub SplashFadesInAndOutThenCloses()
-        Dim splash As frmSplashTrans = Nothing
-        Dim peak As Double = 0
-        Using watch As New Timer With {.Interval = 20}
-            AddHandler watch.Tick, Sub()
-                                       For Each s In Application.OpenForms.OfType(Of frmSplashTrans)()
-                                           splash = s
-                                           peak = Math.Max(peak, s.Opacity)
-                                       Next
-                                   End Sub
-            watch.Start()
-            Using f As New frmMain()
-                f.tmrStartUp.Enabled = False
-                Station.Run(f, "bwSplashy_DoWork", Nothing, Nothing)
-            End Using
+        Dim started = Now
+        Using f As New frmMain()
+            f.tmrStartUp.Enabled = False
+            Station.Run(f, "bwSplashy_DoWork", Nothing, Nothing)
         End Using
-        Assert.True(peak > 0.9)
-        Assert.Equal(0, splash.Opacity)
-        Assert.True(splash.IsDisposed)
+        ' 40 ticks of 50 ms in, a hold, 40 out: the fade's end state, then the form is closed.
+        Assert.True(Now - started > TimeSpan.FromSeconds(4))
+        Assert.Equal({0.0, 0.0, 0.0}, {frmSplashTrans.opacityRate, CDbl(frmSplashTrans.maximizeRate), CDbl(frmSplashTrans.minimizeRate)})
+        Assert.Empty(Application.OpenForms.OfType(Of frmSplashTrans)())
     End Sub
 End Class

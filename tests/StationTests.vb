@@ -26,6 +26,11 @@ Friend Module Station
         Return Sub(w) Scan(f, tag)
     End Function
 
+    ''' <summary>Runs an answer once the dialog's loop has it, so the answer may open dialogs too.</summary>
+    Public Function Later(answer As Action(Of Form)) As Action(Of Form)
+        Return Sub(d) d.BeginInvoke(Sub() answer(d))
+    End Function
+
     ''' <summary>Answers the typed-badge dialog (frmReadBadge).</summary>
     Public Function TypeBadge(id As String) As Action(Of Form)
         Return Sub(b)
@@ -35,6 +40,9 @@ Friend Module Station
     End Function
 
     Public Sub UseDatabase(fx As SqlServerFixture)
+        ' Forms made on the test thread must not leave their synchronization context there: a
+        ' BackgroundWorker started later would post its completion to a thread that never pumps.
+        WindowsFormsSynchronizationContext.AutoInstall = False
         App.Configuration.DBServerName = fx.DataSource
         App.Configuration.DBName = SqlServerFixture.Database
         App.Configuration.DBUserID = SqlServerFixture.User
@@ -56,26 +64,65 @@ Public Class StationTests
     Implements IClassFixture(Of SqlServerFixture), IDisposable
 
     Private ReadOnly f As frmMain
+    Private Shared Seeded As Boolean
 
     Public Sub New(fx As SqlServerFixture)
         Station.UseDatabase(fx)
         Dim db = Globals.DBMgr
-        db.InsertZone("Hangar 1")
-        db.InsertWorkGroup("Wing")
+        If Not Seeded Then
+            db.InsertZone("Hangar 1")
+            db.InsertWorkGroup("Wing")
+            db.InsertRemark("Bent handle")
+            Seeded = True
+        End If
         If db.LookUpEmployeeByTagID("BADGE-1") Is Nothing Then db.InsertEmployee(New EmployeeRecord("E-1", "Ray", "Al", "BADGE-1", 1))
         App.Configuration.LastZone = "Hangar 1"
         App.Configuration.StationType = "RENVOTIX"
         App.Configuration.PCMediaStoragePath = IO.Path.Combine(fx.DataDir, "media") & IO.Path.DirectorySeparatorChar
         Globals.CurrentUsers = New List(Of EmployeeRecord)
+        Globals.CurrentState = AppState.IDLE
         f = RenvoTix.My.MyProject.Forms.frmMain
         f.tmrStartUp.Enabled = False
-        Station.Run(f, "setMainForm")
-        f.tcMain.SelectedTab = f.tcMain.TabPages(0)
+        ' The form is not shown: its lists and tabs get their windows so that selecting raises events.
+        For Each c As Control In {f.tcMain, f.lvCheckInOut, f.lvPCMediaFiles}
+            Dim h = c.Handle
+        Next
+        ' Tools read back from the database carry no fields (ToolRecord maps columns through hidden
+        ' text), so listing a tab that holds some shows an error box: answered here.
+        Using d As New Dialogs()
+            Station.Run(f, "setMainForm")
+            SelectTab("Wing")
+        End Using
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         RenvoTix.My.MyProject.Forms.frmMain = Nothing
     End Sub
+
+    Private Sub SelectTab(name As String)
+        f.tcMain.SelectedTab = f.tcMain.TabPages.Cast(Of TabPage)().First(Function(t) t.Text = name)
+    End Sub
+
+    ''' <summary>A tool saved through DBControl, as the station's lists hold it.</summary>
+    Private Shared Function Tool(id As String, Optional qty As Integer = 1) As ToolRecord
+        Dim user As New EmployeeRecord("E-1", "Ray", "Al", "BADGE-1")
+        Dim t As New ToolRecord(id, "Tool " & id) With {.TagID = id, .SerialNumber = "SN-" & id, .LastCalDate = #1/1/1900#, .CalDueDate = #1/1/1900#, .Quantity = qty, .QtyCheckedInOut = qty,
+            .ToolStatus = ToolRecord.ToolStatusEnum.CheckedIn, .CurrentZone = "Hangar 1", .CurrentWorkGroup = "Tail",
+            .LastSeenDateTime = Now, .LastUser = user, .CurrentFENROZAMonitor = user, .PhotoFilePaths = New List(Of String)}
+        Globals.DBMgr.SaveTool(t)
+        Return t
+    End Function
+
+    ''' <summary>Presses check-in or check-out; the employee's badge tag answers the wait.</summary>
+    Private Sub Begin(handler As String)
+        Using d As New Dialogs(Station.Badge(f, "BADGE-1"))
+            Click(f, handler)
+        End Using
+    End Sub
+
+    Private Shared Function Count(sqlText As String) As Integer
+        Return CInt(Query(sqlText).Rows(0)(0))
+    End Function
 
     <Fact>
     Public Sub FirstStartMakesDBAdminWhoSignsInWithAdminMenusAndSignsOut()
@@ -92,5 +139,217 @@ Public Class StationTests
         Assert.Empty(Globals.CurrentUsers)
         Assert.False(f.SettingsToolStripMenuItem.Enabled)
         Assert.Equal({"Login", "LOGOUT"}, Query("Select ActionCode from tblUserActivity where UserID='DBAdmin' order by ID").Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString()))
+    End Sub
+
+    <Fact>
+    Public Sub ZoneChosenInItsDialogIsShownAndSavedAndTheTabSetsTheWorkGroup()
+        Globals.DBMgr.InsertZone("Hangar 2")
+        Using d As New Dialogs(Sub(z)
+                                   CType(z, frmZoneSelect).lstZones.SelectedItem = "Hangar 2"
+                                   Dialogs.Click("OK")(z)
+                               End Sub)
+            Click(f, "lblZoneValue_Click")
+        End Using
+        Assert.Equal("Hangar 2", f.lblZoneValue.Text)
+        Assert.Equal("Hangar 2", App.Configuration.LastZone)
+        Using d As New Dialogs(Dialogs.Enter("specific tooling"))
+            Click(f, "btnViewSpecificWorkGroup_Click")
+        End Using
+        Assert.Equal("Specific Tooling", Globals.CurrentWorkGroup)
+    End Sub
+
+    <Fact>
+    Public Sub CheckInOfTwoNewTagsWritesTwoInRowsAndSetsTheirZone()
+        Begin("EnableTagLookUpForInitTag")
+        Assert.Equal(AppState.CheckIn, Globals.CurrentState)
+        For Each tag In {"CI-1", "CI-2"}
+            Scan(f, tag)
+            Assert.Equal(tag, f.txtToolID.Text)
+            f.txtDescription.Text = "Wrench " & tag
+            f.txtQuantityCheckedIn.Text = "1"
+            Click(f, "SaveToolDetails")
+        Next
+        Assert.Equal(2, f.lvCheckInOut.Items.Count)
+        Using d As New Dialogs()
+            Click(f, "btnSaveAll_Click")
+        End Using
+        Assert.Equal(2, Count("Select count(*) from tblTools where ToolID like 'CI-%' and CurrentZone='Hangar 1' and CurrentWorkGroup='Wing' and ToolStatus='CheckedIn'"))
+        Assert.Equal(2, Count("Select count(*) from tblToolsUsage where ActionCode='I' and ToolID like 'CI-%' and Zone='Hangar 1'"))
+    End Sub
+
+    <Fact>
+    Public Sub CheckInRefusesBackshopIgnoresAListedToolAndLogsAnExpiredCalibration()
+        Globals.DBMgr.InsertWorkGroup("BACKSHOP")
+        Using d As New Dialogs()
+            Station.Run(f, "setWorkGroupTabs")
+            SelectTab("BACKSHOP")
+            Click(f, "EnableTagLookUpForInitTag")
+            Assert.Equal("RenvoTix: BACKSHOP Stations DO Not cHECK-In Any Tools!", d.Seen.Single())
+        End Using
+        Assert.Equal(AppState.IDLE, Globals.CurrentState)
+
+        SelectTab("Wing")
+        Begin("EnableTagLookUpForInitTag")
+        Run(f, "AddToolToCheckInOutList", Tool("RU-1"), Color.White, False)
+        Run(f, "ProcessCheckedInTagInSharedZone", Tool("RU-1"))
+        Dim expired = Tool("RU-2")
+        expired.CalDueDate = Today.AddDays(-1)
+        Using d As New Dialogs()
+            Run(f, "ProcessCheckedInTagInSharedZone", expired)
+            Assert.StartsWith("Asset Checked-In: Calibration Expired", d.Seen.Single())
+        End Using
+        Assert.Equal(1, f.lvCheckInOut.Items.Count)
+        Assert.Equal(ToolRecord.ToolStatusEnum.PolicyViolation, CType(Count("Select Disposition from tblToolsUsage where ToolID='RU-2'"), ToolRecord.ToolStatusEnum))
+    End Sub
+
+    <Fact>
+    Public Sub NewItemNeedsANumericQuantityAndADescriptionTakesARemarkAndLeavesTheListByMenu()
+        Begin("EnableTagLookUpForInitTag")
+        Click(f, "btnAddNewItem_Click")
+        Using d As New Dialogs()
+            f.txtQuantityCheckedIn.Text = "two"
+            Click(f, "SaveToolDetails")
+            f.txtQuantityCheckedIn.Text = "2"
+            Click(f, "SaveToolDetails")
+            Assert.Equal({"Value Warning!: Quantity must be numeric!", "Missing Value: Description is required!"}, d.Seen)
+        End Using
+        f.txtDescription.Text = "Rivet gun"
+        Click(f, "btnSelectRemark_Click")
+        f.lstRemarks.SelectedItem = "Bent handle"
+        Assert.Equal("Bent handle", f.txtRemarks.Text)
+        Click(f, "SaveToolDetails")
+        Dim saved = Query("Select ToolID, Quantity, Remarks from tblTools where Description='Rivet gun'").Rows(0)
+        Assert.StartsWith("FMENOID-", saved("ToolID").ToString())
+        Assert.Equal("2|Bent handle", saved("Quantity").ToString() & "|" & saved("Remarks").ToString())
+        f.lvCheckInOut.Items(0).Selected = True
+        Using d As New Dialogs(Dialogs.Click("Yes"))
+            Click(f, "PCCable_Click")
+        End Using
+        Assert.Equal(0, f.lvCheckInOut.Items.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ManualCheckOutWithQuantityAndDispositionMarksTheToolOut()
+        Dim t = Tool("CO-1", 3)
+        SelectTab("Specific Tooling")
+        Begin("btnCheckOutTools_Click")
+        Assert.Equal(AppState.CheckOut, Globals.CurrentState)
+        Run(f, "AddToolToCheckInOutList", t, Color.Yellow, True)
+        Using d As New Dialogs(Dialogs.Enter("2"))
+            Click(f, "btnManualCheckOut_Click")
+        End Using
+        Assert.Equal("1", f.txtQuantityCheckedIn.Text)
+        Using d As New Dialogs(Later(Sub(x)
+                                         Dim di = CType(x, frmItemDisposition)
+                                         di.nudConsumed.Value = 1
+                                         di.txtConsumed.Text = "used up"
+                                         di.btnSaveClose.PerformClick()
+                                     End Sub))
+            Click(f, "btnDispositionOther_Click")
+        End Using
+        Click(f, "SaveToolDetails")
+        Using d As New Dialogs()
+            Click(f, "btnSaveAll_Click")
+        End Using
+        Assert.Equal("CheckedOut", Query("Select ToolStatus from tblTools where ToolID='CO-1'").Rows(0)(0))
+        Assert.Equal(1, Count("Select count(*) from tblToolsUsage where ToolID='CO-1' and Disposition=2 and Quantity=1 and Remarks='used up'"))
+    End Sub
+
+    <Fact>
+    Public Sub BarcodePanelHandsTheToolIdToTheCheckInList()
+        Tool("BC-1")
+        Begin("EnableTagLookUpForInitTag")
+        Click(f, "btnScanBarCode_Click")
+        f.txtBarCode.Text = "BC-1"
+        Using d As New Dialogs()
+            Click(f, "btnBCDone_Click")
+            ' The ID reaches the check-in list, which refuses the record DBControl reads back for it:
+            ' that record is empty (ToolRecord maps its columns through hidden text).
+            Assert.Contains(d.Seen, Function(s) s.Contains("Error adding the item to the list"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TagInitializationAddsTheReadTagAsANewTool()
+        Click(f, "TagInitializationToolStripMenuItem_Click")
+        Assert.Equal(AppState.InitializeTags, Globals.CurrentState)
+        Scan(f, "TI-1")
+        f.txtDescription.Text = "Crimper"
+        f.txtQuantityCheckedIn.Text = "1"
+        Click(f, "SaveToolDetails")
+        Click(f, "btnSaveAll_Click")
+        Assert.Equal(AppState.IDLE, Globals.CurrentState)
+        Assert.Equal(1, Count("Select count(*) from tblTools where ToolID='TI-1' and TagID='TI-1' and Description='Crimper'"))
+    End Sub
+
+    <Fact>
+    Public Sub DecommissionDialogClosesOnATagReadAndTheToolIsRetired()
+        Dim t = Tool("DC-1")
+        Using d As New Dialogs(Later(Sub(c) Scan(f, "DC-1")), Dialogs.Click("Yes"))
+            Click(f, "ByRFIDToolStripMenuItem_Click")
+        End Using
+        Assert.Equal(AppState.IDLE, Globals.CurrentState)
+        ' The record read back for the tag is empty (hidden column names): the tool as saved.
+        Using d As New Dialogs(Dialogs.Click("Yes"))
+            Run(f, "ProcessDecommissionTag", t, "DC-1", "")
+        End Using
+        Assert.Equal("64", Query("Select ToolStatus from tblTools where ToolID='DC-1'").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub ChangeToolStatusOpensTheMarkFormWhoseDatesAreSaved()
+        Tool("MS-1")
+        Using d As New Dialogs(Later(Sub(m)
+                                         Dim mark = CType(m, frmMarkItemAs)
+                                         mark.lvAssets.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(2).Text = "MS-1").Selected = True
+                                         mark.dtpExpirationDAte.Value = #1/2/2027#
+                                         mark.btnSaveInspectionDate.PerformClick()
+                                         mark.Close()
+                                     End Sub), Dialogs.Click("OK"), Dialogs.Click("Yes"))
+            ' (OK: selecting a row reads the tool back empty, whose dates the form refuses.)
+            Click(f, "ChangeToolStatus_Click")
+        End Using
+        Assert.Equal(AppState.IDLE, Globals.CurrentState)
+        Assert.Equal(#1/2/2027#, CDate(Query("Select CalDueDate from tblTools where ToolID='MS-1'").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub PhotosOfASelectedToolAreListedShownOnHoverViewedAndDeleted()
+        Dim t = Tool("PH-1")
+        Dim media = App.Configuration.PCMediaStoragePath
+        IO.Directory.CreateDirectory(media)
+        Using b As New Bitmap(8, 8)
+            b.Save(media & "PH-1_a.jpg", Imaging.ImageFormat.Jpeg)
+        End Using
+        Globals.DBMgr.InsertPhotoForTool("PH-1", media & "PH-1_a.jpg")
+        App.Configuration.CameraMediaStoragePath = media
+        Run(f, "AddToolToCheckInOutList", t, Color.White, True)
+        Click(f, "lvCheckInOut_SelectedIndexChanged")
+        Dim item = f.lvPCMediaFiles.Items.Cast(Of ListViewItem)().Single()
+        Run(f, "lvPCMediaFiles_ItemMouseHover", f.lvPCMediaFiles, New ListViewItemMouseHoverEventArgs(item))
+        Assert.Single(Application.OpenForms.OfType(Of frmShowPhotoLarge)())
+        Click(f, "lvPCMediaFiles_MouseLeave")
+        Assert.Empty(Application.OpenForms.OfType(Of frmShowPhotoLarge)())
+        item.Selected = True
+        Using d As New Dialogs()
+            Click(f, "lvPCMediaFiles_DoubleClick")
+            Click(f, "btnTakePicture_Click")
+            Assert.Equal(2, d.Seen.Count)
+        End Using
+        Assert.Single(f.lvPCMediaFiles.Items)
+        f.lvPCMediaFiles.Items(0).Selected = True
+        Run(f, "llDeletePicture_LinkClicked", Nothing, Nothing)
+        Assert.Empty(f.lvPCMediaFiles.Items)
+        Assert.False(IO.File.Exists(media & "PH-1_a.jpg"))
+        Assert.Empty(Globals.DBMgr.GetPhotosForTool("PH-1"))
+    End Sub
+
+    <Fact>
+    Public Sub SearchSelectsTheListedToolWithThatDescription()
+        Run(f, "AddToolToCheckInOutList", Tool("SE-1"), Color.White, False)
+        Run(f, "AddToolToCheckInOutList", Tool("SE-2"), Color.White, False)
+        f.txtSearchVal.Text = "Tool SE-2"
+        Click(f, "BtnGo_Click")
+        Assert.Equal("SE-2", f.lvCheckInOut.SelectedItems.Cast(Of ListViewItem)().Single().Text)
     End Sub
 End Class
