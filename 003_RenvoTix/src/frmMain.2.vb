@@ -20,6 +20,7 @@ Partial Public Class frmMain
     Private WithEvents WaitFor As frmWaitForBadgeTag
     Private boolClosing As Boolean
     Private strHardWareKey As String = ""
+    Private Reader As clsRfidReader
 
     '*****************************************************************************************
     '*  Procedure: frmMain_FormClosing (ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
@@ -195,6 +196,10 @@ Partial Public Class frmMain
             TmrCheckInOut_Tick()
             tmrClockUpdate.Interval = 500   ' 1/2 second
             tmrClockUpdate.Enabled = True
+
+            ' Connect the reader the settings name; each tag it reads goes to ProcessTagID.
+            Reader = New clsRfidReader(Me, AddressOf ProcessTagID, tsslReaderStatus)
+            Reader.Start()
 
             ' Globals.StationType must be set before setWorkGroupTabs runs, because that routine
             ' decides between the UNLIMITED and Specific Tooling tabs from it. Any station type

@@ -575,6 +575,7 @@ Partial Public Class frmMain
 
             ClearFields()
             DisableDetails()
+            Reader.Start()
 
         Catch ex As Exception
 
