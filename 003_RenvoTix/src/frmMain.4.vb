@@ -409,7 +409,7 @@ Partial Public Class frmMain
                             If (trec2 Is Nothing) Then
                                 ' THIS IS A TOOL BUT NOT FOUND. ADD THE NEW TOOL.
                                 ProcessAddToolTag(Nothing, TagID, "")
-                                ' The tag is shown again after AddNewTool_OnFly, in case that call
+                                ' The tag is shown again after ProcessAddToolTag, in case that call
                                 ' changes the label.
                                 Me.lblTagID.Text = TagID
 
@@ -438,7 +438,7 @@ Partial Public Class frmMain
                     Case Globals.AppState.DecommissionTags
                         Dim trx As ToolRecord = Globals.DBMgr.LookUpToolByTagID(TagID)
                         ' The decommission dialog is closed, and the message is shown, before
-                        ' InitTagID_Decommision runs.
+                        ' ProcessDecommissionTag runs.
                         CancelDecommission.Close()
                         Me.tsslMessage.Text = "ITEM WAS DECOMMISIONED" & TagID
                         ShowInfo("DECOMMISIONING", "ITEM DECOMMISIONED " & TagID, ToolTipIcon.Info)

@@ -243,7 +243,7 @@ Partial Public Class frmMain
 
                                 If tr.Quantity > 1 Then
                                     intQtyCheckedInOut = getInputBoxNumericValue(tr.Quantity)
-                                    ' A result of -99 from GetQuantityCheckedIn ends the check-out
+                                    ' A result of -99 from getInputBoxNumericValue ends the check-out
                                     ' with no list or database change. Setting MyToolRecord to
                                     ' Nothing only clears this local parameter, not the caller's
                                     ' variable.
@@ -455,7 +455,7 @@ Partial Public Class frmMain
                 txtQuantityCheckedIn.Text = "0"
                 ' #1/1/1900# is the empty-date value. The expired-calibration check only counts
                 ' due dates after #2/1/1900#, so this default never reads as expired. These
-                ' defaults are set after ClearForAddNewItem so they override whatever it leaves.
+                ' defaults are set after btnAddNewItem_Click so they override whatever it leaves.
                 dtpLastCalDate.Value = #1/1/1900#
                 dtpCalDueDate.Value = #1/1/1900#
             Else

@@ -631,7 +631,7 @@ Partial Public Class frmMain
             If Tool.Quantity > 1 Then
 
                 QtyCheckingOut = getInputBoxNumericValue(Tool.Quantity)
-                ' -99 from GetCheckOutQuantity means the check-out was abandoned. The status and
+                ' -99 from getInputBoxNumericValue means the check-out was abandoned. The status and
                 ' user set above have already been assigned to the record.
                 If QtyCheckingOut = -99 Then
                     Tool = Nothing
