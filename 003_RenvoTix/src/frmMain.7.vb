@@ -476,6 +476,7 @@ Partial Public Class frmMain
                 Dim TempTool As ToolRecord = SelectedItem.Tag
                 'Set the current Tool
                 CurrentToolRecord = TempTool
+                ToolToUpdate = TempTool
                 'This is to see there is Disposition activity to make it easier to figure what is passed to the details update
                 If TempTool.DispoActivityRecs IsNot Nothing Then
                     DispositionActivityRecs = TempTool.DispoActivityRecs
@@ -630,7 +631,7 @@ Partial Public Class frmMain
             If Tool.Quantity > 1 Then
 
                 QtyCheckingOut = getInputBoxNumericValue(Tool.Quantity)
-                ' -99 from GetCheckOutQuantity means the check-out was abandoned. The status and
+                ' -99 from getInputBoxNumericValue means the check-out was abandoned. The status and
                 ' user set above have already been assigned to the record.
                 If QtyCheckingOut = -99 Then
                     Tool = Nothing
