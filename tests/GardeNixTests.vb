@@ -63,18 +63,12 @@ Public Class GardeNixTests
     End Sub
 
     <Fact>
-    Public Sub SplashShowsOnWorkerThread()
-        Utilities.ShowSplashScreen()
-        Dim splash As Form = Nothing
-        Dim deadline = Now.AddSeconds(20)
-        Do While splash Is Nothing AndAlso Now < deadline
-            Application.DoEvents()
-            splash = Application.OpenForms.OfType(Of frmSplash)().FirstOrDefault()
-        Loop
-        Assert.NotNull(splash)
-        Assert.True(Utilities.bwSplashy.IsBusy)
-        ' Under Xvfb no window manager activates the worker's window, so its fade timer may not
-        ' run: a click ends the splash's wait as the fade does, and frees the worker.
-        splash.GetType().GetMethod("frmSplash_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(splash, {splash, EventArgs.Empty})
+    Public Sub SplashFadesInAndOut()
+        ' The worker's own body, run here: a worker thread's window gets no timer under Xvfb once
+        ' another thread owns windows, as it does in this test run.
+        Utilities.bwSplashy_DoWork(Nothing, Nothing)
+        Dim splash = Application.OpenForms.OfType(Of frmSplash)().Last()
+        Assert.Equal(0.0, splash.Opacity)
+        splash.Close()
     End Sub
 End Class
