@@ -13,9 +13,7 @@ Public Class DataLayerTests
     Private ReadOnly Sql As GardeNix.DataAccess
 
     Public Sub New(fx As SqlServerFixture)
-        App.Configuration.SQLConnectionString = fx.ConnectionString
-        App.Configuration.DBName = SqlServerFixture.Database
-        Globals.DBMgr = New DBControl(fx.ConnectionString)
+        fx.UseForProgram()
         Db = Globals.DBMgr
         Sql = New GardeNix.DataAccess(GardeNix.DataAccess.enumDBType.SqlServer, fx.ConnectionString)
     End Sub

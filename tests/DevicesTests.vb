@@ -15,9 +15,7 @@ Public Class DevicesTests
     Private ReadOnly Sql As GardeNix.DataAccess
 
     Public Sub New(fx As SqlServerFixture)
-        App.Configuration.SQLConnectionString = fx.ConnectionString
-        App.Configuration.DBName = SqlServerFixture.Database
-        Globals.DBMgr = New DBControl(fx.ConnectionString)
+        fx.UseForProgram()
         Db = Globals.DBMgr
         Sql = New GardeNix.DataAccess(GardeNix.DataAccess.enumDBType.SqlServer, fx.ConnectionString)
     End Sub
@@ -120,7 +118,7 @@ Public Class DevicesTests
         Using main As New frmMain()
             main.tmrStartUp.Enabled = False ' no sign-in at start: check-in asks for the badge
             Dim handle = main.Handle
-            GetType(frmMain).GetMethod("setMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, Nothing)
+            Station.Run(main, "setMainForm")
             Pump(Function() main.tsslReaderStatus.Available)
             Assert.Equal("Disconnected", main.tsslReaderStatus.Text) ' no reader there yet
 

@@ -13,12 +13,7 @@ Public Class FormsTests
 
     Public Sub New(fx As SqlServerFixture)
         Me.Fx = fx
-        App.Configuration.DBServerName = fx.DataSource
-        App.Configuration.DBName = SqlServerFixture.Database
-        App.Configuration.DBUserID = SqlServerFixture.User
-        App.Configuration.DBPassWord = SqlServerFixture.Password
-        App.Configuration.SQLConnectionString = fx.ConnectionString
-        Globals.DBMgr = New DBControl(fx.ConnectionString)
+        fx.UseForProgram()
     End Sub
 
     Private Shared Function Shown(Of T As Form)(f As T) As T

@@ -13,10 +13,9 @@ Public Class ReportsTests
     Private ReadOnly Sql As GardeNix.DataAccess
 
     Public Sub New(fx As SqlServerFixture)
-        App.Configuration.SQLConnectionString = fx.ConnectionString
+        fx.UseForProgram()
         App.Configuration.BeginDate = Today
         App.Configuration.EndDate = Today.AddDays(1)
-        Globals.DBMgr = New DBControl(fx.ConnectionString)
         Db = Globals.DBMgr
         Sql = New GardeNix.DataAccess(GardeNix.DataAccess.enumDBType.SqlServer, fx.ConnectionString)
     End Sub

@@ -48,6 +48,19 @@ Public Class SqlServerFixture
         End Get
     End Property
 
+    ''' <summary>Points the program's settings and database manager at this server, as its start does.</summary>
+    Public Sub UseForProgram()
+        ' Forms made on the test thread must not leave their synchronization context there: a
+        ' BackgroundWorker started later would post its completion to a thread that never pumps.
+        WindowsFormsSynchronizationContext.AutoInstall = False
+        App.Configuration.DBServerName = DataSource
+        App.Configuration.DBName = Database
+        App.Configuration.DBUserID = User
+        App.Configuration.DBPassWord = Password
+        App.Configuration.SQLConnectionString = ConnectionString
+        Globals.DBMgr = New DBControl(ConnectionString)
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not Server.HasExited Then Server.Kill()
         Server.WaitForExit(5000)

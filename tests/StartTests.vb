@@ -15,7 +15,7 @@ Public Class StartTests
     Implements IClassFixture(Of SqlServerFixture)
 
     Public Sub New(fx As SqlServerFixture)
-        Station.UseDatabase(fx)
+        fx.UseForProgram()
     End Sub
 
     <Fact>

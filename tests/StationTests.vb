@@ -39,18 +39,6 @@ Friend Module Station
                End Sub
     End Function
 
-    Public Sub UseDatabase(fx As SqlServerFixture)
-        ' Forms made on the test thread must not leave their synchronization context there: a
-        ' BackgroundWorker started later would post its completion to a thread that never pumps.
-        WindowsFormsSynchronizationContext.AutoInstall = False
-        App.Configuration.DBServerName = fx.DataSource
-        App.Configuration.DBName = SqlServerFixture.Database
-        App.Configuration.DBUserID = SqlServerFixture.User
-        App.Configuration.DBPassWord = SqlServerFixture.Password
-        App.Configuration.SQLConnectionString = fx.ConnectionString
-        Globals.DBMgr = New DBControl(fx.ConnectionString)
-    End Sub
-
     Public Function Query(sqlText As String) As DataTable
         Return New GardeNix.DataAccess(GardeNix.DataAccess.enumDBType.SqlServer, App.Configuration.SQLConnectionString).ExecuteQuery(sqlText).Tables(0)
     End Function
@@ -67,7 +55,7 @@ Public Class StationTests
     Private Shared Seeded As Boolean
 
     Public Sub New(fx As SqlServerFixture)
-        Station.UseDatabase(fx)
+        fx.UseForProgram()
         Dim db = Globals.DBMgr
         If Not Seeded Then
             db.InsertZone("Hangar 1")
