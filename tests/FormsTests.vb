@@ -111,16 +111,26 @@ Public Class FormsTests
     End Sub
 
     <Fact>
-    Public Sub BackUpCopiesTheDatabaseAndTheMediaFiles()
+    Public Sub BackUpCopiesTheDatabaseAndTheMediaFilesAndKeepsItsFolder()
         Dim media = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "media-" & Guid.NewGuid().ToString("N"))).FullName
         Dim target = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "backup-" & Guid.NewGuid().ToString("N"))).FullName
         IO.File.WriteAllText(IO.Path.Combine(media, "T-1.jpg"), "photo")
-        App.Configuration.PCMediaStoragePath = media
-        Using d As New Dialogs(), f = Shown(New frmBackUp)
-            f.txtBackUpDir.Text = target
-            f.btnBackUp.PerformClick()
-            Assert.Equal("Backed up successfully", f.lblStatus.Text)
-        End Using
+        Dim previous = App.Configuration
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "settings-" & Guid.NewGuid().ToString("N") & ".config")
+        Try
+            App.Configuration = ConfigIn(file)
+            App.Configuration.DBName = SqlServerFixture.Database
+            App.Configuration.PCMediaStoragePath = media
+            Using d As New Dialogs(), f = Shown(New frmBackUp)
+                f.txtBackUpDir.Text = target
+                f.btnBackUp.PerformClick()
+                Assert.Equal("Backed up successfully", f.lblStatus.Text)
+            End Using
+            Assert.Equal(target & "\", ConfigIn(file).BackUpLocation) ' what the next start reads
+        Finally
+            App.Configuration = previous
+            IO.File.Delete(file)
+        End Try
         Assert.True(New IO.FileInfo(IO.Path.Combine(target, "ZoneLog.mdf")).Length > 0)
         Assert.Equal("photo", IO.File.ReadAllText(IO.Path.Combine(target, "T-1.jpg")))
         IO.Directory.Delete(media, True) : IO.Directory.Delete(target, True)
@@ -179,6 +189,30 @@ Public Class FormsTests
             Assert.Equal("Impinj", saved.ReaderType)
             Assert.Equal(14.0, saved.Antenna4Power)
             Assert.Equal(-68, saved.Ant1Sensitivity)
+        Finally
+            App.Configuration = previous
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SettingsShowAZoneStationAsTheMonitorStationAndSaveTheChosenType()
+        Dim previous = App.Configuration
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "settings-" & Guid.NewGuid().ToString("N") & ".config")
+        Try
+            App.Configuration = ConfigIn(file)
+            App.Configuration.StationID = "ST-1"
+            App.Configuration.StationType = "RENVOTIX"
+            Using d As New Dialogs(), f = Shown(New frmSetup)
+                Assert.True(f.rbFENROZAMonitor.Checked)
+                f.btnOK.PerformClick()
+            End Using
+            Assert.Equal("RENVOTIX", ConfigIn(file).StationType)
+            Using d As New Dialogs(), f = Shown(New frmSetup)
+                f.rbToolCrib.Checked = True
+                f.btnOK.PerformClick()
+            End Using
+            Assert.Equal("TOOLCRIB", ConfigIn(file).StationType)
         Finally
             App.Configuration = previous
             IO.File.Delete(file)

@@ -40,7 +40,7 @@ Public Class ReportsTests
     End Sub
 
     ''' <summary>Runs what opens the report preview, answering first the dialogs given; returns the report.</summary>
-    Private Shared Function Report(Of T As XtraReport)(run As Action, ParamArray before As Action(Of Form)()) As T
+    Friend Shared Function Report(Of T As XtraReport)(run As Action, ParamArray before As Action(Of Form)()) As T
         Dim rpt As T = Nothing
         Using d As New Dialogs(before.Concat(New Action(Of Form)() {Sub(f)
                                                                          rpt = DirectCast(f.Tag, T)
@@ -98,9 +98,16 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
-    Public Sub AllItemsAllZonesOpensWithTheBeginDate()
+    Public Sub AllItemsAllZonesListsEveryZonesToolsActiveSinceBeginDate()
         Seed("AA-1", "Bay 3", ToolRecord.ToolStatusEnum.CheckedIn)
+        Seed("AA-2", "Bay 13", ToolRecord.ToolStatusEnum.CheckedOut)
+        Seed("AA-3", "Bay 3", ToolRecord.ToolStatusEnum.CheckedIn)
+        Sql.ExecuteNonQuery("Update tblToolsUsage set Timestamp='2000-01-01' where ToolID='AA-3'")
         Dim rpt = FromMenu(Of rptAllItemsAllZones1)(Function(f) f.AllItemsAllZonesMenuItem, "Bay 3")
+        Dim listed = Ids(rpt.ToolTracPriteMexDataSet1.Tools)
+        Assert.Contains("AA-1", listed)
+        Assert.Contains("AA-2", listed)
+        Assert.DoesNotContain("AA-3", listed)
         Assert.Equal(Today.ToShortDateString, rpt.xrlblBeginDate.Text)
     End Sub
 
@@ -139,14 +146,19 @@ Public Class ReportsTests
     Public Sub ItemsLeftInZoneListsCheckedInToolsWithWhoLeftThem()
         Seed("L-1", "Bay 6", ToolRecord.ToolStatusEnum.CheckedIn)
         Seed("L-2", "Bay 6", ToolRecord.ToolStatusEnum.CheckedOut)
+        Seed("L-3", "Bay 16", ToolRecord.ToolStatusEnum.CheckedIn)
+        Seed("L-4", "Bay 6", ToolRecord.ToolStatusEnum.CheckedIn)
+        Sql.ExecuteNonQuery("Update tblToolsUsage set Timestamp='2999-01-01' where ToolID='L-4'")
         Dim rpt = FromMenu(Of rptItemsLeftInZone)(Function(f) f.ItemsLeftInZoneToolStripMenuItem, "Bay 6")
-        Dim row = rpt.ToolTracPriteMexDataSet1.tblToolsLeftInZone.Single(Function(r) r.ToolID = "L-1")
+        Dim row = rpt.ToolTracPriteMexDataSet1.tblToolsLeftInZone.Single()
+        Assert.Equal("L-1", row.ToolID)
         Assert.Equal(CStr(CHAR_ACTION_CODE_IN), row.ActionCode)
         Assert.Equal("Ann", row.FirstName)
-        Assert.DoesNotContain("L-2", Ids(rpt.ToolTracPriteMexDataSet1.tblToolsLeftInZone))
         Assert.StartsWith("Smith", rpt.xrlblConsumedBy.Text)
         Assert.Equal(App.Configuration.EndDate.ToShortDateString, rpt.xrlblEndDate.Text)
-        Assert.Contains("TAG-L-1", Html(Function(r) r.ItemsLeftInZone()))
+        Dim page = Html(Function(r) r.ItemsLeftInZone())
+        Assert.Contains("TAG-L-1", page)
+        Assert.DoesNotContain("TAG-L-3", page)
     End Sub
 
     <Fact>

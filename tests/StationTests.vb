@@ -92,18 +92,18 @@ Public Class StationTests
     End Sub
 
     ''' <summary>A tool saved through DBControl, as the station's lists hold it.</summary>
-    Private Shared Function Tool(id As String, Optional qty As Integer = 1) As ToolRecord
+    Private Shared Function Tool(id As String, Optional qty As Integer = 1, Optional status As ToolRecord.ToolStatusEnum = ToolRecord.ToolStatusEnum.CheckedIn) As ToolRecord
         Dim user As New EmployeeRecord("E-1", "Ray", "Al", "BADGE-1")
         Dim t As New ToolRecord(id, "Tool " & id) With {.TagID = id, .SerialNumber = "SN-" & id, .LastCalDate = #1/1/1900#, .CalDueDate = #1/1/1900#, .Quantity = qty, .QtyCheckedInOut = qty,
-            .ToolStatus = ToolRecord.ToolStatusEnum.CheckedIn, .CurrentZone = "Hangar 1", .CurrentWorkGroup = "Tail",
+            .ToolStatus = status, .CurrentZone = "Hangar 1", .CurrentWorkGroup = "Tail",
             .LastSeenDateTime = Now, .LastUser = user, .CurrentFENROZAMonitor = user, .PhotoFilePaths = New List(Of String)}
         Globals.DBMgr.SaveTool(t)
         Return t
     End Function
 
     ''' <summary>Presses check-in or check-out; the employee's badge tag answers the wait.</summary>
-    Private Sub Begin(handler As String)
-        Using d As New Dialogs(Station.Badge(f, "BADGE-1"))
+    Private Sub Begin(handler As String, Optional badge As String = "BADGE-1")
+        Using d As New Dialogs(Station.Badge(f, badge))
             Click(f, handler)
         End Using
     End Sub
@@ -127,6 +127,16 @@ Public Class StationTests
         Assert.Empty(Globals.CurrentUsers)
         Assert.False(f.SettingsToolStripMenuItem.Enabled)
         Assert.Equal({"Login", "LOGOUT"}, Query("Select ActionCode from tblUserActivity where UserID='DBAdmin' order by ID").Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString()))
+    End Sub
+
+    <Fact>
+    Public Sub UnknownBadgeIsAddedUnderTheTypedIdAndNameAndSignsIn()
+        Using d As New Dialogs(Later(Station.Badge(f, "BADGE-77")), Dialogs.Click("Yes"), Dialogs.Enter("Quinn"), Dialogs.Enter("E-77"))
+            Click(f, "EnableTagLookUpForInitTag")
+        End Using
+        Assert.Equal({"E-77", "Quinn", "BADGE-77"}, Query("Select Employee_ID, LastName, TagID from tblEmployees where TagID='BADGE-77'").Rows.Cast(Of DataRow)().Single().ItemArray)
+        Assert.Equal("E-77", Globals.CurrentUserCheckingInOut.EmployeeId)
+        Assert.Equal(AppState.CheckIn, Globals.CurrentState)
     End Sub
 
     <Fact>
@@ -180,7 +190,7 @@ Public Class StationTests
         Begin("EnableTagLookUpForInitTag")
         Run(f, "AddToolToCheckInOutList", Tool("RU-1"), Color.White, False)
         Run(f, "ProcessCheckedInTagInSharedZone", Tool("RU-1"))
-        Dim expired = Tool("RU-2")
+        Dim expired = Tool("RU-2", status:=ToolRecord.ToolStatusEnum.CheckedOut) ' not checked in anywhere
         expired.CalDueDate = Today.AddDays(-1)
         Using d As New Dialogs()
             Run(f, "ProcessCheckedInTagInSharedZone", expired)
@@ -241,6 +251,89 @@ Public Class StationTests
         End Using
         Assert.Equal("CheckedOut", Query("Select ToolStatus from tblTools where ToolID='CO-1'").Rows(0)(0))
         Assert.Equal(1, Count("Select count(*) from tblToolsUsage where ToolID='CO-1' and Disposition=2 and Quantity=1 and Remarks='used up'"))
+    End Sub
+
+    <Fact>
+    Public Sub CheckOutTakesAToolCheckedInAndLogsOneNotCheckedInAsAViolation()
+        Dim checkedIn = Tool("OZ-1")
+        Dim checkedOut = Tool("OZ-2", status:=ToolRecord.ToolStatusEnum.CheckedOut)
+        Begin("btnCheckOutTools_Click")
+        Using d As New Dialogs(Dialogs.Enter("hand carried"))
+            Run(f, "ProcessCheckedOutTag", checkedIn)
+            Run(f, "ProcessCheckedOutTag", checkedOut)
+        End Using
+        Assert.Equal({"OZ-1"}, f.lvCheckInOut.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+        Assert.Equal(ToolRecord.ToolStatusEnum.CheckedOut, checkedIn.ToolStatus)
+        Assert.Equal(0, Count("Select count(*) from tblToolsUsage where ToolID='OZ-1'"))
+        Assert.Equal(1, Count("Select count(*) from tblToolsUsage where ToolID='OZ-2' and Remarks='Checked-In to another Zone : hand carried'"))
+    End Sub
+
+    <Fact>
+    Public Sub EachCheckedOutToolKeepsItsDispositionWhenAnotherIsSelected()
+        Begin("btnCheckOutTools_Click")
+        For Each id In {"DS-1", "DS-2"}
+            Run(f, "AddToolToCheckInOutList", Tool(id, 3), Color.Yellow, True)
+            Using d As New Dialogs(Dialogs.Enter("2"))
+                Click(f, "btnManualCheckOut_Click")
+            End Using
+            Using d As New Dialogs(Later(Sub(x)
+                                             Dim di = CType(x, frmItemDisposition)
+                                             di.nudConsumed.Value = 1
+                                             di.txtConsumed.Text = "used on " & id
+                                             di.btnSaveClose.PerformClick()
+                                         End Sub))
+                Click(f, "btnDispositionOther_Click")
+            End Using
+            Click(f, "SaveToolDetails")
+        Next
+        For Each item As ListViewItem In f.lvCheckInOut.Items
+            item.Selected = True
+        Next
+        Using d As New Dialogs()
+            Click(f, "btnSaveAll_Click")
+        End Using
+        For Each id In {"DS-1", "DS-2"}
+            Assert.Equal(1, Count("Select count(*) from tblToolsUsage where ToolID='" & id & "' and Disposition=2 and Remarks='used on " & id & "'"))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub CheckInsAndOutsWriteInAndOutRowsWhoseMinutesTheTimeInZoneReportsShow()
+        Globals.DBMgr.InsertEmployee(New EmployeeRecord("E-15", "Vance", "Di", "BADGE-15"))
+        Globals.DBMgr.InsertWorkGroup("Gear")
+        Using d As New Dialogs()
+            Station.Run(f, "setWorkGroupTabs")
+            SelectTab("Gear")
+        End Using
+        For Each tag In {"TZ-1", "TZ-2"}
+            Begin("EnableTagLookUpForInitTag", "BADGE-15")
+            Scan(f, tag)
+            f.txtDescription.Text = "Gauge " & tag
+            f.txtQuantityCheckedIn.Text = "1"
+            Click(f, "SaveToolDetails")
+            Dim t = CType(f.lvCheckInOut.Items(0).Tag, ToolRecord)
+            Using d As New Dialogs()
+                Click(f, "btnSaveAll_Click")
+            End Using
+            Begin("btnCheckOutTools_Click", "BADGE-15")
+            Using d As New Dialogs()
+                Run(f, "ProcessCheckedOutTag", t)
+                Click(f, "btnSaveAll_Click")
+            End Using
+        Next
+        Dim rows = Query("Select ID, ActionCode from tblUserActivity where UserID='E-15' order by ID").Rows.Cast(Of DataRow)().ToList()
+        Assert.Equal({"IN", "OUT", "IN", "OUT"}, rows.Select(Function(r) r("ActionCode").ToString()))
+        Dim sql As New GardeNix.DataAccess(GardeNix.DataAccess.enumDBType.SqlServer, App.Configuration.SQLConnectionString)
+        Dim times = {"08:00:00", "08:30:00", "09:00:00", "09:45:00"}
+        For i = 0 To 3
+            sql.ExecuteNonQuery("Update tblUserActivity set TimeStamp='" & Today.ToString("yyyy-MM-dd ") & times(i) & "' where ID=" & rows(i)("ID").ToString())
+        Next
+        App.Configuration.BeginDate = Today
+        App.Configuration.EndDate = Today.AddDays(1)
+        Dim byEmployee = ReportsTests.Report(Of rptTimeInZoneEmployee)(Sub() f.TimeInZoneByEmployeeToolStripMenuItem.PerformClick())
+        Assert.Equal(75, byEmployee.ToolTracPriteMexDataSet1.UserTimeInZone.Single(Function(r) r.UserID = "E-15").TotalMinutes)
+        Dim byGroup = ReportsTests.Report(Of rptTimeInZoneWorkGroup)(Sub() f.TimeInZoneByWorkGroupToolStripMenuItem.PerformClick())
+        Assert.Equal(75, byGroup.ToolTracPriteMexDataSet1.UserTimeInZone.Single(Function(r) r.WorkGroup = "Gear").TotalMinutes)
     End Sub
 
     <Fact>

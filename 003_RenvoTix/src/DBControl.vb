@@ -75,6 +75,24 @@ Public Class DBControl
         Return UserActivityRec
     End Function
 
+    ''' <summary>
+    ''' The employee's latest IN or OUT row of tblUserActivity (Nothing when there is none): the
+    ''' row check-in and check-out read to tell whether the employee is in the zone.
+    ''' </summary>
+    Public Function GetLastEmployeeInOutActivity(ByVal pUserId As String) As UserActivityRecord
+        Try
+            Using con As New SqlClient.SqlConnection(m_ConnectionString), cmd As New SqlClient.SqlCommand("Select top 1 * from tblUserActivity where UserID = @UserID and ActionCode in ('IN', 'OUT') order by TimeStamp DESC, ID DESC", con), da As New SqlClient.SqlDataAdapter(cmd)
+                Dim dt As New DataTable
+                cmd.Parameters.AddWithValue("@UserID", pUserId)
+                If da.Fill(dt) > 0 Then Return New UserActivityRecord(dt.Rows(0))
+            End Using
+        Catch ex As Exception
+            AppLogger.LogMsgUncond(Logger.LogLevel.Off, "Exception in GetLastEmployeeInOutActivity()", GardeNix.Utilities.getFullErrorMessage(ex))
+            Throw New System.Exception("Exception in GetLastEmployeeInOutActivity()", ex)
+        End Try
+        Return Nothing
+    End Function
+
     Public Function GetConsumedItemsForZone(Zone As String) As List(Of ToolRecord)
         Dim strSQL As String = ""
         Dim ds As DataSet = Nothing
@@ -96,7 +114,7 @@ Public Class DBControl
         Dim retval As New ToolTracDataSet.tblToolsLeftInZoneDataTable
         Dim ta As New ToolTracDataSetTableAdapters.taToolsLeftInZone
         ta.Connection.ConnectionString = App.Configuration.SQLConnectionString
-        ta.FillByZone(retval, pStartDate, pEndDate, pZone)
+        ta.FillByZoneBetweenDates(retval, pStartDate, pEndDate, pZone)
         Return retval
     End Function
 
@@ -1099,7 +1117,7 @@ Public Class DBControl
             strSQL = "Select * from tblTools where ToolID='" & SqlText(ToolID) & "'"
             m_ds = m_da.ExecuteQuery(strSQL)
             For Each dro As DataRow In m_ds.Tables(0).Rows
-                If dro.Item("ToolStatus").ToString.ToUpper = CHAR_ACTION_CODE_IN Then
+                If dro.Item("ToolStatus").ToString.ToUpper = ToolRecord.ToolStatusEnum.CheckedIn.ToString.ToUpper Then
                     CurrentZone = dro.Item("CurrentZone").ToString
                     Return True
                 Else

@@ -19,7 +19,7 @@ Public Class LanguageSection
     Public Const BarCode As String = "BARCODE"
     Public Const RFID As String = "RFID"
     Public Const OCR As String = "OCR"
-    Public Const MonitorStationType As String = "MONITOR"
+    Public Const MonitorStationType As String = "RENVOTIX"
     Public Const ToolCribStationType As String = "TOOLCRIB"
     Public Const SetupFormUHFReaderTabCaption As String = "UHF Readers"
     Public Const ErrorLoading As String = "Error loading the settings: "

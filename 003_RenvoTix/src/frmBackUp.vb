@@ -42,7 +42,7 @@ Public Class frmBackUp
 
             '2. Make a copy of the database
             App.Configuration.BackUpLocation = backuplocation
-            My.Settings.Save()
+            App.Configuration.Write()
 
             Try
 

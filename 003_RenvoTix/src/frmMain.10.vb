@@ -159,7 +159,7 @@ Partial Public Class frmMain
             tableAdapter.ClearBeforeFill = True
             ' Unlike the other tool reports, this fill is bounded by both BeginDate and EndDate
             ' and filtered to CurrentZone.
-            tableAdapter.FillByZone(rpt.ToolTracPriteMexDataSet1.tblToolsLeftInZone, App.Configuration.BeginDate,
+            tableAdapter.FillByZoneBetweenDates(rpt.ToolTracPriteMexDataSet1.tblToolsLeftInZone, App.Configuration.BeginDate,
                                     App.Configuration.EndDate, CurrentZone)
 
             ' The two labels belong to the report, not to a row, so each row overwrites them.

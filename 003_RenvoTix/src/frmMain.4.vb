@@ -347,7 +347,7 @@ Partial Public Class frmMain
                                     ' cancelled prompt returns an empty string and skips the
                                     ' insert.
                                     If (rtnName <> "" And rtnid <> "") Then
-                                        Dim newEmployee As EmployeeRecord = New EmployeeRecord(TagID, rtnid, rtnName, TagID, 0)
+                                        Dim newEmployee As EmployeeRecord = New EmployeeRecord(rtnid, rtnName, "", TagID, 0)
                                         Globals.DBMgr.InsertEmployee(newEmployee)
                                     Else
                                         MsgBox("Failed To Add New User To Local Database!")

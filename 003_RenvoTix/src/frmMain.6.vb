@@ -203,7 +203,7 @@ Partial Public Class frmMain
                 Case AppState.CheckIn
                     ' An IN login row is added only when the employee has no earlier activity or
                     ' the last one was OUT. This avoids writing two IN rows in a row.
-                    Dim lastUserActivity = DBMgr.GetLastEmployeeUserActivity("IN", CurrentUserCheckingInOut.EmployeeId)
+                    Dim lastUserActivity = DBMgr.GetLastEmployeeInOutActivity(CurrentUserCheckingInOut.EmployeeId)
                     If Not lastUserActivity Is Nothing Then
                         If lastUserActivity.ActionCode = "OUT" Then
                             DBMgr.InsertUserLogin(CurrentUserCheckingInOut, "IN")
@@ -261,7 +261,7 @@ Partial Public Class frmMain
                 Case AppState.CheckOut
                     ' An OUT login row is added only when the last activity was IN. An employee
                     ' with no earlier activity gets no OUT row.
-                    Dim lastUserActivity = DBMgr.GetLastEmployeeUserActivity("OUT", CurrentUserCheckingInOut.EmployeeId)
+                    Dim lastUserActivity = DBMgr.GetLastEmployeeInOutActivity(CurrentUserCheckingInOut.EmployeeId)
                     If Not lastUserActivity Is Nothing Then
                         If lastUserActivity.ActionCode = "IN" Then
                             DBMgr.InsertUserLogin(CurrentUserCheckingInOut, "OUT")

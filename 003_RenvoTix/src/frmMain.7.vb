@@ -480,11 +480,8 @@ Partial Public Class frmMain
                 'This is to see there is Disposition activity to make it easier to figure what is passed to the details update
                 If TempTool.DispoActivityRecs IsNot Nothing Then
                     DispositionActivityRecs = TempTool.DispoActivityRecs
-                ElseIf DispositionActivityRecs IsNot Nothing Then
-                    ' Any disposition records left over from the previous selection are emptied
-                    ' before this tool's details are shown.
-                    DispositionActivityRecs.Clear()
                 Else
+                    ' A new list, so the records the previous selection's tool keeps stay with it.
                     DispositionActivityRecs = New List(Of ActivityRecord)
                 End If
 

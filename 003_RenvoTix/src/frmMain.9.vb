@@ -445,7 +445,7 @@ Partial Public Class frmMain
 
             ' Unlike the per-zone reports, both zone and status are passed as "%" here, not as a
             ' single value.
-            dsAdapter.FillByZoneLastActiveStatus2(rpt.ToolTracPriteMexDataSet1.Tools, "%", App.Configuration.BeginDate, "%")
+            dsAdapter.FillByZoneLikeLastActiveStatusLike(rpt.ToolTracPriteMexDataSet1.Tools, "%", App.Configuration.BeginDate, "%")
 
             rpt.ShowPreviewDialog()
 

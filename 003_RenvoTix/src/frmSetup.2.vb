@@ -45,7 +45,7 @@ Partial Public Class frmSetup
                         rbBarCode.Checked = True
                 End Select
 
-                If App.Configuration.StationType = "MONITOR" Then
+                If App.Configuration.StationType = "RENVOTIX" Then
                     rbFENROZAMonitor.Checked = True
                 Else
                     rbToolCrib.Checked = True

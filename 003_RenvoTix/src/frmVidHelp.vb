@@ -137,7 +137,9 @@ Public Class frmVidHelp
     End Sub
 
     Private Sub btnStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStop.Click
-
+        If ShockWavePlayer.IsPlaying Then
+            ShockWavePlayer.StopPlay()
+        End If
     End Sub
 
     Private Sub tmrBlank_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrBlank.Tick
