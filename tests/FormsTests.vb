@@ -115,10 +115,7 @@ Public Class FormsTests
         Dim media = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "media-" & Guid.NewGuid().ToString("N"))).FullName
         Dim target = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "backup-" & Guid.NewGuid().ToString("N"))).FullName
         IO.File.WriteAllText(IO.Path.Combine(media, "T-1.jpg"), "photo")
-        Dim previous = App.Configuration
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "settings-" & Guid.NewGuid().ToString("N") & ".config")
-        Try
-            App.Configuration = ConfigIn(file)
+        InSettingsFile(Sub(file)
             App.Configuration.DBName = SqlServerFixture.Database
             App.Configuration.PCMediaStoragePath = media
             Using d As New Dialogs(), f = Shown(New frmBackUp)
@@ -127,13 +124,23 @@ Public Class FormsTests
                 Assert.Equal("Backed up successfully", f.lblStatus.Text)
             End Using
             Assert.Equal(target & "\", ConfigIn(file).BackUpLocation) ' what the next start reads
+        End Sub)
+        Assert.True(New IO.FileInfo(IO.Path.Combine(target, "ZoneLog.mdf")).Length > 0)
+        Assert.Equal("photo", IO.File.ReadAllText(IO.Path.Combine(target, "T-1.jpg")))
+        IO.Directory.Delete(media, True) : IO.Directory.Delete(target, True)
+    End Sub
+
+    ''' <summary>Runs body on settings kept in a new file of their own, then puts the program's back.</summary>
+    Private Shared Sub InSettingsFile(body As Action(Of String))
+        Dim previous = App.Configuration
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "settings-" & Guid.NewGuid().ToString("N") & ".config")
+        Try
+            App.Configuration = ConfigIn(file)
+            body(file)
         Finally
             App.Configuration = previous
             IO.File.Delete(file)
         End Try
-        Assert.True(New IO.FileInfo(IO.Path.Combine(target, "ZoneLog.mdf")).Length > 0)
-        Assert.Equal("photo", IO.File.ReadAllText(IO.Path.Combine(target, "T-1.jpg")))
-        IO.Directory.Delete(media, True) : IO.Directory.Delete(target, True)
     End Sub
 
     Private Shared Function ConfigIn(file As String) As AppConfig
@@ -144,10 +151,7 @@ Public Class FormsTests
 
     <Fact>
     Public Sub SettingsLoadValidateTestConnectionAndMailAndSave()
-        Dim previous = App.Configuration
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "settings-" & Guid.NewGuid().ToString("N") & ".config")
-        Try
-            App.Configuration = ConfigIn(file)
+        InSettingsFile(Sub(file)
             App.Configuration.DBServerName = Fx.DataSource
             App.Configuration.DBName = SqlServerFixture.Database
             App.Configuration.DBUserID = SqlServerFixture.User
@@ -189,18 +193,12 @@ Public Class FormsTests
             Assert.Equal("Impinj", saved.ReaderType)
             Assert.Equal(14.0, saved.Antenna4Power)
             Assert.Equal(-68, saved.Ant1Sensitivity)
-        Finally
-            App.Configuration = previous
-            IO.File.Delete(file)
-        End Try
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub SettingsShowAZoneStationAsTheMonitorStationAndSaveTheChosenType()
-        Dim previous = App.Configuration
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "settings-" & Guid.NewGuid().ToString("N") & ".config")
-        Try
-            App.Configuration = ConfigIn(file)
+        InSettingsFile(Sub(file)
             App.Configuration.StationID = "ST-1"
             App.Configuration.StationType = "RENVOTIX"
             Using d As New Dialogs(), f = Shown(New frmSetup)
@@ -213,10 +211,7 @@ Public Class FormsTests
                 f.btnOK.PerformClick()
             End Using
             Assert.Equal("TOOLCRIB", ConfigIn(file).StationType)
-        Finally
-            App.Configuration = previous
-            IO.File.Delete(file)
-        End Try
+        End Sub)
     End Sub
 
     <Fact>
