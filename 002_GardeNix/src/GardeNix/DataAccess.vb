@@ -432,7 +432,7 @@ Public Class DataAccess
                 con = CreateSqlConnection(cs)
                 RetFromSQL = RetSQL(con, sqlStatement, tableName)
                 Exit Do
-            Catch ex As SqlException
+            Catch ex As Exception When TypeOf ex.GetBaseException() Is SqlException
                 ' A retry happens only when the base message starts with the literal checked here.
                 ' Other SqlExceptions rethrow at once. If all three attempts match, the function
                 ' ends without assigning a result and returns Nothing instead of throwing.
