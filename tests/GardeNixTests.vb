@@ -50,8 +50,8 @@ Public Class GardeNixTests
         Dim s = "Torque wrench #4"
         Assert.Equal(s, Utilities.ALPEncryption.DecryptWithALP(Utilities.ALPEncryption.EncryptWithALP(s)))
         Assert.Equal("application/pdf", Utilities.getMIMEType(".pdf"))
-        Assert.True(Utilities.RegCreateKey("SOFTWARE\Classes\GXT"))
-        Assert.True(Utilities.RegSetValue("SOFTWARE\Classes\GXT", "Content Type", "text/gxt"))
+        Assert.True(Utilities.RegCreateKey("SOFTWARE\Classes\.GXT"))
+        Assert.True(Utilities.RegSetValue("SOFTWARE\Classes\.GXT", "Content Type", "text/gxt"))
         Assert.Equal("text/gxt", Utilities.getMIMEType("gxt"))
         Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(dir)

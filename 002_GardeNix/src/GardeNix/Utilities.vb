@@ -38,7 +38,8 @@ Namespace GardeNix
         Public Shared Function RegCreateKey( _
                                ByVal strKey As String) As Boolean
             Try
-                Registry.CurrentUser.CreateSubKey(strKey)
+                Using regNewKey As RegistryKey = Registry.CurrentUser.CreateSubKey(strKey)
+                End Using
                 RegCreateKey = True
             Catch ex As Exception
                 RegCreateKey = False
@@ -145,7 +146,7 @@ Namespace GardeNix
                         getMIMEType = Constants.AppMIMETypes.Rtf
                     Case Else
                         Try
-                            getMIMEType = RegGetValue("SOFTWARE\Classes\" & strFileType & "\", "Content Type")
+                            getMIMEType = RegGetValue("SOFTWARE\Classes\." & strFileType & "\", "Content Type")
                         Catch ex As Exception
 
                         End Try
@@ -164,7 +165,7 @@ Namespace GardeNix
             Try
                 setupXMLDocument = New XmlDocument
                 setupXMLDocument.PreserveWhitespace = True
-                setupXMLDocument.CreateProcessingInstruction("xml", "version='1.0' encoding='UTF-8'")
+                setupXMLDocument.AppendChild(setupXMLDocument.CreateXmlDeclaration("1.0", "UTF-8", Nothing))
             Catch ex As Exception
                 Throw New Exception(Constants.Q & New StackFrame().GetMethod().Name & Constants.Q & Constants._INSIDE_THIS_METHOD, ex)
             End Try
@@ -183,7 +184,7 @@ Namespace GardeNix
             Try
                 FileLocation = FileLocation.ToUpper
                 Ext = Ext.ToUpper
-                Dim NewFileName As String = Left(FileLocation, Len(FileLocation) - 3) & Ext
+                Dim NewFileName As String = System.IO.Path.ChangeExtension(FileLocation, Ext)
                 File.Move(FileLocation, NewFileName)
                 ChangeFileExtension = NewFileName
             Catch ex As Exception
@@ -223,13 +224,13 @@ Namespace GardeNix
             Catch
             End Try
             Try
-                getFilePathBits.Extension = strFilepath.Substring(strFilepath.LastIndexOf(".") + 1)
+                If getFilePathBits.Filename.LastIndexOf(".") >= 0 Then getFilePathBits.Extension = getFilePathBits.Filename.Substring(getFilePathBits.Filename.LastIndexOf(".") + 1) Else getFilePathBits.Extension = ""
             Catch
             End Try
             Try
                 getFilePathBits.FilenameNoExt = getFilePathBits.Filename.Substring(0, getFilePathBits.Filename.LastIndexOf("."))
             Catch
-
+                getFilePathBits.FilenameNoExt = getFilePathBits.Filename
             End Try
             Try
                 getFilePathBits.Path = strFilepath.Substring(0, strFilepath.LastIndexOf(Constants.FSBackslash) + 1)
@@ -324,7 +325,7 @@ Namespace GardeNix
                 iStyle = Buttons
                 sTitle = Title
 
-                thrd = New Threading.Thread(New Threading.ThreadStart(AddressOf ShowMsgBox))
+                thrd = New Threading.Thread(Sub() MsgBox(Prompt, Buttons, Title))
                 thrd.Start()
             End Sub
 
