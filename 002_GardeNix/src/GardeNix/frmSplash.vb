@@ -23,7 +23,7 @@ Partial Public NotInheritable Class frmSplash
         Else
             ApplicationTitle.Text = System.IO.Path.GetFileNameWithoutExtension(My.Application.Info.AssemblyName)
         End If
-        Version.Text = System.String.Format(Version.Text, My.Application.Info.Version.ToString)
+        Version.Text = System.String.Format("Version {0}", My.Application.Info.Version.ToString)
         Copyright.Text = My.Application.Info.Copyright
         ' Load does not return until the timer or a click sets bDone.
         Do
