@@ -56,6 +56,14 @@ Public Class EmployeeRecord
     End Get
     Set(value As Image)
       m_BadgePhotoImage = value
+      If value Is Nothing Then
+        Me.BadgePhotoBytes = Nothing
+      Else
+        Using ms As New MemoryStream()
+          value.Save(ms, System.Drawing.Imaging.ImageFormat.Png)
+          Me.BadgePhotoBytes = ms.ToArray()
+        End Using
+      End If
     End Set
   End Property
   Dim m_BadgePhotoImage As Image
@@ -239,6 +247,14 @@ Public Class ToolRecord
     End Get
     Set(value As Image)
       m_PhotoImage = value
+      If value Is Nothing Then
+        Me.PhotoBytes = Nothing
+      Else
+        Using ms As New MemoryStream()
+          value.Save(ms, System.Drawing.Imaging.ImageFormat.Png)
+          Me.PhotoBytes = ms.ToArray()
+        End Using
+      End If
     End Set
   End Property
   Dim m_PhotoImage As Image
@@ -287,7 +303,7 @@ Public Class ToolRecord
             ' below.
             Me.Quantity = CType(oDataRow.Item(DC.ColumnName).ToString & "", Int32)
           Case Txt(606)
-            If IsDate(CDate(oDataRow(DC.ColumnName).ToString)) Then
+            If IsDate(oDataRow(DC.ColumnName).ToString) Then
               Me.LastSeenDateTime = (oDataRow(DC.ColumnName).ToString & "")
             Else
               Me.LastSeenDateTime = Txt(650)
@@ -334,14 +350,14 @@ Public Class ToolRecord
           Case Txt(1050)
             Me.MFRPart = oDataRow.Item(DC.ColumnName).ToString & ""
           Case Txt(1068)
-            If oDataRow.Item(DC.ColumnName).ToString = "" Then Me.LastCalDate = Txt(650) Else If IsDate(CDate(oDataRow(DC.ColumnName).ToString)) Then Me.LastCalDate = (oDataRow(DC.ColumnName).ToString & "") Else Me.LastSeenDateTime = Txt(650)
+            If oDataRow.Item(DC.ColumnName).ToString = "" Then Me.LastCalDate = Txt(650) Else If IsDate(oDataRow(DC.ColumnName).ToString) Then Me.LastCalDate = (oDataRow(DC.ColumnName).ToString & "") Else Me.LastCalDate = Txt(650)
           Case Txt(1094)
             ' Empty text yields the Txt(650) date; otherwise the column text is converted to Date.
-            If oDataRow.Item(DC.ColumnName).ToString = "" Then Me.CalDueDate = Txt(650) Else If IsDate(CDate(oDataRow(DC.ColumnName).ToString)) Then Me.CalDueDate = (oDataRow(DC.ColumnName).ToString & "") Else Me.CalDueDate = Txt(650)
+            If oDataRow.Item(DC.ColumnName).ToString = "" Then Me.CalDueDate = Txt(650) Else If IsDate(oDataRow(DC.ColumnName).ToString) Then Me.CalDueDate = (oDataRow(DC.ColumnName).ToString & "") Else Me.CalDueDate = Txt(650)
           Case Txt(1118)
-            If oDataRow.Item(DC.ColumnName).ToString = "" Then Me.InServiceDate = Txt(650) Else If IsDate(CDate(oDataRow(DC.ColumnName).ToString)) Then Me.InServiceDate = (oDataRow(DC.ColumnName).ToString & "") Else Me.InServiceDate = Txt(650)
+            If oDataRow.Item(DC.ColumnName).ToString = "" Then Me.InServiceDate = Txt(650) Else If IsDate(oDataRow(DC.ColumnName).ToString) Then Me.InServiceDate = (oDataRow(DC.ColumnName).ToString & "") Else Me.InServiceDate = Txt(650)
           Case Txt(1148)
-            If oDataRow.Item(DC.ColumnName).ToString = "" Then Me.OutServiceDate = Txt(650) Else If IsDate(CDate(oDataRow(DC.ColumnName).ToString)) Then Me.OutServiceDate = (oDataRow(DC.ColumnName).ToString & "") Else Me.OutServiceDate = Txt(650)
+            If oDataRow.Item(DC.ColumnName).ToString = "" Then Me.OutServiceDate = Txt(650) Else If IsDate(oDataRow(DC.ColumnName).ToString) Then Me.OutServiceDate = (oDataRow(DC.ColumnName).ToString & "") Else Me.OutServiceDate = Txt(650)
           Case Txt(1180)
             Me.MaxComRating = oDataRow.Item(DC.ColumnName).ToString & ""
           Case Txt(1208)
@@ -355,7 +371,7 @@ Public Class ToolRecord
           Case Txt(1304)
             Me.Remarks = oDataRow.Item(DC.ColumnName).ToString & ""
           Case Txt(1322)
-            If oDataRow.Item(DC.ColumnName).ToString = "" Then Me.ExpectedReturnDate = Txt(650) Else If IsDate(CDate(oDataRow(DC.ColumnName).ToString)) Then Me.ExpectedReturnDate = (oDataRow(DC.ColumnName).ToString & "") Else Me.ExpectedReturnDate = Txt(650)
+            If oDataRow.Item(DC.ColumnName).ToString = "" Then Me.ExpectedReturnDate = Txt(650) Else If IsDate(oDataRow(DC.ColumnName).ToString) Then Me.ExpectedReturnDate = (oDataRow(DC.ColumnName).ToString & "") Else Me.ExpectedReturnDate = Txt(650)
         End Select
       Next
 
