@@ -65,6 +65,7 @@ Public Class Devices
                 dev.Disconnect()
             End If
             dev.Dispose()
+            dev = Nothing
         End If
 
     End Sub
@@ -207,6 +208,8 @@ Public Class Devices
 
             If Result = True Then
                 Result = dev.FileExists(dr)
+            Else
+                Return Result
             End If
 
             ' A file that is not there still returns True with "File not found to delete.", so
