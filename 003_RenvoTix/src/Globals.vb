@@ -184,6 +184,7 @@ Public Module Globals
             larger.Height = 750
             larger.StartPosition = FormStartPosition.CenterScreen
             larger.ShowDialog()
+            larger.Dispose()
 
         Catch ex As Exception
             'Do nothing
