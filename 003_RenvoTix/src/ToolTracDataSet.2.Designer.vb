@@ -217,7 +217,7 @@ Partial Public Class ToolTracDataSet
             Me.columnAutoKey.Unique = true
             Me.columnDate.MaxLength = 50
             Me.columnTime.MaxLength = 50
-            Me.columnComments.MaxLength = 3
+            Me.columnComments.MaxLength = -1
             Me.columnSerial.MaxLength = 50
             Me.columnModel.MaxLength = 50
             Me.columnProject.MaxLength = 50
