@@ -98,7 +98,7 @@ Public Class clsCamera
     Public Function GetDevice() As Boolean
         Try
             Dim WIA_DeviceManager_GUID As New Guid("A1F4E726-8CF1-11D1-BF92-0060081ED811")
-            Dim c As WIA.CommonDialog = Activator.CreateInstance(Marshal.GetTypeFromCLSID(WIA_DeviceManager_GUID))
+            Dim c As WIA.CommonDialog = New WIA.CommonDialog()
             Dim device = c.ShowSelectDevice(WIA.WiaDeviceType.VideoDeviceType, False, True)
             If device IsNot Nothing Then
                 For Each prop As WIA.Property In device.Properties
@@ -132,8 +132,8 @@ Public Class clsCamera
     End Function
 
     ''' <summary>
-    ''' SelectedDevice must be set by GetDevice first. Returns False if the command fails or if no
-    ''' format of the taken item equals the registry extension.
+    ''' SelectedDevice must be set by GetDevice first. Returns False if the command fails or if the
+    ''' taken item offers no JPEG format.
     ''' </summary>
     Public Function GrabPic() As Boolean
         Dim img As WIA.Item
@@ -152,9 +152,10 @@ Public Class clsCamera
         ' name follows that machine's registration.
         CRK = Registry.ClassesRoot.OpenSubKey("MIME\Database\Content Type\image/jpeg")
         FileExtension = CRK.GetValue("Extension")
+        CRK.Close()
 
         For Each pic In img.Formats
-            If pic = FileExtension Then
+            If pic = WIA.FormatID.wiaFormatJPEG Then
                 Dim ItemNumber As Integer
                 Dim ImgFile = img.Transfer(pic)
                 ItemNumber = 1
