@@ -52,8 +52,8 @@ Public Class clsDigitalCamera
                 tmpLogicalDisk = Replace(tmpTargetDeviceID, "\", "#", 1, -1, CompareMethod.Text)
 
                 ' This is a case-insensitive substring test on the PnP class, not the name. An
-                ' empty pMediaDeviceName matches every entity.
-                If tmpTargetDeviceClass.ToUpper.Contains(mDeviceName.ToUpper) Then
+                ' empty pMediaDeviceName matches every entity that has a class.
+                If tmpTargetDeviceClass IsNot Nothing AndAlso tmpTargetDeviceClass.ToUpper.Contains(mDeviceName.ToUpper) Then
                     ' This method never sets the flag back to False, so it stays True after any
                     ' earlier match.
                     mCameraIsConnedted = True 'Device has been Found
@@ -66,17 +66,20 @@ Public Class clsDigitalCamera
                         LogicalDiskSearcher = New ManagementObjectSearcher("Associators Of {Win32_DiskDrive.DeviceID='" & tmpTargetDevicePath & "'} Where AssocClass = Win32_DiskDriveToDiskPartition")
                         LogicalDiskCollection = LogicalDiskSearcher.Get
 
-                        For Each oLogicalDisk As ManagementObject In LogicalDiskCollection
-                            SrearchForDeviceByName = CStr(oLogicalDisk.GetPropertyValue("DeviceID"))
-                            ' Make sure the path exists (check by using the drive letter at the start of it then the path we get from 'App.Config')
-                            Dim tPath As String = SrearchForDeviceByName & App.Configuration.CameraMediaStoragePath
+                        For Each oPartition As ManagementObject In LogicalDiskCollection
+                            SrearchForDeviceByName = CStr(oPartition.GetPropertyValue("DeviceID"))
+                            Dim PartitionSearcher As New ManagementObjectSearcher("Associators Of {Win32_DiskPartition.DeviceID='" & SrearchForDeviceByName & "'} Where AssocClass = Win32_LogicalDiskToPartition")
+                            For Each oLogicalDisk As ManagementObject In PartitionSearcher.Get
+                                ' Make sure the path exists (check by using the drive letter at the start of it then the path we get from 'App.Config')
+                                Dim tPath As String = CStr(oLogicalDisk.GetPropertyValue("DeviceID")) & App.Configuration.CameraMediaStoragePath
 
-                            ' Only a partition holding the configured storage folder becomes
-                            ' MediaDrv and updates MediaPathFQ.
-                            If IO.Directory.Exists(tPath) Then
-                                mMediaDrv = CStr(oLogicalDisk.GetPropertyValue("DeviceID"))
-                                DeviceMediaPath()
-                            End If
+                                ' Only a logical disk holding the configured storage folder becomes
+                                ' MediaDrv and updates MediaPathFQ.
+                                If IO.Directory.Exists(tPath) Then
+                                    mMediaDrv = CStr(oLogicalDisk.GetPropertyValue("DeviceID"))
+                                    DeviceMediaPath()
+                                End If
+                            Next
 
                         Next
                     Next
@@ -131,6 +134,7 @@ Public Class clsDigitalCamera
         Catch ex As Exception
             AppLogger.LogMsg(LogLevel.Error, "Failed to get List Of Media Files, GetMediaFiles {0}", ex.ToString)
         End Try
+        mMediaFiles = tmpPictureFiles
         Return tmpPictureFiles
     End Function
 
@@ -160,8 +164,8 @@ Public Class clsDigitalCamera
                     For Each tFI In pFilesToCopy
                         tCopyFilePath = Path.Combine(pPCPath, tFI.Name)
 
-                        If Not File.Exists(tCopyFilePath) Then
-                            tFI.CopyTo(tCopyFilePath)
+                        If Overwrite OrElse Not File.Exists(tCopyFilePath) Then
+                            tFI.CopyTo(tCopyFilePath, Overwrite)
                             CopyFilesToPC = True
                         Else
                             ' Date parts are appended after the extension without zero padding. So
@@ -202,7 +206,10 @@ Public Class clsDigitalCamera
 
             If mMediaPathFQ <> "" Then
                 ' Files are deleted only after the user answers Yes.
-                If MsgBox("Do You Want to Delete ALL " & mDeviceName & " Files ?", MsgBoxStyle.YesNo, "Delete ALL Files?") = MsgBoxResult.Yes Then DeleteFiles()
+                If MsgBox("Do You Want to Delete ALL " & mDeviceName & " Files ?", MsgBoxStyle.YesNo, "Delete ALL Files?") = MsgBoxResult.Yes Then
+                    DeleteFiles()
+                    DeleteAllDeviceFiles = True
+                End If
             End If
         Catch ex As Exception
             AppLogger.LogMsg(LogLevel.Error, "Failed to delete files from device {0}", ex.ToString)
@@ -279,6 +286,7 @@ Public Class clsDigitalCamera
 
     Public ReadOnly Property MediaFiles() As FileInfo
         Get
+            If mMediaFiles Is Nothing OrElse mMediaFiles.Length = 0 Then Return Nothing
             Return mMediaFiles(mMediaFiles.Count - 1)
         End Get
     End Property
