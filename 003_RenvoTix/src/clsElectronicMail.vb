@@ -153,11 +153,11 @@ Public Class clsElectronicMail
             If mAttachmentFileName <> "" Then attachmentFile = New Mail.Attachment(mAttachmentFileName)
 
             Using mail_message As New MailMessage()
+                If Not attachmentFile Is Nothing Then mail_message.Attachments.Add(attachmentFile)
+
                 For Each mailAddr As String In DestAddr
                     mail_message.[To].Add(mailAddr)
                 Next
-
-                If Not attachmentFile Is Nothing Then mail_message.Attachments.Add(attachmentFile)
 
                 mail_message.From = FromMailAddr
                 mail_message.Subject = mSubject
