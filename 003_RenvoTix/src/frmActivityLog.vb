@@ -143,12 +143,15 @@ Public Class frmActivityLog
 
                     ' The new remark goes on a new line after the existing remarks, and the whole
                     ' combined string is what gets written to the database.
-                    arUpdate.Remarks += vbCrLf + txtNewRemark.Text
+                    Dim strNewRemarks As String = arUpdate.Remarks + vbCrLf + txtNewRemark.Text
 
                     '---update to DB
-                    If Not DBMgr.ActivityRecrd_UpdateRemarks(arUpdate.Remarks, arUpdate.EntryID) Then
+                    If strNewRemarks.Length > cintRemarksMaxLen Then
+                        MsgBox("Remarks cannot exceed " & cintRemarksMaxLen.ToString & " characters.", vbOKOnly, "Update New Remarks")
+                    ElseIf Not DBMgr.ActivityRecrd_UpdateRemarks(strNewRemarks, arUpdate.EntryID) Then
                         MsgBox("Error adding new remarks...", vbOKOnly, "Update New Remarks")
                     Else
+                        arUpdate.Remarks = strNewRemarks
                         '-show user it was a success!
                         '-show balloon tip
                         Me.ShowTrayIconMessage("Success", "Remarks added successfully.", ToolTipIcon.Info)
