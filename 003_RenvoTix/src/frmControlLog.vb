@@ -81,8 +81,8 @@ Public Class frmControlLog
             rptControlLog.XrLabelCurYear.Text = Now.Year.ToString
             rptControlLog.XrLabelLocation.Text = Globals.CurrentZone
             ' Drops the first two characters, so "2712345" shows "12345". Text shorter than two
-            ' characters throws here, and the catch below logs it without showing a report.
-            rptControlLog.XrLabelCurWrkOrdr.Text = cboWrkOrdr.Text.Substring(2)
+            ' characters leaves the label empty.
+            rptControlLog.XrLabelCurWrkOrdr.Text = If(cboWrkOrdr.Text.Length >= 2, cboWrkOrdr.Text.Substring(2), String.Empty)
 
             If cboWrkOrdr.Text IsNot Nothing AndAlso Not String.IsNullOrEmpty(cboWrkOrdr.Text.Trim) Then
                 ' A "27" prefix marks the report long and anything else short. Blank text leaves
@@ -117,7 +117,7 @@ Public Class frmControlLog
             Me.Close()
 
         Catch ex As Exception
-            AppLogger.LogMsg(LogLevel.Error, "{0}.btnRptCreate_Click: Error creating report. {1}", {Me.Name, "Debug Messages", ex.ToString})
+            AppLogger.LogMsg(LogLevel.Error, "{0}.btnRptCreate_Click: Error creating report. {1}", {Me.Name, ex.ToString})
         End Try
 
     End Sub
