@@ -82,13 +82,18 @@ Public Class FormsTests
                       End Sub
             add("E-900", "Jones")
             add("E-900", "Other")
+            ' Corrected after the refusal, the kept entry is saved by the next Update.
+            f.txtEmployeeID.Text = "E-902" : f.btnUpdate.PerformClick()
             add("", "Nobody")
             add("E-901", "")
             Dim rows = f.lvEmployees.Items.Cast(Of ListViewItem)().Where(Function(r) r.Text.StartsWith("E-90")).ToList()
-            Assert.Equal("Jones, Kim|Manager", Assert.Single(rows).SubItems(1).Text & "|" & rows(0).SubItems(2).Text)
-            Assert.Equal(3, d.Seen.Count)
-            rows(0).Selected = True
-            ClickLink(f.llRemoveEmployee)
+            Assert.Equal({"E-900|Jones, Kim|Manager", "E-902|Other, Kim|Manager"}, rows.Select(Function(r) r.Text & "|" & r.SubItems(1).Text & "|" & r.SubItems(2).Text))
+            ' Each refusal is shown when the fields are checked and again at Update.
+            Assert.Equal(6, d.Seen.Count)
+            For Each id In {"E-900", "E-902"}
+                f.lvEmployees.Items.Cast(Of ListViewItem)().First(Function(r) r.Text = id).Selected = True
+                ClickLink(f.llRemoveEmployee)
+            Next
         End Using
         Assert.DoesNotContain(Globals.DBMgr.GetAllEmployees(), Function(e) e.EmployeeId.StartsWith("E-90"))
     End Sub

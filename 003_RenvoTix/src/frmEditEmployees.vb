@@ -105,13 +105,15 @@ Public Class frmEditEmployees
 
     Private Sub btnUpdate_Click(sender As Object, e As EventArgs) Handles btnUpdate.Click
         Try
+            If _lastEditAction = EditAction._Error Then
+                ' Restore from error state and check the fields again.
+                _lastEditAction = _preErrorAction
+                Me.ValidateChildren()
+            End If
             Select Case _lastEditAction
-                ' In the error state nothing is saved. The steps after the Select still reload the
-                ' list, reset the state to None and clear the fields.
+                ' In the error state nothing is saved and the fields are kept for correction.
                 Case EditAction._Error
-                    ' Restore from error state.
-                    _lastEditAction = _preErrorAction
-                    Exit Select
+                    Exit Sub
                 Case EditAction.Update
                     ' These values are written into the record held by the row's Tag before the
                     ' database call.
@@ -139,6 +141,7 @@ Public Class frmEditEmployees
             ClearEmployeeFields()
         Catch ex As Exception
             Logger.AppLogger.LogMsg(LogLevel.Error, "btnUpdate_Click() : ", ex.ToString)
+            MsgBox("The employee record could not be saved.", MsgBoxStyle.Critical, "Save Error")
         End Try
     End Sub
 
@@ -153,8 +156,8 @@ Public Class frmEditEmployees
 
     Private Sub txtLastName_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtLastName.Validating
         Try
-            If (Me.txtLastName.Text = "") Then
-                If _preErrorAction <> EditAction._Error Then
+            If (Me.txtLastName.Text.Trim = "") Then
+                If _lastEditAction <> EditAction._Error Then
                     _preErrorAction = _lastEditAction
                 End If
                 _lastEditAction = EditAction._Error
@@ -170,7 +173,7 @@ Public Class frmEditEmployees
     Private Sub txtEmployeeID_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtEmployeeID.Validating
         Try
             If (Me.txtEmployeeID.Text.Trim = "") Then
-                If _preErrorAction <> EditAction._Error Then
+                If _lastEditAction <> EditAction._Error Then
                     _preErrorAction = _lastEditAction
                 End If
                 _lastEditAction = EditAction._Error
@@ -183,7 +186,7 @@ Public Class frmEditEmployees
                 For Each record As EmployeeRecord In _employees
                     ' IDs are compared after trimming, so "12 " and "12" count as the same ID.
                     If (record.EmployeeId.Trim = Me.txtEmployeeID.Text.Trim) Then
-                        If _preErrorAction <> EditAction._Error Then
+                        If _lastEditAction <> EditAction._Error Then
                             _preErrorAction = _lastEditAction
                         End If
                         _lastEditAction = EditAction._Error
@@ -210,6 +213,8 @@ Public Class frmEditEmployees
                           "Are you sure you want to continue?", MsgBoxStyle.OkCancel, "Confirm Removal") = MsgBoxResult.Ok Then
                     ' The row is deleted by EmployeeId only.
                     Globals.DBMgr.DeleteEmployeeById(emp.EmployeeId)
+                    ClearEmployeeFields()
+                    _lastEditAction = EditAction.None
                 End If
             End If
             ' The list is reloaded whether or not the removal was confirmed.
