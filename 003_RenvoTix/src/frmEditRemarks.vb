@@ -107,7 +107,7 @@ Public Class frmEditRemarks
         End Try
     End Sub
 
-    Private Sub txtNewRemark_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNewRemark.KeyUp
+    Private Sub txtNewRemark_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNewRemark.KeyDown
         Try
 
             If e.KeyCode = Keys.Enter Then
