@@ -26,11 +26,11 @@ Public Class frmEditToolRecord
                     lblPictureTotal.Text = ActRecord.PhotoFilePaths.Count.ToString + " Photos"
                     picTool.ImageLocation = ActRecord.PhotoFilePaths.Item(0)
                 End If
+                ' Reached with Tag set only when the record has at least one photo; the empty case
+                ' leaves through Exit Sub above.
+                picTool.Tag = ActRecord.PhotoFilePaths
 
             End If
-            ' Reached with Tag set only when the record has at least one photo; the empty case
-            ' leaves through Exit Sub above.
-            picTool.Tag = ActRecord.PhotoFilePaths
 
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -71,6 +71,7 @@ Public Class frmEditToolRecord
             ' The record is only written after both checks pass, so rejected input leaves it
             ' unchanged.
             ActRecord.Remarks = txtRemarks.Text
+            ActRecord.Description = txtDescription.Text
 
             ' IsNumeric accepts decimals, so CInt rounds them to even, such as 2.5 to 2 and 3.5 to
             ' 4. A value beyond Int32 throws and is reported by the Catch.
