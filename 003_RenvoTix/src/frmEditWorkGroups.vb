@@ -30,7 +30,7 @@ Public Class frmEditWorkGroups
 
     Private Sub btnAddWorkGroup_Click(sender As System.Object, e As System.EventArgs) Handles btnAddWorkGroup.Click
         Try
-            If txtNewWorkGroup.Text <> "" Then
+            If txtNewWorkGroup.Text.Trim <> "" Then
                 If Me.WorkGroupAlreadyIsDefined(txtNewWorkGroup.Text) Then
                     MsgBox("A Work Group named '" + txtNewWorkGroup.Text + "' already exists.  Please enter a new work group name.", MsgBoxStyle.OkOnly, "Duplicate Work Group Name")
                     txtNewWorkGroup.Focus()
