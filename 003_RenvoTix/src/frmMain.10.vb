@@ -279,6 +279,8 @@ Partial Public Class frmMain
         Catch ex As Exception
             ' Errors here are shown to the user but not logged.
             MsgBox(ex.Message)
+        Finally
+            rdf.Dispose()
         End Try
     End Sub
 
@@ -382,8 +384,9 @@ Partial Public Class frmMain
 
     Private Sub BackupSystemToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles BackupSystemToolStripMenuItem.Click
         Try
-            Dim _BackupForm As New frmBackUp
-            _BackupForm.ShowDialog()
+            Using _BackupForm As New frmBackUp
+                _BackupForm.ShowDialog()
+            End Using
         Catch ex As Exception
             ' This LogMsg call passes fewer arguments than the other handlers, and the error is
             ' also shown to the user.
