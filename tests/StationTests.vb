@@ -343,10 +343,13 @@ Public Class StationTests
         Click(f, "btnScanBarCode_Click")
         f.txtBarCode.Text = "BC-1"
         Using d As New Dialogs()
+            ' Return submits the scan and empties the box, so Done does not submit it again.
+            Run(f, "txtBarCode_KeyUp", f.txtBarCode, New KeyEventArgs(Keys.Return))
+            Assert.Equal("", f.txtBarCode.Text)
             Click(f, "btnBCDone_Click")
             ' The ID reaches the check-in list, which refuses the record DBControl reads back for it:
             ' that record is empty (ToolRecord maps its columns through hidden text).
-            Assert.Contains(d.Seen, Function(s) s.Contains("Error adding the item to the list"))
+            Assert.Single(d.Seen, Function(s) s.Contains("Error adding the item to the list"))
         End Using
     End Sub
 

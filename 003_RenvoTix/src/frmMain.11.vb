@@ -61,7 +61,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub tpTemplate_Click(sender As System.Object, e As System.EventArgs) Handles tpTemplate.Click
-        MouseHoverItem(sender, e)
+        MouseHoverItem(lvTemplate, e)
     End Sub
 
     Private Sub lvTemplate_MouseHover(sender As Object, e As System.EventArgs) Handles lvTemplate.MouseHover
@@ -340,10 +340,12 @@ Partial Public Class frmMain
                 If dblClicked Then
 
                     If (startText = "") Then
+                        e.Cancel = True
                     Else
                         txtToolID.Text = startText
                     End If
                 Else
+                    e.Cancel = True
                     txtToolID.SelectAll()
                 End If
 
@@ -396,8 +398,8 @@ Partial Public Class frmMain
 
             Dim FilePath As String = fi.FullName
 
-            ' EndsWith here is case-sensitive, so a file ending in ".JPG" gets no preview.
-            If FilePath.EndsWith(".jpg") Then
+            ' EndsWith here ignores letter case, so a file ending in ".JPG" also gets a preview.
+            If FilePath.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
 
                 ImageToHover = New frmShowPhotoLarge(FilePath)
                 ImageToHover.Show()
@@ -687,9 +689,9 @@ Partial Public Class frmMain
                 txtSearchVal.Text.Substring(0)
                 txtSearchVal.SelectAll()
 
-                ' This selection replaces the SelectAll above and leaves the last character
-                ' unselected. For "ABC", only "AB" is selected.
-                txtSearchVal.Select(0, txtSearchVal.Text.Length - 1)
+                ' This selection repeats the SelectAll above and covers every character. For
+                ' "ABC", "ABC" is selected.
+                txtSearchVal.Select(0, txtSearchVal.Text.Length)
 
             End If
         Catch ex As Exception
@@ -725,6 +727,7 @@ Partial Public Class frmMain
             Dim ToolRec As ToolRecord = Nothing
 
             tgID = txtBarCode.Text.Trim
+            txtBarCode.Clear()
 
             ' The scanned text is looked up as a Tool ID. An unknown ID does nothing.
             ToolRec = Globals.DBMgr.LookupToolByToolID(tgID)
