@@ -233,8 +233,10 @@ Public Class StationTests
         Begin("btnCheckOutTools_Click")
         Assert.Equal(AppState.CheckOut, Globals.CurrentState)
         Run(f, "AddToolToCheckInOutList", t, Color.Yellow, True)
-        Using d As New Dialogs(Dialogs.Enter("2"))
+        ' A quantity of 0 is refused and asked again.
+        Using d As New Dialogs(Dialogs.Enter("0"), Dialogs.Click("OK"), Dialogs.Enter("2"))
             Click(f, "btnManualCheckOut_Click")
+            Assert.Equal(3, d.Seen.Count)
         End Using
         Assert.Equal("1", f.txtQuantityCheckedIn.Text)
         Using d As New Dialogs(Later(Sub(x)
@@ -347,10 +349,9 @@ Public Class StationTests
             Run(f, "txtBarCode_KeyUp", f.txtBarCode, New KeyEventArgs(Keys.Return))
             Assert.Equal("", f.txtBarCode.Text)
             Click(f, "btnBCDone_Click")
-            ' The ID reaches the check-in list, which refuses the record DBControl reads back for it:
-            ' that record is empty (ToolRecord maps its columns through hidden text).
-            Assert.Single(d.Seen, Function(s) s.Contains("Error adding the item to the list"))
         End Using
+        ' The ID reaches the check-in list as the record DBControl reads back for it.
+        Assert.Equal(1, f.lvCheckInOut.Items.Count)
     End Sub
 
     <Fact>

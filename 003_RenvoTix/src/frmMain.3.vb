@@ -94,8 +94,7 @@ Partial Public Class frmMain
                 Dim val As String = InputBox("Maximum Quantity for this Item is: " & iqty.ToString & ". Please enter the number of items to check out, or press Cancel to stop.", "Please Enter Number of Times to Check Out", "")
 
                 ' Cancel and an empty entry both clear LastTagID and return -99, which callers
-                ' must treat as stop. Zero passes the range test and comes back as a valid
-                ' quantity.
+                ' must treat as stop. Zero fails the range test and the user is asked again.
                 If val.Length = 0 Then
 
                     val = "Cancelled"
@@ -106,13 +105,13 @@ Partial Public Class frmMain
                 Else
                     Dim d As Double = CDbl(val)
 
-                    If (d > iqty) Or (d < 0) Then
+                    If (d > iqty) Or (d < 1) Then
                         MsgBox("You can only check out a whole positive Item Quantity that is less than or equal to the Max Quantity: " & iqty.ToString, MsgBoxStyle.Exclamation, "Check Quantity to Check Out")
                         iVal = 0
                     Else
                         ' IEEERemainder against 1 is 0 only for whole numbers: 3 gives 0 and is
                         ' accepted, 2.5 gives 0.5 and is refused. CInt cannot overflow here
-                        ' because d is already within 0 to iqty.
+                        ' because d is already within 1 to iqty.
                         Dim q As Double = Math.IEEERemainder(d, 1)
                         If q = 0 Then
                             bcont = True
@@ -351,7 +350,7 @@ Partial Public Class frmMain
             If tool IsNot Nothing Then
                 ' Column order must match the ListView columns. The search in BtnGo_Click reads
                 ' SubItems(1), the description.
-                columns = New String() {tool.ToolId, tool.Description, tool.Quantity.ToString, inspected, lanyard, tool.LastSeenDateTime.ToShortDateString, tool.LastUser.FirstName & " " & tool.LastUser.LastName, tool.Remarks, tool.CurrentFENROZAMonitor.Name}
+                columns = New String() {tool.ToolId, tool.Description, tool.Quantity.ToString, inspected, lanyard, tool.LastSeenDateTime.ToShortDateString, tool.LastUser.FirstName & " " & tool.LastUser.LastName, tool.Remarks, If(tool.CurrentFENROZAMonitor Is Nothing, "", tool.CurrentFENROZAMonitor.Name)}
                 lvi = New ListViewItem(columns)
             Else
                 columns = New String() {"Unknown ID", "Unknown Description", tool.Quantity.ToString, inspected, lanyard, tool.LastSeenDateTime.ToShortDateString, tool.LastUser.FirstName & " " & tool.LastUser.LastName, tool.Remarks, tool.CurrentFENROZAMonitor.Name}
@@ -367,11 +366,14 @@ Partial Public Class frmMain
 
         Catch ex As Exception
             AppLogger.LogMsgUncond(LogLevel.Error, "Error in GetListViewItem. Error is: " & ex.ToString)
-            ' On failure whatever item was built so far is returned, which may be Nothing.
+            ' On failure whatever item was built so far is returned, or a bare item with the tool ID.
             If lvi IsNot Nothing Then
                 Return lvi
             End If
-            Return Nothing
+            lvi = New ListViewItem("Unknown ID")
+            If tool IsNot Nothing Then lvi.Text = Convert.ToString(tool.ToolId)
+            lvi.Tag = tool
+            Return lvi
         End Try
 
     End Function
@@ -393,6 +395,7 @@ Partial Public Class frmMain
                 ' During check-in the last user shown is the person checking in now, written into
                 ' the record's LastUser.
                 If Globals.CurrentUserCheckingInOut IsNot Nothing AndAlso Globals.CurrentState = Globals.AppState.CheckIn Then
+                    If tool.LastUser Is Nothing Then tool.LastUser = New EmployeeRecord("0", "Unknown", "Unknown", "0", 0)
                     tool.LastUser.FirstName = Globals.CurrentUserCheckingInOut.FirstName
                     tool.LastUser.LastName = Globals.CurrentUserCheckingInOut.LastName
                 End If
