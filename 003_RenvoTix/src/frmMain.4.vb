@@ -157,9 +157,11 @@ Partial Public Class frmMain
             End If
 
             If (App.Configuration.UseWorkPackage) Then
-                ' InputBox returns an empty string when the user cancels, so CurrentWorkGroup can
-                ' be empty after this line.
-                Globals.CurrentWorkGroup = InputBox("Please Enter Work Order On Which You Are Working:", "WORK PACKAGE", Globals.DEFAULT_WORKGROUP)
+                ' InputBox returns an empty string when the user cancels, and then the action ends
+                ' without changing CurrentWorkGroup.
+                Dim workPackage As String = InputBox("Please Enter Work Order On Which You Are Working:", "WORK PACKAGE", Globals.DEFAULT_WORKGROUP)
+                If workPackage = "" Then Exit Sub
+                Globals.CurrentWorkGroup = workPackage
 
                 Dim foundit As Boolean = False
                 ' The first pass needs an exact, case-sensitive match on the tab text. After the
