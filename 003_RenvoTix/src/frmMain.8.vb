@@ -342,7 +342,9 @@ Partial Public Class frmMain
 
         ' RunWorkerAsync throws InvalidOperationException if the worker is still busy from an
         ' earlier click.
-        bwSplashy.RunWorkerAsync()
+        If Not bwSplashy.IsBusy Then
+            bwSplashy.RunWorkerAsync()
+        End If
 
     End Sub
 
