@@ -229,6 +229,9 @@ Partial Public Class frmMain
         Try
 
             If picTool.ImageLocation <> "" Then
+                If frmPhotoLarge IsNot Nothing Then
+                    frmPhotoLarge.Close()
+                End If
                 frmPhotoLarge = New frmShowPhotoLarge(picTool.ImageLocation)
                 frmPhotoLarge.Show()
             End If
