@@ -390,7 +390,7 @@ Public Class frmMarkItemAs
                 dtpInspectionDate.Value = tr.LastCalDate
                 dtpExpirationDAte.Value = tr.CalDueDate
 
-                If tr.ExpectedReturnDate > CDate("0") Then
+                If tr.ExpectedReturnDate > Date.MinValue Then
                     dtpReturnDate.Value = tr.ExpectedReturnDate
                 Else
                     ' A tool with no stored return date gets a default of tomorrow.
@@ -477,7 +477,7 @@ Public Class frmMarkItemAs
 
                                 Dim fn As String = System.IO.Path.GetFileName(ph)
                                 If Not Globals.DBMgr.DeletePhoto(fn) Then
-                                    MsgBox("Could not delete photo from DB for pic: {0}!", MsgBoxStyle.Critical, "Delete Error")
+                                    MsgBox(String.Format("Could not delete photo from DB for pic: {0}!", fn), MsgBoxStyle.Critical, "Delete Error")
                                 End If
                             Next
                         End If
