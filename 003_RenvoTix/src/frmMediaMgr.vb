@@ -65,6 +65,8 @@ Public Class frmMediaMgr
         Try
             If _dcam.CameraIsConnedted Then
                 _cameraMediaFiles = _dcam.GetMediaFiles(_dcam.MediaDrv, App.Configuration.CameraMediaStoragePath, App.Configuration.CameraVideoStoragePath)
+            Else
+                _cameraMediaFiles = New FileInfo() {}
             End If
             ' Items are appended, so callers clear lvMediaFiles first or entries are listed twice.
             For Each f As FileInfo In _cameraMediaFiles
@@ -83,6 +85,7 @@ Public Class frmMediaMgr
             Dim _dir As DirectoryInfo = New DirectoryInfo(App.Configuration.PCMediaStoragePath)
             If Not _dir.Exists Then
                 _dir.Create()
+                _pcMediaFiles = New FileInfo() {}
             Else
                 ' The pattern keeps only files whose names start with the tool ID. With an empty
                 ' ID it matches every file in the archive.
@@ -141,9 +144,9 @@ Public Class frmMediaMgr
             ' Only select one item at a time.  Don't go crazy
             If lvMediaFiles.SelectedItems.Count = 1 Then
                 Dim strCurrFile As String = ""
-                ' Only a lowercase ".mp4" name is read from the movie folder. Every other name is
+                ' Only a ".mp4" name, in any case, is read from the movie folder. Every other name is
                 ' read from the media folder.
-                If lvMediaFiles.SelectedItems(0).Text.EndsWith(".mp4") Then
+                If lvMediaFiles.SelectedItems(0).Text.ToUpper.EndsWith(".MP4") Then
                     strCurrFile = Path.Combine(DCam.MoviePathFQ, lvMediaFiles.SelectedItems(0).Text)
                 Else
                     strCurrFile = Path.Combine(DCam.MediaPathFQ, lvMediaFiles.SelectedItems(0).Text)
@@ -320,9 +323,8 @@ Public Class frmMediaMgr
 
         Try
             For Each MediaFiles As ListViewItem In lvMediaFiles.Items
-                ' Each item is inverted, not set. A mix of checked and unchecked items stays
-                ' mixed, and the button text flips regardless.
-                MediaFiles.Checked = Not MediaFiles.Checked
+                ' Each item is set to match the button text, and the button text then flips.
+                MediaFiles.Checked = (btnCheckAllCamera.Text = "Check All")
             Next
             ' Flip Text
             If btnCheckAllCamera.Text = "Check All" Then
