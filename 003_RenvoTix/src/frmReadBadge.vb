@@ -172,6 +172,7 @@ Public Class frmReadBadge
 
                 Exit Sub
             Else
+                ReadBadgeResult = ReadBadgeStatus.EmployeeLoggedIn
                 ' A record with a blank id or name also fails, but unlike the case above this path
                 ' still closes the dialog.
                 If EmpRec.EmployeeId = "" Or EmpRec.Name.Trim = "" Then
