@@ -186,6 +186,8 @@ Public Class FormsTests
 
                 f.txtCartId.Text = "ST-9"
                 f.optImpinj.Checked = True
+                f.tcSetup.SelectedTab = f.tpReadersUHF
+                Assert.True(f.gbImpinj.Visible)
                 For Each c In {f.cmbTx1Power, f.cmbTx2Power, f.cmbTx3Power, f.cmbTx4Power, f.cmbAnt1Sens, f.cmbAnt2Sens, f.cmbAnt3SEns, f.cmbAnt4Sens}
                     c.SelectedIndex = 2
                 Next

@@ -255,6 +255,11 @@ Partial Public Class frmSetup
     ''' <remarks></remarks>
     Private Sub SetReaderGUI()
 
+        'hide the reader setting groups and show the reader type box
+        gbReaderType.Visible = True
+        gbRG900.Visible = False
+        gbImpinj.Visible = False
+
         'show rg900 settings
         If TGuQCQIOBw = "RG900" Then
             'set the rb
@@ -267,11 +272,6 @@ Partial Public Class frmSetup
             gbRG900.Visible = False
             gbImpinj.Visible = True
         End If
-
-        'hide all controls
-        gbReaderType.Visible = False
-        gbRG900.Visible = False
-        gbImpinj.Visible = False
     End Sub
 
     ''' <summary>
