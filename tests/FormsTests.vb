@@ -182,7 +182,7 @@ Public Class FormsTests
                     f.btnSendTestEmail.PerformClick()
                     Assert.Contains("Subject: Station test", Assert.Single(smtp.WaitFor(1)))
                 End Using
-                Assert.Equal({"Warning: ", "SQL Connection Error: ", "Database Connection Test: ", "Success: ", "Success: "}, d.Seen.Select(Function(s) s.Substring(0, s.IndexOf(":"c) + 2)))
+                Assert.Equal({"Warning: ", "SQL Connection Error: ", "Database Connection Test: ", "Success: "}, d.Seen.Select(Function(s) s.Substring(0, s.IndexOf(":"c) + 2)))
 
                 f.txtCartId.Text = "ST-9"
                 f.optImpinj.Checked = True

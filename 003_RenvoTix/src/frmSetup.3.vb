@@ -188,7 +188,6 @@ Partial Public Class frmSetup
 
             ' A False result shows nothing.
             If zm_clsEM.SendEmail("Nothing") = True Then
-                MsgBox("Email settings verified", MsgBoxStyle.OkOnly, "Success")
                 BigMessageBox.Show("Email settings verified", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
             End If
         Catch ex As Exception
@@ -245,11 +244,11 @@ Partial Public Class frmSetup
     Private Sub BrowseForToolFileLocation_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
 
         Try
-                ' The dialog result is not checked. On Cancel, SelectedPath keeps its last value,
-                ' and because fbd is shared with the photo path browser, that can be a folder
-                ' picked there.
-                fbd.ShowDialog()
-                txtToolFileLocation.Text = fbd.SelectedPath
+                ' The path is taken only on OK. fbd is shared with the photo path browser, so on
+                ' Cancel its SelectedPath can be a folder picked there.
+                If fbd.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                    txtToolFileLocation.Text = fbd.SelectedPath
+                End If
 
         Catch exception1 As Exception
             MsgBox(exception1.Message)
@@ -312,8 +311,9 @@ Partial Public Class frmSetup
 
     Private Sub btnBrowseForPhotoLocation_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBrowseForPhotoLocation.Click
 
-        fbd.ShowDialog()
-        txtPCMediaStoragePath.Text = fbd.SelectedPath
+        If fbd.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            txtPCMediaStoragePath.Text = fbd.SelectedPath
+        End If
 
     End Sub
 
@@ -343,12 +343,12 @@ Partial Public Class frmSetup
 
         ofd.Filter = "pngs|*.png|jpegs|*.jpg|Bitmaps|*.bmp|GIFs|*.gif|all files|*.*"
 
-        ' On Cancel, FileName keeps the preselected or previous path, so the box keeps that value.
-        ofd.ShowDialog()
+        ' The file is taken only on OK. On Cancel, FileName keeps the preselected or previous path.
+        If ofd.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            Result = ofd.FileName
 
-        Result = ofd.FileName
-
-        txtlogoFile.Text = Result
+            txtlogoFile.Text = Result
+        End If
     End Sub
 
     ''' <summary>
