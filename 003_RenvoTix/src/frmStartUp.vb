@@ -9,7 +9,7 @@ Public Class frmStartUp
                 Globals.DBMgr = New DBControl(App.Configuration.SQLConnectionString)
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
