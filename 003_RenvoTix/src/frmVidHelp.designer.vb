@@ -194,6 +194,7 @@ Partial Class frmVidHelp
         Me.pnlNotFound.Name = "pnlNotFound"
         Me.pnlNotFound.Size = New System.Drawing.Size(298, 149)
         Me.pnlNotFound.TabIndex = 7
+        Me.pnlNotFound.Visible = False
         '
         'lblNotFound
         '
