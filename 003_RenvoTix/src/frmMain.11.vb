@@ -310,6 +310,7 @@ Partial Public Class frmMain
         Dim frmAssignedTools As New frmAssignedTools
 
         frmAssignedTools.ShowDialog()
+        frmAssignedTools.Dispose()
     End Sub
 
 #End Region
@@ -432,6 +433,7 @@ Partial Public Class frmMain
             Dim EmployeeChanged As Boolean = False
 
             editEmp.ShowDialog()
+            editEmp.Dispose()
 
         Catch ex As Exception
             RenleTro.Logger.AppLogger.LogMsg(RenleTro.Logger.LogLevel.ERROR, "Problems saving employee changes", ex.ToString)
@@ -503,6 +505,7 @@ Partial Public Class frmMain
             DRForm.MaxQty = iQty
 
             DRForm.ShowDialog()
+            DRForm.Dispose()
 
             If HasChanges Then
 

@@ -517,6 +517,7 @@ Partial Public Class frmMain
 
             Dim SelectZoneFrm As New frmZoneSelect
             SelectZoneFrm.ShowDialog()
+            SelectZoneFrm.Dispose()
 
             ' The label and saved configuration take CurrentZone after the dialog closes, whether
             ' or not a new zone was picked.
@@ -559,6 +560,7 @@ Partial Public Class frmMain
             MediaMgr.ToolID = txtToolID.Text.Trim
             MediaMgr.ToolID_Desc = txtToolID.Text & " - " & txtDescription.Text
             MediaMgr.ShowDialog()
+            MediaMgr.Dispose()
             ' Uses the trimmed ID, the same one handed to the media form.
             ShowToolMediaFiles(txtToolID.Text.Trim)
         Catch ex As Exception
@@ -706,6 +708,7 @@ Partial Public Class frmMain
         Dim SettingsFrm As New frmSetup
         Try
             SettingsFrm.ShowDialog()
+            SettingsFrm.Dispose()
 
             'In case it has changed
             InitializeDBManager()

@@ -141,6 +141,7 @@ Partial Public Class frmMain
         Try
             Dim f As New frmEditRemarks
             f.ShowDialog()
+            f.Dispose()
             ' Remarks are reloaded however the dialog was closed, so the selection list shows any
             ' edits.
             AllRemarks = DBMgr.GetAllRemarks
@@ -185,6 +186,7 @@ Partial Public Class frmMain
         Try
             Dim f As New frmEditWorkGroups
             f.ShowDialog()
+            f.Dispose()
 
             ' Work groups are reloaded and the current group is selected again, because the edit
             ' dialog may have changed the list.
@@ -335,7 +337,7 @@ Partial Public Class frmMain
         ' 07-21-16: Opens up the form in which to make modifications to the list of Zones.
         Dim f As New frmEditZone
         f.ShowDialog()
-        f.Close()
+        f.Dispose()
     End Sub
 
     Private Sub AboutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click

@@ -77,6 +77,7 @@ Public Class frmReadBadge
                     If MsgBox(NO_DB_CONN_MSG, MsgBoxStyle.YesNo, NO_DB_CONN_MSG_TITLE) = MsgBoxResult.Yes Then
                         Dim objSetup As New frmSetup()
                         objSetup.ShowDialog()
+                        objSetup.Dispose()
 
                         ' Retry the whole load with the settings saved by setup. This repeats
                         ' while the connection keeps failing and the user keeps answering Yes. On
@@ -110,6 +111,7 @@ Public Class frmReadBadge
             If MsgBox(NO_DB_CONN_MSG, MsgBoxStyle.YesNo, NO_DB_CONN_MSG_TITLE) = MsgBoxResult.Yes Then
                 Dim objSetup As New frmSetup()
                 objSetup.ShowDialog()
+                objSetup.Dispose()
 
             End If
             AppLogger.LogMsgUncond(LogLevel.Critical, "Exception encountered on frmReadBadge_Load: " & ex.Message)
@@ -193,7 +195,7 @@ Public Class frmReadBadge
 
     End Sub
 
-    Private Sub txtBadgeNumber_KeyUp(sender As Object, e As KeyEventArgs) Handles txtBadgeNumber.KeyUp
+    Private Sub txtBadgeNumber_KeyDown(sender As Object, e As KeyEventArgs) Handles txtBadgeNumber.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Enter submits, so a scan that ends in Enter signs in without a click.
             btnOK_Click(Nothing, Nothing)
