@@ -3,11 +3,11 @@ Partial Public Class frmSetup
     Inherits System.Windows.Forms.Form
 
     Private Sub frmSetup_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' DRwQSXsPS2 must be created before LoadSettings runs, because LoadSettings builds the connection
+        ' m_DBControl must be created before LoadSettings runs, because LoadSettings builds the connection
         ' string with it.
         Try
             'initalize db object
-            DRwQSXsPS2 = New DBControl
+            m_DBControl = New DBControl
 
             tpReadersUHF.Text = MultiLanguage.Translate(LanguageSection.SetupFormUHFReaderTabCaption)
 
@@ -71,7 +71,7 @@ Partial Public Class frmSetup
                 txtToolFileName.Text = App.Configuration.ToolFileName
 
                 'sql connection
-                GFmQdcnPSb = DRwQSXsPS2.CreateConnectionString(txtServerName.Text, txtDatabaseName.Text, txtUserID.Text, txtPassword.Text)
+                m_ConnectionString = m_DBControl.CreateConnectionString(txtServerName.Text, txtDatabaseName.Text, txtUserID.Text, txtPassword.Text)
 
                 chkUseWorkPackages.Checked = App.Configuration.UseWorkPackage
 
@@ -153,7 +153,7 @@ Partial Public Class frmSetup
         If (EnableTranslations = True) Then
             Try
                 'determine which reader the user has
-                TGuQCQIOBw = App.Configuration.ReaderType.ToUpper
+                m_ReaderType = App.Configuration.ReaderType.ToUpper
 
                 'set the gui
                 SetReaderGUI()
@@ -165,7 +165,7 @@ Partial Public Class frmSetup
                 'power
                 'load values into power cbo
                 nudPower.Value = CType(App.Configuration.Antenna1Power, Decimal)
-                ' The RG900 and Impinj fields are both filled whatever TGuQCQIOBw is, so
+                ' The RG900 and Impinj fields are both filled whatever m_ReaderType is, so
                 ' switching reader type on screen shows the stored values.
                 cboComPort.Text = App.Configuration.ComPort
 
@@ -261,7 +261,7 @@ Partial Public Class frmSetup
         gbImpinj.Visible = False
 
         'show rg900 settings
-        If TGuQCQIOBw = "RG900" Then
+        If m_ReaderType = "RG900" Then
             'set the rb
             optRG900.Checked = True
             gbRG900.Visible = True
@@ -395,7 +395,7 @@ Partial Public Class frmSetup
                     .DBPassWord = txtPassword.Text
                     ' The saved connection string is rebuilt from the text boxes, so it always
                     ' matches the four DB fields saved above.
-                    .SQLConnectionString = DRwQSXsPS2.CreateConnectionString(txtServerName.Text, txtDatabaseName.Text, txtUserID.Text, txtPassword.Text)
+                    .SQLConnectionString = m_DBControl.CreateConnectionString(txtServerName.Text, txtDatabaseName.Text, txtUserID.Text, txtPassword.Text)
 
                     'work
                     .UseWorkPackage = chkUseWorkPackages.Checked

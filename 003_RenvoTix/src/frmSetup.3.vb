@@ -14,10 +14,10 @@ Imports RenleTro.GardeNix
 Partial Public Class frmSetup
     Inherits System.Windows.Forms.Form
 
-    Private DRwQSXsPS2 As DBControl
-    Private GFmQdcnPSb As String
-    Private vJVQ2c4ZNa As String
-    Private TGuQCQIOBw As String
+    Private m_DBControl As DBControl
+    Private m_ConnectionString As String
+    Private m_TestedConnectionString As String
+    Private m_ReaderType As String
 
 #Region "Form Helper Subs"
 
@@ -62,7 +62,7 @@ Partial Public Class frmSetup
         Try
             ' The outer Try covers failures while building the connection string. The inner Try
             ' covers opening the connection.
-            Dim connectionString As String = DRwQSXsPS2.CreateConnectionString(txtServerName.Text, txtDatabaseName.Text, txtUserID.Text, txtPassword.Text)
+            Dim connectionString As String = m_DBControl.CreateConnectionString(txtServerName.Text, txtDatabaseName.Text, txtUserID.Text, txtPassword.Text)
 
             Try
                 ' Using disposes the connection even when Open throws.
@@ -72,9 +72,9 @@ Partial Public Class frmSetup
                     conn.Close()
                 End Using
 
-                ' This is reached only after Open succeeded, so a failed test leaves vJVQ2c4ZNa
+                ' This is reached only after Open succeeded, so a failed test leaves m_TestedConnectionString
                 ' unchanged.
-                vJVQ2c4ZNa = GFmQdcnPSb
+                m_TestedConnectionString = m_ConnectionString
                 BigMessageBox.Show("Connection successful", "Database Connection Test", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
 
             Catch sqlEx As SqlException
@@ -353,13 +353,13 @@ Partial Public Class frmSetup
 
     ''' <summary>
     ''' When the selection moves between the two buttons, both handlers can fire. Each sets
-    ''' TGuQCQIOBw to the same value, but SetReaderGUI then runs twice.
+    ''' m_ReaderType to the same value, but SetReaderGUI then runs twice.
     ''' </summary>
     Private Sub optRG900_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optRG900.CheckedChanged
         If optRG900.Checked Then
-            TGuQCQIOBw = "RG900"
+            m_ReaderType = "RG900"
         Else
-            TGuQCQIOBw = "Impinj"
+            m_ReaderType = "Impinj"
         End If
 
         SetReaderGUI()
@@ -367,9 +367,9 @@ Partial Public Class frmSetup
 
     Private Sub optImpinj_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optImpinj.CheckedChanged
         If optImpinj.Checked Then
-            TGuQCQIOBw = "Impinj"
+            m_ReaderType = "Impinj"
         Else
-            TGuQCQIOBw = "RG900"
+            m_ReaderType = "RG900"
         End If
 
         SetReaderGUI()
