@@ -107,7 +107,7 @@ Public Class frmEditRemarks
         End Try
     End Sub
 
-    Private Sub txtNewRemark_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNewRemark.KeyDown
+    Private Sub txtNewRemark_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNewRemark.KeyDown
         Try
 
             If e.KeyCode = Keys.Enter Then
@@ -116,7 +116,7 @@ Public Class frmEditRemarks
             End If
 
         Catch ex As Exception
-            Logger.AppLogger.LogMsg(Logger.LogLevel.Error, "frmEditRemarks: txtNewRemark_KeyUp: Error: {0}", ex.ToString)
+            Logger.AppLogger.LogMsg(Logger.LogLevel.Error, "frmEditRemarks: txtNewRemark_KeyDown: Error: {0}", ex.ToString)
             MsgBox(ex.Message)
         End Try
     End Sub
