@@ -97,7 +97,6 @@ Public Class clsCamera
     ''' </summary>
     Public Function GetDevice() As Boolean
         Try
-            Dim WIA_DeviceManager_GUID As New Guid("A1F4E726-8CF1-11D1-BF92-0060081ED811")
             Dim c As WIA.CommonDialog = New WIA.CommonDialog()
             Dim device = c.ShowSelectDevice(WIA.WiaDeviceType.VideoDeviceType, False, True)
             If device IsNot Nothing Then
