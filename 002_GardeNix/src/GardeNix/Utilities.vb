@@ -316,26 +316,10 @@ Namespace GardeNix
         Public Class FreeThreadMsgbox
 
             Private Shared thrd As System.Threading.Thread
-            Private Shared sMsg As String
-            Private Shared iStyle As MsgBoxStyle
-            Private Shared sTitle As String
 
             Public Shared Sub Show(ByVal Prompt As String, Optional ByVal Buttons As Microsoft.VisualBasic.MsgBoxStyle = Microsoft.VisualBasic.MsgBoxStyle.OkOnly, Optional ByVal Title As String = "")
-                sMsg = Prompt
-                iStyle = Buttons
-                sTitle = Title
-
                 thrd = New Threading.Thread(Sub() MsgBox(Prompt, Buttons, Title))
                 thrd.Start()
-            End Sub
-
-            Private Shared Sub ShowMsgBox()
-                MsgBox(sMsg, iStyle, sTitle)
-                Try
-                    thrd.Abort()
-                    thrd = Nothing
-                Catch
-                End Try
             End Sub
 
         End Class
