@@ -225,8 +225,6 @@ Public Class clsReports
     End Function
     Public Function History() As String
         Dim sRet As String = ""
-        Dim sTable As String
-        Dim sRow As String
         Dim sActionCode As String = ""
         Dim sListBuilder As String = ""
         Dim sToolStatus As String = ""

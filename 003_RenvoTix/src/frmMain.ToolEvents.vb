@@ -430,7 +430,6 @@ Partial Public Class frmMain
     Private Sub EditEmployeesToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles EditEmployeesToolStripMenuItem.Click
         Try
             Dim editEmp As frmEditEmployees = New frmEditEmployees
-            Dim EmployeeChanged As Boolean = False
 
             editEmp.ShowDialog()
             editEmp.Dispose()
@@ -689,7 +688,6 @@ Partial Public Class frmMain
         Try
             If txtSearchVal.Text.Length > 0 Then
 
-                txtSearchVal.Text.Substring(0)
                 txtSearchVal.SelectAll()
 
                 ' This selection repeats the SelectAll above and covers every character. For
