@@ -221,7 +221,7 @@ Public Class StationTests
         Assert.Equal("2|Bent handle", saved("Quantity").ToString() & "|" & saved("Remarks").ToString())
         f.lvCheckInOut.Items(0).Selected = True
         Using d As New Dialogs(Dialogs.Click("Yes"))
-            Click(f, "PCCable_Click")
+            Click(f, "DeleteItemFromCheckInOut_Click")
         End Using
         Assert.Equal(0, f.lvCheckInOut.Items.Count)
     End Sub

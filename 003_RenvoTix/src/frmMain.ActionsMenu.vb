@@ -151,8 +151,8 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub PCCable_Click(sender As Object, e As EventArgs) Handles DeleteItemFromCheckInOut.Click
-        Dim l_CableName As String = ""
+    Private Sub DeleteItemFromCheckInOut_Click(sender As Object, e As EventArgs) Handles DeleteItemFromCheckInOut.Click
+        Dim l_Prompt As String = ""
         Try
             ' Items can be removed only while checking in. The removal is from the on-screen list
             ' only.
@@ -166,8 +166,8 @@ Partial Public Class frmMain
                 Dim ToolDetails As ToolRecord = DirectCast(lvCheckInOut.SelectedItems(0).Tag, ToolRecord)
 
 
-                l_CableName = "Are you sure you wish to remove the """ & ToolDetails.Description & " from the list? "
-                If MsgBox(l_CableName, vbYesNo, "Item Removal") = vbYes Then
+                l_Prompt = "Are you sure you wish to remove the """ & ToolDetails.Description & " from the list? "
+                If MsgBox(l_Prompt, vbYesNo, "Item Removal") = vbYes Then
                     lvCheckInOut.SelectedItems.Item(0).Remove()
                 End If
             Else

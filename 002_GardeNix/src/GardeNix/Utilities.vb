@@ -115,8 +115,8 @@ Namespace GardeNix
             bwSplashy.RunWorkerAsync()
         End Sub
         Public Shared Sub bwSplashy_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwSplashy.DoWork
-            Dim splashThread As New frmSplash
-            splashThread.Show()
+            Dim splash As New frmSplash
+            splash.Show()
         End Sub
 #Region "MIME"
         Public Shared Function getMIMEType(ByVal strFileType As String) As String
