@@ -29,41 +29,45 @@ Public Class frmItemDisposition
 
     Private Sub btnSaveClose_Click(sender As Object, e As EventArgs) Handles btnSaveClose.Click
         Try
+            ' Every remark check and the total check run before anything is written, so a refused
+            ' save leaves Globals.DispositionActivityRecs as it was.
+            If nudRemoved.Value > 0 AndAlso txtRemoved.Text.Trim = "" Then
+                MsgBox("Please specify the current location (remarks) for 'removed item'.", vbExclamation, "Removed Item")
+                Exit Sub
+            End If
+            If nudLost.Value > 0 AndAlso txtLost.Text.Trim = "" Then
+                MsgBox("Please provide the case number or reason (remarks) for the 'lost item'.", vbExclamation, "Removed Item")
+                Exit Sub
+            End If
+            If nudUnknown.Value > 0 AndAlso txtUnknown.Text.Trim = "" Then
+                MsgBox("Please provide the case number or reason (remarks) for the 'unknown disposition'.", vbExclamation, "Removed Item")
+                Exit Sub
+            End If
+            GetTotalQtyCount()
+            If _totalinputQty > MaxQty Then Exit Sub
+            ' The held records are rewritten from the form, so a quantity set to zero clears its
+            ' disposition.
+            Globals.DispositionActivityRecs.Clear()
             'save to main
             If nudConsumed.Value > 0 Then
                 ' Consumed and installed quantities need no remark.
                 UpdateDispositionData(ToolRecord.ToolStatusEnum.Consumed, CInt(nudConsumed.Value), txtConsumed.Text.Trim)
             End If
-            ' Each disposition is written as soon as it passes its check. If a later remark check
-            ' exits, the earlier ones are already in Globals.DispositionActivityRecs. A quantity
-            ' of zero is skipped, so a record held from before keeps its old values.
             If nudRemoved.Value > 0 Then
-                If txtRemoved.Text.Trim = "" Then
-                    MsgBox("Please specify the current location (remarks) for 'removed item'.", vbExclamation, "Removed Item")
-                    Exit Sub
-                End If
                 UpdateDispositionData(ToolRecord.ToolStatusEnum.Removed, CInt(nudRemoved.Value), txtRemoved.Text.Trim)
             End If
             If nudInstalled.Value > 0 Then
                 UpdateDispositionData(ToolRecord.ToolStatusEnum.Installed, CInt(nudInstalled.Value), txtInstalled.Text.Trim)
             End If
             If nudLost.Value > 0 Then
-                If txtLost.Text.Trim = "" Then
-                    MsgBox("Please provide the case number or reason (remarks) for the 'lost item'.", vbExclamation, "Removed Item")
-                    Exit Sub
-                End If
                 UpdateDispositionData(ToolRecord.ToolStatusEnum.Lost, CInt(nudLost.Value), txtLost.Text.Trim)
             End If
             If nudUnknown.Value > 0 Then
-                If txtUnknown.Text.Trim = "" Then
-                    MsgBox("Please provide the case number or reason (remarks) for the 'unknown disposition'.", vbExclamation, "Removed Item")
-                    Exit Sub
-                End If
                 UpdateDispositionData(ToolRecord.ToolStatusEnum.Unknown, CInt(nudUnknown.Value), txtUnknown.Text.Trim)
             End If
-            frmMain.HasChanges = HasChanges
-            ' Cleared before Close so FormClosing neither asks about unsaved data nor resets
-            ' frmMain.HasChanges to False.
+            ' Only this form's own edits mark the main screen changed; changes it already has stay.
+            If HasChanges Then frmMain.HasChanges = True
+            ' Cleared before Close so FormClosing does not ask about unsaved data.
             HasChanges = False
             Me.Close()
 
@@ -117,11 +121,9 @@ Public Class frmItemDisposition
         Try
             If HasChanges Then
                 Dim res = MsgBox("Changes have been made to the item disposition. Are you sure you want to cancel?", vbYesNo, "Unsaved data")
+                ' Choosing Yes discards this form's edits; the main screen's change flag stays as it was.
                 If res = vbNo Then
                     e.Cancel = True
-                Else
-                    ' Choosing Yes discards the edits and clears the main screen's change flag.
-                    frmMain.HasChanges = False
                 End If
             End If
 
