@@ -89,16 +89,15 @@ Partial Public Class frmMain
                         ' write to activity log
                         ' Display on screen that this activity is a violation
 
-                        If App.Configuration.Email_Enabled Then
+                        ' While bwEmail still sends an earlier alert, its fields are left alone and
+                        ' no second alert is started; the violation below is still recorded.
+                        If App.Configuration.Email_Enabled AndAlso Not bwEmail.IsBusy Then
                             ElectronicMail.ToAddr = App.Configuration.Email_ToAddress
                             ElectronicMail.FromAddr = App.Configuration.Email_FromAddress
                             ElectronicMail.Subject = App.Configuration.Email_Subject
                             ' Fields are joined with no separator in this order: zone, tool ID,
                             ' description, due date, user.
                             ElectronicMail.Msg = "" & Globals.CurrentZone & "" & MyToolRecord.ToolId & "" & MyToolRecord.Description & "" & MyToolRecord.CalDueDate.ToShortDateString & "" & Globals.CurrentUserCheckingInOut.Name & ""
-                            ' RunWorkerAsync raises InvalidOperationException while bwEmail is
-                            ' still busy. The Catch then logs it, and the violation record and
-                            ' message below are not reached.
                             bwEmail.RunWorkerAsync()
                         End If
 
@@ -161,12 +160,14 @@ Partial Public Class frmMain
 
                 If Not blnToolFound Then
 
-                    If Globals.DBMgr.IsToolCheckedInToZone(MyToolRecord.ToolId, Globals.CurrentZone) Then
+                    ' The tool's zone goes to its own variable, so the station's zone stays as it is.
+                    Dim tmpZone As String = ""
+                    If Globals.DBMgr.IsToolCheckedInToZone(MyToolRecord.ToolId, tmpZone) Then
 
                         'Tool belongs elsewhere
                         ' proceed to record the asset as a violation.
 
-                        Dim strReason As String = InputBox("Tool is not authorized to be in this Zone. It is currently assigned to Zone " & Globals.CurrentZone & ". Please provide the reason:", "Policy Violation Remarks", "")
+                        Dim strReason As String = InputBox("Tool is not authorized to be in this Zone. It is currently assigned to Zone " & tmpZone & ". Please provide the reason:", "Policy Violation Remarks", "")
                         'A violation occurred when tool reported in this zone
                         With MyToolRecord
                             .ToolStatus = ToolRecord.ToolStatusEnum.PolicyViolation
@@ -525,9 +526,10 @@ Partial Public Class frmMain
                     ' still reloaded and the state set to IDLE.
                     If MsgBox("Are you sure you want to Decommission asset " & MyToolRecord.Description & "?" & vbCrLf & vbCrLf & "In the past this meant the asset would " & vbCrLf & "   1) Completely be wiped from activity history or checked-in locator " & vbCrLf & "   2) No longer be able to have its ID reused in other asset discovery scan.  " & vbCrLf & vbCrLf & " These are no longer the case when dealing with asset containing an internal RFID metadata barcode.", vbYesNoCancel, "=== DECOMMISSION ASSET ===") = vbYes Then
 
-                        ' Photos are removed before the decommission call, so they are gone even
-                        ' when that call reports failure and the asset stays.
-                        If MyToolRecord.PhotoFilePaths.Count > 0 Then
+                        ' Photos are removed only once the decommission call succeeds, so an asset
+                        ' that stays keeps them.
+                        Dim decommissioned As Boolean = Globals.DBMgr.DecommissionTag(ReceivedTagID)
+                        If decommissioned AndAlso MyToolRecord.PhotoFilePaths.Count > 0 Then
                             For Each uploadedPhoto As String In MyToolRecord.PhotoFilePaths
                                 Dim pictureFile As New FileInfo(uploadedPhoto)
                                 If pictureFile.Exists Then
@@ -544,7 +546,7 @@ Partial Public Class frmMain
                             Next
                         End If
 
-                        If Globals.DBMgr.DecommissionTag(ReceivedTagID) Then
+                        If decommissioned Then
                             MsgBox("Asset has been completely decommissioned.  " & vbCrLf & vbCrLf & "The asset will no longer return any past activity queries and should not be " & vbCrLf & "viable on any locator.  The RFID is now able to be used as a discovery id again.", vbOKOnly)
                         Else
                             MsgBox("The Asset could not be deleted. It may be in use in a currently checked-Out status, or have an unknown problem.", vbOKOnly)
@@ -561,7 +563,10 @@ Partial Public Class frmMain
 
                 If MsgBox("Are you sure you want to Decommission asset " & MyToolRecord.Description & "?" & vbCrLf & vbCrLf & "In the past this meant the asset would " & vbCrLf & "   1) Completely be wiped from activity history or checked-in locator " & vbCrLf & "   2) No longer be able to have its ID reused in other asset discovery scan.  " & vbCrLf & vbCrLf & " These are no longer the case when dealing with asset containing an internal RFID metadata barcode.", vbYesNoCancel, "=== DECOMMISSION ASSET ===") = vbYes Then
 
-                    If MyToolRecord.PhotoFilePaths.Count > 0 Then
+                    ' ReceivedTagID is treated as a tool ID here. As above, photos go only with
+                    ' a successful decommission.
+                    Dim decommissioned As Boolean = Globals.DBMgr.DecommissionTagByToolID(ReceivedTagID)
+                    If decommissioned AndAlso MyToolRecord.PhotoFilePaths.Count > 0 Then
                         For Each uploadedPhoto As String In MyToolRecord.PhotoFilePaths
                             Dim pictureFile As New FileInfo(uploadedPhoto)
                             If pictureFile.Exists Then
@@ -574,8 +579,7 @@ Partial Public Class frmMain
                         Next
                     End If
 
-                    ' ReceivedTagID is treated as a tool ID here.
-                    If Globals.DBMgr.DecommissionTagByToolID(ReceivedTagID) Then
+                    If decommissioned Then
                         MsgBox("Asset has been completely decommissioned.  " & vbCrLf & vbCrLf & "The asset will no longer return any past activity queries and should not be " & vbCrLf & "viable on any locator.  The RFID is now able to be used as a discovery id again.", vbOKOnly)
                     Else
                         MsgBox("The Asset could not be deleted. It may be in use in a currently checked-Out status, or have an unknown problem.", vbOKOnly)
