@@ -283,20 +283,24 @@ Partial Public Class frmMain
                             tl.LastSeenDateTime = Now
 
                             ' Example: QtyCheckedInOut 2 and Quantity 3 give outqty 5. A single
-                            ' item (0 + 1 = 1) skips the per-disposition records below.
+                            ' item (0 + 1 = 1) skips the per-disposition records below and leaves in
+                            ' full, counted as manual check-out counts it.
                             Dim outqty As Integer = tl.QtyCheckedInOut + tl.Quantity
+                            If outqty = 1 AndAlso tl.QtyCheckedInOut = 0 Then tl.QtyCheckedInOut = 1 : tl.Quantity = 0
                             'check current qty out
                             Dim inqty As Integer = 0
                             If Not CurrentUsers Is Nothing AndAlso CurrentUsers.Count > 0 Then
                                 tl.CurrentFENROZAMonitor = CurrentUsers(0)
+                            ElseIf tl.CurrentFENROZAMonitor Is Nothing Then
+                                tl.CurrentFENROZAMonitor = New EmployeeRecord("Unknown User")
                             End If
                             Dim saved = False
                             If outqty > 1 AndAlso Not (tl.DispoActivityRecs Is Nothing) AndAlso tl.DispoActivityRecs.Count > 0 Then
                                 For Each dispoAct In tl.DispoActivityRecs
                                     inqty += dispoAct.Quantity
                                     dispoAct.DateOut = tl.LastSeenDateTime
-                                    ' CurrentFENROZAMonitor must be non-null here. It is only assigned
-                                    ' above when CurrentUsers has at least one entry.
+                                    ' With no one signed in and no monitor on the tool, the monitor
+                                    ' is "Unknown User", as SaveToolDetails sets it.
                                     dispoAct.MonitorID = tl.CurrentFENROZAMonitor.EmployeeId
                                     dispoAct.MonitorNameFirst = tl.CurrentFENROZAMonitor.FirstName
                                     dispoAct.MonitorNameLast = tl.CurrentFENROZAMonitor.LastName
