@@ -621,17 +621,15 @@ Partial Public Class frmMain
             End If
             'If we get here... the clicked on a valid Item
             Dim Tool As ToolRecord = lvCheckInOut.SelectedItems(0).Tag
-            Tool.ToolStatus = ToolRecord.ToolStatusEnum.CheckedOut
-            Tool.LastUser = CurrentUserCheckingInOut
             Dim QtyCheckingOut As Integer
             ' For example, a quantity of 5 with 2 checked out leaves Quantity 3 and
             ' QtyCheckedInOut 2. A quantity of 0 or less changes no counts, but the status and
-            ' user above are still set.
+            ' user below are still set.
             If Tool.Quantity > 1 Then
 
                 QtyCheckingOut = getInputBoxNumericValue(Tool.Quantity)
-                ' -99 from getInputBoxNumericValue means the check-out was abandoned. The status and
-                ' user set above have already been assigned to the record.
+                ' -99 from getInputBoxNumericValue means the check-out was abandoned, and the record
+                ' is left as it was.
                 If QtyCheckingOut = -99 Then
                     Tool = Nothing
                     Exit Sub
@@ -650,6 +648,8 @@ Partial Public Class frmMain
                 End If
             End If
 
+            Tool.ToolStatus = ToolRecord.ToolStatusEnum.CheckedOut
+            Tool.LastUser = CurrentUserCheckingInOut
             LoadToolFields(Tool)
 
             'Just hightlight the row
