@@ -947,7 +947,7 @@ Public Class DBControl
             TimeOut = #1/1/1900#
         ElseIf ActionInOrOut.ToUpper = "OUT" Then
             action = CHAR_ACTION_CODE_OUT
-            ARList = GetActivityLogsByTool(AR.ToolRec.ToolId, "IN", 1)
+            ARList = GetActivityLogsByTool(AR.ToolRec.ToolId, CHAR_ACTION_CODE_IN, 1)
             If ARList IsNot Nothing AndAlso ARList.Count > 0 Then
                 TimeIn = ARList.Item(0).DateIN
             Else
@@ -1024,7 +1024,7 @@ Public Class DBControl
             TR.QtyCheckedInOut = TR.Quantity
         ElseIf ActionInOrOut.ToUpper = "OUT" Then
             action = CHAR_ACTION_CODE_OUT
-            ARList = GetActivityLogsByTool(TR.ToolId, "IN", 1)
+            ARList = GetActivityLogsByTool(TR.ToolId, CHAR_ACTION_CODE_IN, 1)
             If ARList IsNot Nothing AndAlso ARList.Count > 0 Then
                 TimeIn = ARList.Item(0).DateIN
             Else
@@ -1384,13 +1384,13 @@ Public Class DBControl
         Dim ToolID As String = ""
         Try
             ToolID = TR.ToolId
-            strSQL = "select top 1 * from tblToolsUsage where ToolID='" & SqlText(ToolID) & "' and ActionCode='IN' order by Timestamp desc"
+            strSQL = "select top 1 * from tblToolsUsage where ToolID='" & SqlText(ToolID) & "' and ActionCode='" & CHAR_ACTION_CODE_IN & "' order by Timestamp desc"
             m_ds = m_da.ExecuteQuery(strSQL)
             If m_ds IsNot Nothing Then
                 If m_ds.Tables(0).Rows.Count > 0 Then
                     Dim BigBrotherSays As DataRow = m_ds.Tables(0).Rows(0)
                     Dim LastZoneActivity As New ActivityRecord(BigBrotherSays)
-                    If LastZoneActivity IsNot Nothing AndAlso LastZoneActivity.ActionCode = "IN" _
+                    If LastZoneActivity IsNot Nothing AndAlso LastZoneActivity.ActionCode = CHAR_ACTION_CODE_IN _
                         AndAlso LastZoneActivity.Zone = TR.CurrentZone AndAlso LastZoneActivity.WorkGroup = TR.CurrentWorkGroup Then
                         retval = LastZoneActivity.Remarks
                     End If
@@ -1687,7 +1687,8 @@ Public Class DBControl
         Try
             strSQL = "BACKUP DATABASE [" & App.Configuration.DBName & "] TO DISK = N'" & SqlText(BackUpDir) & "'"
             RetCode = m_da.ExecuteNonQuery(strSQL)
-            Return RetCode = 1
+            ' BACKUP affects no rows, so a successful one reports -1; a failed one throws.
+            Return RetCode = -1
         Catch ex As Exception
             AppLogger.LogMsg(Logger.LogLevel.Error, "{0}", ex.Message)
             Throw New System.Exception("Exception in " & (New System.Diagnostics.StackFrame()).GetMethod().Name & "()", ex)
