@@ -78,7 +78,7 @@ Public Class frmAssignedTools
 
         '1. get the selected record
         '2. extact the associated items by employee from the database
-        '3. display the Description, ToolId and ToolStatus
+        '3. display the Description, CurrentZone and ToolStatus
 
 
         Dim selectedUser As EmployeeRecord = Nothing
@@ -104,7 +104,7 @@ Public Class frmAssignedTools
                 For Each row As ToolRecord In tools
                     ' Values fill columns in the order they were added (3, 5, 4), not the
                     ' displayed order; DisplayIndex only moves where each column appears.
-                    lvi = New ListViewItem(New String() {row.Description, row.ToolId, row.ToolStatus.ToString})
+                    lvi = New ListViewItem(New String() {row.Description, row.CurrentZone, row.ToolStatus.ToString})
                     lvi.Tag = row
                     lvTools.Items.Add(lvi)
                 Next
@@ -175,7 +175,7 @@ Public Class frmAssignedTools
                 ' The station is always "TOOLCRIB" here, whatever StationType is.
                 tools = DBMgr.GetItemsCheckedInByZone("TOOLCRIB", zone)
                 For Each row As ToolRecord In tools
-                    lvi = New ListViewItem(New String() {row.Description, row.ToolId, row.ToolStatus.ToString})
+                    lvi = New ListViewItem(New String() {row.Description, row.CurrentZone, row.ToolStatus.ToString})
                     lvi.Tag = row
                     lvTools.Items.Add(lvi)
                 Next
