@@ -154,12 +154,14 @@ Public Class frmReadBadge
             ' With no DBMgr, no lookup runs and EmpRec stays the blank record created above.
             If Not DBMgr Is Nothing Then
                 If _sReq = "Read_PCWO" Then
-                    ' The two branches differ only in the last lookup argument. The box is cleared
-                    ' only when the lookup reports success.
-                    If DBMgr.LookupEmployeeById(txtBadgeNumber.Text, EmpRec, False) Then
-                        txtBadgeNumber.Text = ""
-                    End If
+                    ' The typed text is the PCWO number, kept for the caller; no employee is looked up.
+                    _sPCWO = txtBadgeNumber.Text.Trim
+                    ReadBadgeResult = ReadBadgeStatus.PCWOEntered
+                    txtBadgeNumber.Text = ""
+                    Me.Close()
+                    Exit Sub
                 Else
+                    ' The box is cleared only when the lookup reports success.
                     If DBMgr.LookupEmployeeById(txtBadgeNumber.Text, EmpRec, True) Then
                         txtBadgeNumber.Text = ""
                     End If
