@@ -28,8 +28,8 @@ Public Class DataAccess
     Public Shared CommandTimeout As Integer = 30
     ''' <summary>
     ''' Shared, yet set from an instance constructor. The last constructor call that passes the flag
-    ''' decides behaviour for every instance. When True, the Destroy methods neither close nor
-    ''' dispose connections.
+    ''' sets it. The Destroy methods release each call's own connection whatever it holds, since
+    ''' none is used again.
     ''' </summary>
     Private Shared _autoCloseConnection As Boolean = False
     Private sqlCon As SqlConnection
@@ -76,8 +76,8 @@ Public Class DataAccess
     End Sub
 
     ''' <summary>
-    ''' Passing True in KeepConnectionOpen stops the per-call connections from being closed, for
-    ''' this and every other instance.
+    ''' KeepConnectionOpen is recorded in the shared flag. The per-call connections are still
+    ''' closed after each call, for this and every other instance.
     ''' </summary>
     Public Sub New(ByVal DBType As enumDBType, ByVal CS As String, ByVal KeepConnectionOpen As Boolean)
         Me.DataBaseType = DBType
@@ -641,12 +641,9 @@ Public Class DataAccess
     ''' </summary>
     Private Shared Sub DestroySQLConnection(ByRef con As SqlConnection)
         Try
-            ' With the shared flag True, nothing is closed or disposed and con keeps its value.
-            If _autoCloseConnection = False Then
-                If con IsNot Nothing AndAlso (con.State <> ConnectionState.Closed) Then con.Close()
-                If con IsNot Nothing Then con.Dispose()
-                con = Nothing
-            End If
+            If con IsNot Nothing AndAlso (con.State <> ConnectionState.Closed) Then con.Close()
+            If con IsNot Nothing Then con.Dispose()
+            con = Nothing
         Catch ex As Exception
             Throw New Exception("Error in " & New StackFrame().GetMethod().Name & " DataAccess", ex)
         End Try
@@ -834,11 +831,9 @@ Public Class DataAccess
     ''' </summary>
     Private Shared Sub DestroyODBCConnection(ByVal con As Odbc.OdbcConnection)
         Try
-            If _autoCloseConnection = False Then
-                If con IsNot Nothing AndAlso (con.State <> ConnectionState.Closed) Then con.Close()
-                If con IsNot Nothing Then con.Dispose()
-                con = Nothing
-            End If
+            If con IsNot Nothing AndAlso (con.State <> ConnectionState.Closed) Then con.Close()
+            If con IsNot Nothing Then con.Dispose()
+            con = Nothing
         Catch ex As Exception
             Throw New Exception("Error in " & New StackFrame().GetMethod().Name & " DataAccess", ex)
         End Try
@@ -1023,11 +1018,9 @@ Public Class DataAccess
     ''' </summary>
     Private Shared Sub DestroySQLCEConnection(ByVal con As SqlServerCe.SqlCeConnection)
         Try
-            If _autoCloseConnection = False Then
-                If con IsNot Nothing AndAlso (con.State <> ConnectionState.Closed) Then con.Close()
-                If con IsNot Nothing Then con.Dispose()
-                con = Nothing
-            End If
+            If con IsNot Nothing AndAlso (con.State <> ConnectionState.Closed) Then con.Close()
+            If con IsNot Nothing Then con.Dispose()
+            con = Nothing
         Catch ex As Exception
             Throw New Exception("Error in " & New StackFrame().GetMethod().Name & " DataAccess", ex)
         End Try
