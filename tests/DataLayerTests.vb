@@ -11,8 +11,10 @@ Public Class DataLayerTests
 
     Private ReadOnly Db As DBControl
     Private ReadOnly Sql As GardeNix.DataAccess
+    Private ReadOnly Fx As SqlServerFixture
 
     Public Sub New(fx As SqlServerFixture)
+        Me.Fx = fx
         fx.UseForProgram()
         Db = Globals.DBMgr
         Sql = New GardeNix.DataAccess(GardeNix.DataAccess.enumDBType.SqlServer, fx.ConnectionString)
@@ -58,6 +60,7 @@ Public Class DataLayerTests
         Dim tool = NewTool("T-200", "Hangar 2")
         Assert.True(Db.SaveTool(tool))
         Assert.True(Db.InsertActivityRecord(tool, "IN"))
+        Assert.Equal("on the shelf", Db.GetCheckedInRemark(tool))
         Dim dispo As New ActivityRecord With {.ToolRec = tool, .ToolId = "T-200", .TagID = tool.TagID, .Zone = "Hangar 2",
             .EmployeeId = "E-7", .FirstName = "Ann", .LastName = "Smith", .Remarks = "lost in transit",
             .Disposition = ToolRecord.ToolStatusEnum.Lost, .Quantity = 1, .DateOut = Now}
@@ -73,6 +76,18 @@ Public Class DataLayerTests
 
         Assert.True(Db.ActivityRecrd_UpdateRemarks(lost.Remarks & " - found", lost.EntryID))
         Assert.Equal("lost in transit - found", Row("Select Remarks from tblToolsUsage where ID=" & lost.EntryID)(0))
+
+        ' An OUT row takes its time in from the tool's IN row.
+        Assert.True(Db.InsertActivityRecord(tool, "OUT"))
+        Assert.Equal(Row("Select TimeIn from tblToolsUsage where ToolID='T-200' and ActionCode='I'")(0), Row("Select TimeIn from tblToolsUsage where ToolID='T-200' and ActionCode='O'")(0))
+    End Sub
+
+    <Fact>
+    Public Sub DataAccessKeepingConnectionsOpenStillReleasesEachCallsConnection()
+        Dim kept As New GardeNix.DataAccess(GardeNix.DataAccess.enumDBType.SqlServer, Fx.ConnectionString & ";Max Pool Size=1;Connect Timeout=5", True)
+        For i = 1 To 2
+            Assert.Equal(1, CInt(kept.executeScalar("Select 1")))
+        Next
     End Sub
 
     <Fact>
@@ -143,7 +158,7 @@ Public Class DataLayerTests
     <Fact>
     Public Sub BackupWritesTheDatabaseToAFile()
         Dim target = IO.Path.Combine(IO.Path.GetTempPath(), "station-backup-" & Guid.NewGuid().ToString("N") & ".bak")
-        Db.BackUpDatabase(target)
+        Assert.True(Db.BackUpDatabase(target))
         Assert.True(New IO.FileInfo(target).Length > 0)
         IO.File.Delete(target)
     End Sub

@@ -222,6 +222,17 @@ Public Class FormsTests
     End Sub
 
     <Fact>
+    Public Sub ReadBadgeInPcwoModeKeepsTheTypedNumberForTheCaller()
+        Using d As New Dialogs(), f = Shown(New frmReadBadge With {.RequestType = "Read_PCWO"})
+            f.txtBadgeNumber.Text = "PCWO-42"
+            f.btnOK.PerformClick()
+            Assert.Equal("PCWO-42", f.PCWO_Number)
+            Assert.Equal(frmReadBadge.ReadBadgeStatus.PCWOEntered, f.ReadBadgeResult)
+            Assert.Empty(d.Seen)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub LicenceDialogShowsThisMachinesCode()
         Dim lic As New clsIntelliLockLicense()
         Assert.False(lic.CheckLicense(""))

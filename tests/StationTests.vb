@@ -198,6 +198,34 @@ Public Class StationTests
         End Using
         Assert.Equal(1, f.lvCheckInOut.Items.Count)
         Assert.Equal(ToolRecord.ToolStatusEnum.PolicyViolation, CType(Count("Select Disposition from tblToolsUsage where ToolID='RU-2'"), ToolRecord.ToolStatusEnum))
+
+        ' A second expired tool while the alert mail is still being sent is logged too.
+        Dim gate As New Threading.ManualResetEvent(False)
+        Dim hold As ComponentModel.DoWorkEventHandler = Sub(s, e) gate.WaitOne()
+        App.Configuration.Email_Enabled = False
+        AddHandler f.bwEmail.DoWork, hold
+        f.bwEmail.RunWorkerAsync()
+        App.Configuration.Email_Enabled = True
+        Dim expired2 = Tool("RU-4", status:=ToolRecord.ToolStatusEnum.CheckedOut)
+        expired2.CalDueDate = Today.AddDays(-1)
+        Using d As New Dialogs()
+            Run(f, "ProcessCheckedInTagInSharedZone", expired2)
+        End Using
+        App.Configuration.Email_Enabled = False
+        gate.Set()
+        RemoveHandler f.bwEmail.DoWork, hold
+        Assert.Equal(1, Count("Select count(*) from tblToolsUsage where ToolID='RU-4'"))
+
+        ' On a tool-crib station, a tool checked in to another zone leaves the station's zone as it is.
+        Globals.StationType = StationTypeEnum.TOOLCRIB
+        Dim elsewhere = Tool("RU-3")
+        elsewhere.CurrentZone = "Hangar 9"
+        Globals.DBMgr.SaveTool(elsewhere)
+        Using d As New Dialogs(Dialogs.Enter("moved"))
+            Run(f, "ProcessCheckedInTagInSharedZone", elsewhere)
+        End Using
+        Assert.Equal("Hangar 1", Globals.CurrentZone)
+        Assert.Equal(1, Count("Select count(*) from tblToolsUsage where ToolID='RU-3' and Remarks='Checked-In to another Zone : moved'"))
     End Sub
 
     <Fact>
@@ -229,10 +257,16 @@ Public Class StationTests
     <Fact>
     Public Sub ManualCheckOutWithQuantityAndDispositionMarksTheToolOut()
         Dim t = Tool("CO-1", 3)
+        t.CurrentFENROZAMonitor = Nothing ' no one is signed in, and the tool has no monitor
         SelectTab("Specific Tooling")
         Begin("btnCheckOutTools_Click")
         Assert.Equal(AppState.CheckOut, Globals.CurrentState)
         Run(f, "AddToolToCheckInOutList", t, Color.Yellow, True)
+        ' Cancelling the quantity leaves the tool as it was.
+        Using d As New Dialogs(Dialogs.Click("Cancel"))
+            Click(f, "btnManualCheckOut_Click")
+        End Using
+        Assert.Equal(ToolRecord.ToolStatusEnum.CheckedIn, t.ToolStatus)
         ' A quantity of 0 is refused and asked again.
         Using d As New Dialogs(Dialogs.Enter("0"), Dialogs.Click("OK"), Dialogs.Enter("2"))
             Click(f, "btnManualCheckOut_Click")
@@ -268,6 +302,18 @@ Public Class StationTests
         Assert.Equal(ToolRecord.ToolStatusEnum.CheckedOut, checkedIn.ToolStatus)
         Assert.Equal(0, Count("Select count(*) from tblToolsUsage where ToolID='OZ-1'"))
         Assert.Equal(1, Count("Select count(*) from tblToolsUsage where ToolID='OZ-2' and Remarks='Checked-In to another Zone : hand carried'"))
+
+        ' On a tool-crib station, a single tool scanned out (nothing counted out in its record, as
+        ' read from the database) is saved checked out by Finished.
+        Globals.StationType = StationTypeEnum.TOOLCRIB
+        Dim lone = Tool("OZ-3")
+        lone.QtyCheckedInOut = 0
+        Run(f, "ProcessCheckedOutTag", lone)
+        Using d As New Dialogs()
+            Click(f, "btnSaveAll_Click")
+        End Using
+        Assert.Equal("CheckedOut", Query("Select ToolStatus from tblTools where ToolID='OZ-3'").Rows(0)(0))
+        Assert.Equal(1, Count("Select count(*) from tblToolsUsage where ToolID='OZ-3'"))
     End Sub
 
     <Fact>
@@ -379,6 +425,68 @@ Public Class StationTests
             Run(f, "ProcessDecommissionTag", t, "DC-1", "")
         End Using
         Assert.Equal("64", Query("Select ToolStatus from tblTools where ToolID='DC-1'").Rows(0)(0))
+
+        ' A decommission that fails (this tool's tag is not its ID) keeps the tool's photos.
+        Dim kept = Tool("DC-2")
+        Dim photo = IO.Path.GetTempFileName()
+        kept.PhotoFilePaths.Add(photo)
+        Using d As New Dialogs(Dialogs.Click("Yes"))
+            Run(f, "ProcessDecommissionTag", kept, "TAG-DC-2", "")
+            Assert.Contains("The Asset could not be deleted", d.Seen.Last())
+        End Using
+        Assert.True(IO.File.Exists(photo))
+        IO.File.Delete(photo)
+    End Sub
+
+    <Fact>
+    Public Sub DispositionRefusesAnOverTotalOrAMissingRemarkClearsAZeroAndKeepsTheMainChangeFlag()
+        Globals.DispositionActivityRecs = New List(Of ActivityRecord)
+        f.txtQuantityCheckedIn.Text = "2"
+        f.HasChanges = True
+        ' A removed item without its remark is refused and nothing is held; cancelling with Yes
+        ' leaves the main screen's changes marked.
+        Using d As New Dialogs(Later(Sub(x)
+                                         Dim di = CType(x, frmItemDisposition)
+                                         di.nudConsumed.Value = 1
+                                         di.nudRemoved.Value = 1
+                                         di.btnSaveClose.PerformClick()
+                                         di.Close()
+                                     End Sub), Dialogs.Click("OK"), Dialogs.Click("Yes"))
+            Click(f, "btnDispositionOther_Click")
+        End Using
+        Assert.Empty(Globals.DispositionActivityRecs)
+        Assert.True(f.HasChanges)
+        ' A total over the quantity (2) is refused, and the form stays open for a valid one.
+        Dim heldAfterRefusal As Integer = -1
+        Using d As New Dialogs(Later(Sub(x)
+                                         Dim di = CType(x, frmItemDisposition)
+                                         di.nudConsumed.Value = 3
+                                         di.btnSaveClose.PerformClick()
+                                         heldAfterRefusal = Globals.DispositionActivityRecs.Count
+                                         di.nudConsumed.Value = 2
+                                         di.btnSaveClose.PerformClick()
+                                     End Sub), Dialogs.Click("OK"))
+            Click(f, "btnDispositionOther_Click")
+        End Using
+        Assert.Equal(0, heldAfterRefusal)
+        Assert.Equal(2, Globals.DispositionActivityRecs.Single().Quantity)
+        ' A held disposition set to zero is cleared.
+        For Each qty In {1, 0}
+            Using d As New Dialogs(Later(Sub(x)
+                                             CType(x, frmItemDisposition).nudConsumed.Value = qty
+                                             CType(x, frmItemDisposition).btnSaveClose.PerformClick()
+                                         End Sub))
+                Click(f, "btnDispositionOther_Click")
+            End Using
+            Assert.Equal(qty, Globals.DispositionActivityRecs.Sum(Function(r) r.Quantity))
+            Assert.Equal(qty, Globals.DispositionActivityRecs.Count)
+        Next
+        ' Saving without an edit leaves the main screen's changes marked.
+        f.HasChanges = True
+        Using d As New Dialogs(Later(Sub(x) CType(x, frmItemDisposition).btnSaveClose.PerformClick()))
+            Click(f, "btnDispositionOther_Click")
+        End Using
+        Assert.True(f.HasChanges)
     End Sub
 
     <Fact>
