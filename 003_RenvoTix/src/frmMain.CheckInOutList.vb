@@ -286,7 +286,10 @@ Partial Public Class frmMain
                             ' item (0 + 1 = 1) skips the per-disposition records below and leaves in
                             ' full, counted as manual check-out counts it.
                             Dim outqty As Integer = tl.QtyCheckedInOut + tl.Quantity
-                            If outqty = 1 AndAlso tl.QtyCheckedInOut = 0 Then tl.QtyCheckedInOut = 1 : tl.Quantity = 0
+                            If outqty = 1 AndAlso tl.QtyCheckedInOut = 0 Then
+                                tl.QtyCheckedInOut = 1
+                                tl.Quantity = 0
+                            End If
                             'check current qty out
                             Dim inqty As Integer = 0
                             If Not CurrentUsers Is Nothing AndAlso CurrentUsers.Count > 0 Then
